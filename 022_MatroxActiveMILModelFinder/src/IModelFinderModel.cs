@@ -1,0 +1,49 @@
+using System;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+using Matrox.ActiveMIL;
+
+namespace Matrox.ActiveMIL.ModelFinder
+{
+	/// <summary>
+	/// A single model in the set; all members are native and bound by DispId.
+	/// </summary>
+	[Guid("434D1BBC-EC93-4C96-807E-66C72936EFE6")]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
+	[ComImport]
+	public interface IModelFinderModel
+	{
+		/// <summary>
+		/// Target is taken as IDispatch and may be either an image or a graphic context.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		[DispId(0x19)]
+		void Draw([In][MarshalAs(UnmanagedType.IDispatch)] object ImageOrGraphicContext, [In] ModDrawOperationConstants Operation);
+
+		/// <summary>
+		/// MaskType selects how the mask image is applied to this model.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		[DispId(0x1a)]
+		void Mask([In][MarshalAs(UnmanagedType.IDispatch)] object MaskImage, [In] ModMaskTypeConstants MaskType);
+
+		/// <summary>
+		/// Returns a VARIANT whose type depends on ParamToInquire.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		[DispId(0x1b)]
+		[return: MarshalAs(UnmanagedType.Struct)]
+		object Inquire([In] ModInquireAndControlConstants ParamToInquire);
+
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		[DispId(0x1c)]
+		void Control([In] ModInquireAndControlConstants ControlType, [In][MarshalAs(UnmanagedType.Struct)] object ControlValue);
+
+		/// <summary>
+		/// Source is taken as IDispatch, so a wrong object type is caught only at run time.
+		/// </summary>
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		[DispId(0x21)]
+		void DefineFromImage([In][MarshalAs(UnmanagedType.IDispatch)] object SourceImage);
+	}
+}
