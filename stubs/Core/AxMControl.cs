@@ -1,0 +1,23 @@
+// Stand-in for the ActiveX hosting of the imaging library's core controls: a plain Windows Forms
+// control, so the designer code (BeginInit/EndInit, Location, Size, Visible, OcxState) runs as written.
+using System.ComponentModel;
+using System.Windows.Forms;
+
+namespace AxMatrox.ActiveMIL
+{
+    public class AxMControl : Control, ISupportInitialize
+    {
+        /// <summary>Kept for the designer code; the state it held is set in InitializeComponent.</summary>
+        [Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        public AxHost.State OcxState { get; set; }
+
+        public object OwnerSystem { get; set; }
+
+        public virtual void BeginInit() { }
+
+        public virtual void EndInit() { }
+
+        /// <summary>Returns the object the control stands for, as the hosted control's dispatch would.</summary>
+        public object GetOcx() { return this; }
+    }
+}

@@ -1,0 +1,62 @@
+// Stand-in for the imaging library's display control: a visible control that paints the image it
+// is given and repaints when the image changes.
+using System;
+using System.Drawing;
+using System.Drawing.Imaging;
+using System.Windows.Forms;
+
+namespace AxMatrox.ActiveMIL
+{
+    public class AxMDisplay : AxMControl
+    {
+        private AxMImage image;
+
+        public AxMDisplay()
+        {
+            SetStyle(ControlStyles.AllPaintingInWmPaint | ControlStyles.UserPaint | ControlStyles.OptimizedDoubleBuffer, true);
+            BackColor = Color.Black;
+        }
+
+        public object Image
+        {
+            get { return image; }
+            set
+            {
+                if (image != null) image.Modified -= OnImageModified;
+                image = (AxMImage)value;
+                if (image != null) image.Modified += OnImageModified;
+                Invalidate();
+            }
+        }
+
+        private void OnImageModified(object sender, EventArgs e) { Invalidate(); }
+
+        /// <summary>The image as the display shows it: 8 bits a channel, grey for one band.</summary>
+        internal static Bitmap Render(AxMImage image)
+        {
+            var bitmap = new Bitmap(image.SizeX, image.SizeY, PixelFormat.Format24bppRgb);
+            var bits = bitmap.LockBits(new Rectangle(0, 0, image.SizeX, image.SizeY), ImageLockMode.WriteOnly, bitmap.PixelFormat);
+            var row = new byte[bits.Stride];
+            double scale = image.DataDepth > 8 && image.DataDepth < 32 ? 255.0 / image.MaxValue : 1;
+            for (int y = 0; y < image.SizeY; y++)
+            {
+                for (int x = 0; x < image.SizeX; x++)
+                    for (int c = 0; c < 3; c++)
+                    {
+                        int band = image.NumberOfBands == 3 ? 2 - c : 0;
+                        row[x * 3 + c] = (byte)Math.Max(0, Math.Min(255, image[band, x, y] * scale));
+                    }
+                System.Runtime.InteropServices.Marshal.Copy(row, 0, bits.Scan0 + y * bits.Stride, bits.Stride);
+            }
+            bitmap.UnlockBits(bits);
+            return bitmap;
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            if (image == null || !image.IsAllocated) return;
+            using (var bitmap = Render(image))
+                e.Graphics.DrawImageUnscaled(bitmap, 0, 0);
+        }
+    }
+}

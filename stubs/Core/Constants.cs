@@ -1,0 +1,17 @@
+// Stand-in for the imaging library's core enumerations: only the members the programs name.
+// Where programs spell one constant in two ways, both spellings are declared, the later equal to the first.
+namespace Matrox.ActiveMIL
+{
+    public enum RoiModeConstants
+    {
+        M_RECTANGLE = 1,
+    }
+
+    public enum ImParameterConstants
+    {
+        M_SIZE_X = 1536,
+        imSizeX = M_SIZE_X,
+        M_SIZE_Y = 1537,
+        imSizeY = M_SIZE_Y,
+    }
+}
