@@ -60,6 +60,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(273, 273)
         Me.Display.TabIndex = 1
+        Me.Display.Image = Me.ImageBuffer
         '
         'ImageBuffer
         '
@@ -70,6 +71,8 @@ Partial Class frmExample
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 512
+        Me.ImageBuffer.SizeY = 384
         '
         'BoxGraphicContext
         '
@@ -80,6 +83,8 @@ Partial Class frmExample
         Me.BoxGraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.BoxGraphicContext.TabIndex = 3
         Me.BoxGraphicContext.Visible = False
+        Me.BoxGraphicContext.Image = Me.ImageBuffer
+        Me.BoxGraphicContext.ForegroundColor = System.Drawing.Color.White
         '
         'GraphicContext
         '
@@ -90,6 +95,10 @@ Partial Class frmExample
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.Image = Me.ImageBuffer
+        Me.GraphicContext.ForegroundColor = System.Drawing.Color.White
+        Me.GraphicContext.DrawingRegion.StartX = 176
+        Me.GraphicContext.DrawingRegion.StartY = 96
         '
         'cmdNext
         '

@@ -13,7 +13,7 @@ namespace AxMatrox.ActiveMIL
 
         public AxMDisplay()
         {
-            SetStyle(ControlStyles.AllPaintingInWmPaint | ControlStyles.UserPaint | ControlStyles.OptimizedDoubleBuffer, true);
+            SetStyle(ControlStyles.AllPaintingInWmPaint | ControlStyles.UserPaint, true);
             BackColor = Color.Black;
         }
 
@@ -54,6 +54,7 @@ namespace AxMatrox.ActiveMIL
 
         protected override void OnPaint(PaintEventArgs e)
         {
+            base.OnPaint(e);
             if (image == null || !image.IsAllocated) return;
             using (var bitmap = Render(image))
                 e.Graphics.DrawImageUnscaled(bitmap, 0, 0);

@@ -1,0 +1,74 @@
+Imports System.Drawing
+Imports System.Threading
+
+''' <summary>
+''' Starts a program's Sub Main on its own STA thread, as the program starts, and drives its
+''' form from the test through Invoke.
+''' </summary>
+Public Class FormDriver
+    Private ReadOnly MainThread As Thread
+    Public ReadOnly Form As Form
+
+    Public Sub New(ByVal Main As Action)
+        MainThread = New Thread(Sub() Main())
+        MainThread.SetApartmentState(ApartmentState.STA)
+        MainThread.IsBackground = True
+        MainThread.Start()
+        Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
+        Do While Form Is Nothing AndAlso DateTime.Now < Deadline
+            Thread.Sleep(50)
+            If Application.OpenForms.Count > 0 Then
+                Dim Candidate As Form = Application.OpenForms(0)
+                If Candidate.IsHandleCreated AndAlso Candidate.Visible Then Form = Candidate
+            End If
+        Loop
+        Assert.NotNull(Form)
+        Idle()
+    End Sub
+
+    ''' <summary>Runs an action on the form's thread and returns once the queue is empty again.</summary>
+    Public Function Run(Of T)(ByVal Action As Func(Of T)) As T
+        Dim Result As T = CType(Form.Invoke(Action), T)
+        Idle()
+        Return Result
+    End Function
+
+    ''' <summary>Returns once the messages queued before it have been handled.</summary>
+    Public Sub Idle()
+        If Not Form.IsDisposed Then Form.Invoke(New MethodInvoker(AddressOf Handled))
+    End Sub
+
+    Private Shared Sub Handled()
+    End Sub
+
+    Public Function Control(ByVal Name As String) As Control
+        Return Run(Function() Form.Controls(Name))
+    End Function
+
+    Public Function Text(ByVal Name As String) As String
+        Return Run(Function() Form.Controls(Name).Text)
+    End Function
+
+    ''' <summary>Clicks a button as the user does.</summary>
+    Public Sub Click(ByVal Name As String)
+        Run(Function()
+                CType(Form.Controls(Name), Button).PerformClick()
+                Return True
+            End Function)
+    End Sub
+
+    ''' <summary>What a control shows on the screen.</summary>
+    Public Function Snapshot(ByVal Name As String) As Bitmap
+        Return Run(Function()
+                       Dim Shown As Control = Form.Controls(Name)
+                       Dim Picture As New Bitmap(Shown.Width, Shown.Height)
+                       Shown.DrawToBitmap(Picture, New Rectangle(0, 0, Shown.Width, Shown.Height))
+                       Return Picture
+                   End Function)
+    End Function
+
+    ''' <summary>True when Sub Main has returned, that is, when the program has ended.</summary>
+    Public Function Ended(Optional ByVal Seconds As Integer = 10) As Boolean
+        Return MainThread.Join(Seconds * 1000)
+    End Function
+End Class
