@@ -698,9 +698,9 @@ public class AxMBlobAnalysis : System.Windows.Forms.AxHost
 	{
 		if (ocx == null)
 		{ throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Reconstruct", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);}
-		// This short overload fixes processing mode to BlobUseProcessingMode, foreground to white
+		// This short overload fixes processing mode to binary, foreground to white
 		// pixels, seedPixelsAllInBlobs to false and the lattice to 8-way.
-		ocx.Reconstruct(sourceImage, seedImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.BlobUseProcessingMode, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.BlobForegroundWhitePixel, false, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.BlobLattice8Way);
+		ocx.Reconstruct(sourceImage, seedImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.blobBinary, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.blobNonZero, false, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.blob8Connected);
 	}
 
 	/// <summary>
@@ -726,9 +726,9 @@ public class AxMBlobAnalysis : System.Windows.Forms.AxHost
 	{
 		if (ocx == null)
 		{ throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("EraseBorderBlobs", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);}
-		// The defaults are the same as for Reconstruct: BlobUseProcessingMode, white foreground
+		// The defaults are the same as for Reconstruct: binary processing, white foreground
 		// and an 8-way lattice.
-		ocx.EraseBorderBlobs(sourceImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.BlobUseProcessingMode, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.BlobForegroundWhitePixel, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.BlobLattice8Way);
+		ocx.EraseBorderBlobs(sourceImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.blobBinary, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.blobNonZero, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.blob8Connected);
 	}
 
 	/// <summary>
@@ -754,7 +754,7 @@ public class AxMBlobAnalysis : System.Windows.Forms.AxHost
 		{ throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("FillHoles", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);}
 		// FillHoles takes the foreground value before the processing mode, the reverse of
 		// EraseBorderBlobs, so keep the argument order when editing.
-		ocx.FillHoles(sourceImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.BlobForegroundWhitePixel, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.BlobUseProcessingMode, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.BlobLattice8Way);
+		ocx.FillHoles(sourceImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.blobNonZero, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.blobBinary, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.blob8Connected);
 	}
 
 	/// <summary>
@@ -781,8 +781,8 @@ public class AxMBlobAnalysis : System.Windows.Forms.AxHost
 		if (ocx == null)
 		{ throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ExtractHoles", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);}
 		// The argument order and defaults are the same as for FillHoles: foreground, processing
-		// mode, lattice, with white, BlobUseProcessingMode and 8-way.
-		ocx.ExtractHoles(sourceImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.BlobForegroundWhitePixel, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.BlobUseProcessingMode, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.BlobLattice8Way);
+		// mode, lattice, with white, binary and 8-way.
+		ocx.ExtractHoles(sourceImage, destinationImage, Matrox.ActiveMIL.BlobAnalysis.BlobForegroundPixelValueConstants.blobNonZero, Matrox.ActiveMIL.BlobAnalysis.BlobPixelTypeConstants.blobBinary, Matrox.ActiveMIL.BlobAnalysis.BlobLatticeConstants.blob8Connected);
 	}
 
 	/// <summary>
@@ -862,7 +862,7 @@ public class AxMBlobAnalysis : System.Windows.Forms.AxHost
 		// Reflection is used to call ShowPropertyPages here, while the overload with explicit
 		// arguments calls it directly; the argument array must match that method's parameter order
 		// and types: pages, caption, parent window handle, reserved.
-		object[] aobj = {Matrox.ActiveMIL.BlobAnalysis.BlobPropertyPagesConstants.BlobPropertyAllPages, "" , 0, true};
+		object[] aobj = {Matrox.ActiveMIL.BlobAnalysis.BlobPropertyPagesConstants.blobAllPropertyPages, "" , 0, true};
 		System.Type t = typeof(Matrox.ActiveMIL.BlobAnalysis.IBlobAnalysisControl);
 	    System.Reflection.MethodInfo m = t.GetMethod("ShowPropertyPages");
 		// MethodInfo.Invoke wraps any error raised by the component in a

@@ -1469,7 +1469,7 @@ namespace AxMatrox.ActiveMIL.CharacterRecognition
 		/// </summary>
 		internal  void RaiseOnValidateString(
 			 System.Object sender,
-			Matrox.ActiveMIL.CharacterRecognition.ICharacterRecognitionEvents_ValidateStringEvent e)
+			AxMatrox.ActiveMIL.CharacterRecognition.ICharacterRecognitionEvents_ValidateStringEvent e)
 		{
 			// The null check skips the call when no handler is subscribed. Without it, invoking
 			// the event would throw NullReferenceException.

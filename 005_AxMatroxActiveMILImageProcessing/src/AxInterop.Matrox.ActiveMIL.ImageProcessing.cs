@@ -679,7 +679,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
             if (ocx == null) { throw new AxHost.InvalidActiveXStateException("CalculateStats", AxHost.ActiveXInvokeKind.MethodInvoke); }
             // Defaults to no condition. The low and high values of 0 are passed along but go with
             // the None condition.
-            ocx.CalculateStats(statType, Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.MIL_ImpCondition_None, 0, 0);
+            ocx.CalculateStats(statType, Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impNoCondition, 0, 0);
         }
 
         /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.CalculateStats__2"]/*' />
@@ -895,7 +895,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
         public virtual void Distance() {
             if (ocx == null) { throw new AxHost.InvalidActiveXStateException("Distance", AxHost.ActiveXInvokeKind.MethodInvoke); }
             // Defaults to the Chamfer34 distance transform.
-            ocx.Distance(Matrox.ActiveMIL.ImageProcessing.ImpDistanceTransformConstants.MIL_ImpDistanceTransform_Chamfer34);
+            ocx.Distance(Matrox.ActiveMIL.ImageProcessing.ImpDistanceTransformConstants.impChamfer34);
         }
 
         /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.Distance__2"]/*' />
@@ -928,7 +928,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
             if (ocx == null) { throw new AxHost.InvalidActiveXStateException("ZoneOfInfluence", AxHost.ActiveXInvokeKind.MethodInvoke); }
             // Defaults to the Chessboard distance transform, not the Chamfer34 transform that
             // Distance uses.
-            ocx.ZoneOfInfluence(Matrox.ActiveMIL.ImageProcessing.ImpDistanceTransformConstants.MIL_ImpDistanceTransform_Chessboard);
+            ocx.ZoneOfInfluence(Matrox.ActiveMIL.ImageProcessing.ImpDistanceTransformConstants.impChessboard);
         }
 
         /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.ZoneOfInfluence__2"]/*' />

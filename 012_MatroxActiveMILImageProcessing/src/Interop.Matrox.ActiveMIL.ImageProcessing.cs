@@ -45,6 +45,10 @@ namespace Matrox.ActiveMIL.ImageProcessing
         [DispId(-4), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         IEnumerator GetEnumerator();
+        [DispId(1)]
+        int Count { [DispId(1)] get; }
+        [DispId(2)]
+        ImageProcessingStats Stats { [DispId(2)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     [ComImport, Guid("B5A2BCE0-FED6-11D1-9A33-00A024D24BF2"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
@@ -64,6 +68,8 @@ namespace Matrox.ActiveMIL.ImageProcessing
         void Put([In, MarshalAs(UnmanagedType.Struct)] object UserArray);
         [DispId(0x10)]
         void Save([In, MarshalAs(UnmanagedType.BStr)] string FileName);
+        [DispId(12)]
+        ImpOverscanTypeConstants OverscanType { [DispId(12)] get; [DispId(12)] set; }
     }
 
     [ComImport, Guid("B5A2BCD7-FED6-11D1-9A33-00A024D24BF2"), DefaultMember("Item"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
@@ -141,6 +147,18 @@ namespace Matrox.ActiveMIL.ImageProcessing
         /// </summary>
         [DispId(8)]
         void CalculatePolarSize([In, Out] ref double AngleSize, [In, Out] ref double RadiusSize);
+        [DispId(1)]
+        double CenterX { [DispId(1)] get; [DispId(1)] set; }
+        [DispId(2)]
+        double CenterY { [DispId(2)] get; [DispId(2)] set; }
+        [DispId(3)]
+        double StartRadius { [DispId(3)] get; [DispId(3)] set; }
+        [DispId(4)]
+        double EndRadius { [DispId(4)] get; [DispId(4)] set; }
+        [DispId(5)]
+        double StartAngle { [DispId(5)] get; [DispId(5)] set; }
+        [DispId(6)]
+        double EndAngle { [DispId(6)] get; [DispId(6)] set; }
     }
 
     [ComImport, Guid("B5A2BCDD-FED6-11D1-9A33-00A024D24BF2"), TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
@@ -215,6 +233,14 @@ namespace Matrox.ActiveMIL.ImageProcessing
         void Load([In, MarshalAs(UnmanagedType.BStr)] string DataXFileName, [In, MarshalAs(UnmanagedType.BStr)] string DataYFileName);
         [DispId(12)]
         void Save([In, MarshalAs(UnmanagedType.BStr)] string DataXFileName, [In, MarshalAs(UnmanagedType.BStr)] string DataYFileName);
+        [DispId(1)]
+        int SizeX { [DispId(1)] get; [DispId(1)] set; }
+        [DispId(2)]
+        int SizeY { [DispId(2)] get; [DispId(2)] set; }
+        [DispId(3)]
+        int DataDepth { [DispId(3)] get; [DispId(3)] set; }
+        [DispId(4)]
+        int NumberOfFractionalBits { [DispId(4)] get; [DispId(4)] set; }
     }
 
     [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable), Guid("BDB98F37-2D6F-11D2-9A42-00A024D24BF2")]
@@ -244,6 +270,12 @@ namespace Matrox.ActiveMIL.ImageProcessing
         void Coefficients([In] int X, [In] int Y, [In] float retval);
         [DispId(12), TypeLibFunc(TypeLibFuncFlags.FBindable)]
         float Coefficients([In] int X, [In] int Y);
+        [DispId(1)]
+        WarpQuadrilateral Quadrilateral { [DispId(1)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(2)]
+        WarpRectangle Rectangle { [DispId(2)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(3)]
+        WarpLUT WarpLUT { [DispId(3)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     /// <summary>
@@ -295,6 +327,10 @@ namespace Matrox.ActiveMIL.ImageProcessing
         [return: MarshalAs(UnmanagedType.Struct)]
         [DispId(0), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern object Item([In] int Index);
+        [DispId(1)]
+        public virtual extern int Count { [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(2)]
+        public virtual extern ImageProcessingStats Stats { [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     /// <summary>
@@ -381,7 +417,9 @@ namespace Matrox.ActiveMIL.ImageProcessing
         impDeinterlaceAdaptiveDiscard = 0x24,
         impDeinterlaceAverage = 0x20,
         impDeinterlaceBob = 0x22,
-        impDeinterlaceDiscard = 0x21
+        impDeinterlaceDiscard = 0x21,
+        impDeinterlaceMotionComp = 0x26,
+        impDeinterlaceMotionDiscard = 0x27
     }
 
     public enum ImpDistanceTransformConstants

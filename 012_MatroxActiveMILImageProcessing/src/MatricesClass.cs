@@ -271,6 +271,24 @@ namespace Matrox.ActiveMIL.ImageProcessing {
         [DispId(8)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void CalculatePolarSize([In()] [Out()] ref double AngleSize, [In()] [Out()] ref double RadiusSize);
+
+        [DispId(1)]
+        public virtual extern double CenterX { [DispId(1), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(1), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(2)]
+        public virtual extern double CenterY { [DispId(2), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(2), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(3)]
+        public virtual extern double StartRadius { [DispId(3), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(3), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(4)]
+        public virtual extern double EndRadius { [DispId(4), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(4), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(5)]
+        public virtual extern double StartAngle { [DispId(5), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(5), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(6)]
+        public virtual extern double EndAngle { [DispId(6), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(6), MethodImpl(MethodImplOptions.InternalCall)] set; }
     }
     
     /// <summary>
@@ -555,6 +573,18 @@ namespace Matrox.ActiveMIL.ImageProcessing {
                         [In()]
                         [MarshalAs(UnmanagedType.BStr)]
                         string DataYFileName);
+
+        [DispId(1)]
+        public virtual extern int SizeX { [DispId(1), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(1), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(2)]
+        public virtual extern int SizeY { [DispId(2), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(2), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(3)]
+        public virtual extern int DataDepth { [DispId(3), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(3), MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(4)]
+        public virtual extern int NumberOfFractionalBits { [DispId(4), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(4), MethodImpl(MethodImplOptions.InternalCall)] set; }
     }
     
     /// <summary>
@@ -635,5 +665,14 @@ namespace Matrox.ActiveMIL.ImageProcessing {
         [TypeLibFunc(TypeLibFuncFlags.FBindable)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern float Coefficients([In()] int X, [In()] int Y);
+
+        [DispId(1)]
+        public virtual extern WarpQuadrilateral Quadrilateral { [DispId(1), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(2)]
+        public virtual extern WarpRectangle Rectangle { [DispId(2), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(3)]
+        public virtual extern WarpLUT WarpLUT { [DispId(3), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

@@ -91,6 +91,12 @@ namespace Matrox.ActiveMIL.Metrology {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(3)]
         public virtual extern void Draw([In, MarshalAs(UnmanagedType.IDispatch)] object ImageOrGraphicContext, [In] MetToleranceDrawingOperationConstants Operation);
+
+        [DispId(1)]
+        public virtual extern MetToleranceStatusConstants ToleranceStatus { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
+
+        [DispId(2)]
+        public virtual extern double Value { [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] get; }
     }
 
     [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate)]
@@ -106,6 +112,9 @@ namespace Matrox.ActiveMIL.Metrology {
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern MetrologyResultsTolerance Item([In] int Index);
+
+        [DispId(1)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
 
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(2)]
@@ -138,6 +147,9 @@ namespace Matrox.ActiveMIL.Metrology {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(7)]
         public virtual extern void Draw([In, MarshalAs(UnmanagedType.IDispatch)] object ImageOrGraphicContext, [In] MetToleranceDrawingOperationConstants Operation);
+
+        [DispId(1)]
+        public virtual extern MetToleranceTypeConstants ToleranceType { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
 
         /// <summary>
         /// ControlValue is marshaled as a VARIANT. Its boxed .NET type decides the variant type the

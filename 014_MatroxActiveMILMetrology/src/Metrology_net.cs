@@ -348,6 +348,9 @@ namespace Matrox.ActiveMIL.Metrology
 		[return: MarshalAs(UnmanagedType.Struct)]
 		object Inquire([In] MetInquireAndControlConstants ParamToInquire);
 		
+		[DispId(14)]
+		MetrologyMeasuredParameters MeasuredParameters {[MethodImpl(MethodImplOptions.InternalCall), DispId(14)] [return: MarshalAs(UnmanagedType.Interface)] get;}
+		
 		/// <summary>
 		/// Returns the identifier of the source feature at the given Index.
 		/// </summary>

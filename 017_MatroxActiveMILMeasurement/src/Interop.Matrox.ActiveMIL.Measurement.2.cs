@@ -86,6 +86,18 @@ namespace Matrox.ActiveMIL.Measurement
     {
         [DispId(0x1a), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void Draw([In, MarshalAs(UnmanagedType.IDispatch)] object ImageOrGraphicContext, [In] MeasDrawOperationConstants Operation);
+        [DispId(1)]
+        public virtual extern double PositionX { [TypeLibFunc(TypeLibFuncFlags.FBindable), DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(2)]
+        public virtual extern double PositionY { [TypeLibFunc(TypeLibFuncFlags.FBindable), DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(3)]
+        public virtual extern double Width { [TypeLibFunc(TypeLibFuncFlags.FBindable), DispId(3), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(4)]
+        public virtual extern double Angle { [TypeLibFunc(TypeLibFuncFlags.FBindable), DispId(4), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
+        [DispId(5)]
+        public virtual extern MeasurementEdgeResult Edge1 { [DispId(5), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(6)]
+        public virtual extern MeasurementEdgeResult Edge2 { [DispId(6), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     [ClassInterface(ClassInterfaceType.None), DefaultMember("Item"), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("F6FBA9E0-32A9-11D2-AC4C-006008AB3788")]
@@ -106,6 +118,13 @@ namespace Matrox.ActiveMIL.Measurement
     {
         [DispId(0), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern MeasurementResult Item([In] int Index);
+        /// <summary>
+        /// The default property Item of IMeasurementResults, reached through the interface; it
+        /// returns the same result as Item(Index).
+        /// </summary>
+        extern MeasurementResult IMeasurementResults.this[[In] int Index] { [DispId(0), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(1)]
+        public virtual extern int Count { [TypeLibFunc(TypeLibFuncFlags.FBindable), DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] get; }
         /// <summary>
         /// The statistics are computed inside the component over the collection for the chosen
         /// ResultType. Behavior on an empty collection is defined by the component.

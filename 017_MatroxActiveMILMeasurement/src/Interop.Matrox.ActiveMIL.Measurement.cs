@@ -153,6 +153,11 @@ namespace Matrox.ActiveMIL.Measurement
         measDrawSpacing = 0x100,
         measDrawLine = 2,
         measDrawInRegion = 0x100000,
+        /// <summary>
+        /// Draws the segment between the two edges of a result (042 draws its measured distances
+        /// with it); its bit is one no other operation uses.
+        /// </summary>
+        M_DISTANCE_SEGMENT = 0x400,
         measDrawEdge1 = 0x20000000,
         measDrawEdge2 = 0x40000000
     }
@@ -338,6 +343,10 @@ namespace Matrox.ActiveMIL.Measurement
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10)]
         public virtual extern void Draw([In, MarshalAs(UnmanagedType.IDispatch)] object ImageOrGraphicContext, [In] MeasDrawOperationConstants Operation);
+        [DispId(1)]
+        public virtual extern double PositionX { [TypeLibFunc(TypeLibFuncFlags.FBindable), DispId(1), MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(2)]
+        public virtual extern double PositionY { [TypeLibFunc(TypeLibFuncFlags.FBindable), DispId(2), MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
     /// <summary>
     /// The measurement error codes start at 0x3e8 (1000), so errNoStatisticsResult is 1001.

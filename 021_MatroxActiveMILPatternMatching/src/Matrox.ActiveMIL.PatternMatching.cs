@@ -306,5 +306,26 @@ namespace Matrox.ActiveMIL.PatternMatching
         void SaveStream([In] [Out] [MarshalAs(UnmanagedType.Struct)] ref object ArrayOfBytesOrFileName,
                         [In] PatStreamTypeConstants StreamType,
                         [In] double Version = 268435456.0);
+
+        [DispId(1)]
+        int SizeX { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }
+
+        [DispId(2)]
+        int SizeY { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] get; }
+
+        [DispId(3)]
+        double OriginalPositionX { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] get; }
+
+        [DispId(4)]
+        double OriginalPositionY { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(4)] get; }
+
+        [DispId(5)]
+        double AcceptanceThreshold { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] [param: In] set; }
+
+        [DispId(6)]
+        PatHighLowConstants PositionAccuracy { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] [param: In] set; }
+
+        [DispId(7)]
+        PatHighLowConstants Speed { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] [param: In] set; }
     }
 }

@@ -19,18 +19,14 @@ namespace Matrox.ActiveMIL.ModelFinder
 		/// in both directions.
 		/// </summary>
 		[DispId(1)]
-		string Name_Deprecated
-		{
-			[TypeLibFunc(TypeLibFuncFlags.FHidden | TypeLibFuncFlags.FNonBrowsable)]
-			[MethodImpl(MethodImplOptions.InternalCall)]
-			[param: In]
-			[param: MarshalAs(UnmanagedType.BStr)]
-			set;
-			[TypeLibFunc(TypeLibFuncFlags.FHidden | TypeLibFuncFlags.FNonBrowsable)]
-			[MethodImpl(MethodImplOptions.InternalCall)]
-			[return: MarshalAs(UnmanagedType.BStr)]
-			get;
-		}
+		[TypeLibFunc(TypeLibFuncFlags.FHidden | TypeLibFuncFlags.FNonBrowsable)]
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		void Name_Deprecated([In][MarshalAs(UnmanagedType.BStr)] string retval);
+		[DispId(1)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden | TypeLibFuncFlags.FNonBrowsable)]
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		[return: MarshalAs(UnmanagedType.BStr)]
+		string Name_Deprecated();
 
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(14)]

@@ -45,5 +45,14 @@ namespace Matrox.ActiveMIL.ModelFinder
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(0x21)]
 		void DefineFromImage([In][MarshalAs(UnmanagedType.IDispatch)] object SourceImage);
+
+		[DispId(1)]
+		double Acceptance { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] [param: In] set; }
+
+		[DispId(2)]
+		string CalibrationName { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+
+		[DispId(3)]
+		ModelFinderModelImageDefinition ImageDefinition { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 	}
 }

@@ -24,6 +24,12 @@ namespace Matrox.ActiveMIL.ModelFinder
 		[return: MarshalAs(UnmanagedType.Interface)]
 		ModelFinderModel Item([In] int Index);
 
+		[DispId(1)]
+		int Count { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }
+
+		[DispId(5)]
+		ModMediumHighConstants Speed { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] [param: In] set; }
+
 		/// <summary>
 		/// Looks a model up by user label rather than by position.
 		/// </summary>

@@ -24,5 +24,23 @@ namespace Matrox.ActiveMIL.ModelFinder
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(0x22)]
 		void Get([In] ModResultTypeConstants ResultType, [In][Out][MarshalAs(UnmanagedType.Struct)] ref object UserArray);
+
+		[DispId(1)]
+		double Angle { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }
+
+		[DispId(2)]
+		int ModelIndex { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(2)] get; }
+
+		[DispId(3)]
+		double PositionX { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] get; }
+
+		[DispId(4)]
+		double PositionY { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(4)] get; }
+
+		[DispId(5)]
+		double Scale { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(5)] get; }
+
+		[DispId(6)]
+		double Score { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(6)] get; }
 	}
 }

@@ -21,6 +21,9 @@ namespace Matrox.ActiveMIL.ModelFinder
 		[return: MarshalAs(UnmanagedType.Interface)]
 		ModelFinderResult Item([In] int Index);
 
+		[DispId(1)]
+		int Count { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }
+
 		/// <summary>
 		/// Fills UserArray with ResultType values, through the same ByRef VARIANT contract as the
 		/// single-result Get.

@@ -85,6 +85,15 @@ namespace Matrox.ActiveMIL.ModelFinder
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(33)]
         public virtual extern void DefineFromImage([In] [MarshalAs(UnmanagedType.IDispatch)] object SourceImage);
+
+        [DispId(1)]
+        public virtual extern double Acceptance { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] [param: In] set; }
+
+        [DispId(2)]
+        public virtual extern string CalibrationName { [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(3)]
+        public virtual extern ModelFinderModelImageDefinition ImageDefinition { [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), DefaultMember("Item"), Guid("B7600450-98FF-4057-BB41-317315F05754")]
@@ -94,6 +103,12 @@ namespace Matrox.ActiveMIL.ModelFinder
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ModelFinderModel Item([In] int Index);
+
+        [DispId(1)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
+
+        [DispId(5)]
+        public virtual extern ModMediumHighConstants Speed { [MethodImpl(MethodImplOptions.InternalCall), DispId(5)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(5)] [param: In] set; }
 
         /// <summary>
         /// Looks a model up by the label the user assigned rather than by its position, so it keeps
@@ -220,6 +235,24 @@ namespace Matrox.ActiveMIL.ModelFinder
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(34)]
         public virtual extern void Get([In] ModResultTypeConstants ResultType, [In] [Out] [MarshalAs(UnmanagedType.Struct)] ref object UserArray);
+
+        [DispId(1)]
+        public virtual extern double Angle { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
+
+        [DispId(2)]
+        public virtual extern int ModelIndex { [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] get; }
+
+        [DispId(3)]
+        public virtual extern double PositionX { [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] get; }
+
+        [DispId(4)]
+        public virtual extern double PositionY { [MethodImpl(MethodImplOptions.InternalCall), DispId(4)] get; }
+
+        [DispId(5)]
+        public virtual extern double Scale { [MethodImpl(MethodImplOptions.InternalCall), DispId(5)] get; }
+
+        [DispId(6)]
+        public virtual extern double Score { [MethodImpl(MethodImplOptions.InternalCall), DispId(6)] get; }
     }
 
     [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("BB367485-5FF0-4407-A920-42216408C615"), ClassInterface(ClassInterfaceType.None), DefaultMember("Item")]
@@ -229,6 +262,9 @@ namespace Matrox.ActiveMIL.ModelFinder
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ModelFinderResult Item([In] int Index);
+
+        [DispId(1)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
 
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(3)]

@@ -184,6 +184,8 @@ namespace Matrox.ActiveMIL.EdgeFinder
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(0)]
         [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
         public virtual extern EdgeResult Item([System.Runtime.InteropServices.In] int Index);
+        [System.Runtime.InteropServices.DispId(1)]
+        public virtual extern int Count { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall), System.Runtime.InteropServices.DispId(1)] get; }
         /// <summary>
         /// Criterion is optional. Omitting it sends edgeIncludedEdges, and only callers that leave
         /// the argument out get that default. ImageOrGraphicContext is marshalled as IDispatch, so

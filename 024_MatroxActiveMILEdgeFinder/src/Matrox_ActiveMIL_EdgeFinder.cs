@@ -85,6 +85,14 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 			[In, MarshalAs(System.Runtime.InteropServices.UnmanagedType.IDispatch)]
 			object   ImageOrGraphicContext, [In]
 			EdgeDrawOperationConstants Operation);
+
+		[System.Runtime.InteropServices.DispIdAttribute(18)]
+		double MeanFeretDiameter
+		{
+			[System.Runtime.InteropServices.DispIdAttribute(18)]
+			[System.Runtime.CompilerServices.MethodImplAttribute(MethodImplOptions.InternalCall)]
+			get;
+		}
 	}
 	/// <summary>
 	/// DefaultMember("Item") together with DispId 0 on Item makes Item the collection's default
@@ -151,6 +159,14 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 		[System.Runtime.CompilerServices.MethodImplAttribute(MethodImplOptions.InternalCall)]
 		[return:MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)]
 		EdgeResult Item([In]	int Index);
+
+		[System.Runtime.InteropServices.DispIdAttribute(1)]
+		int Count
+		{
+			[System.Runtime.InteropServices.DispIdAttribute(1)]
+			[System.Runtime.CompilerServices.MethodImplAttribute(MethodImplOptions.InternalCall)]
+			get;
+		}
 
 		
 		/// <summary>

@@ -20,6 +20,8 @@ namespace Matrox.ActiveMIL.BlobAnalysis
     [MethodImpl(MethodImplOptions.InternalCall), DispId(0)]
     [return: MarshalAs(UnmanagedType.Interface)]
     public virtual extern BlobResult Item([In] int Index);
+    [DispId(1)]
+    public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
     [DispId(3), MethodImpl(MethodImplOptions.InternalCall)]
     [return: MarshalAs(UnmanagedType.Interface)]
     public virtual extern BlobResult AtCoordinates([In] double X, [In] double Y);

@@ -4,8 +4,8 @@ using System.Runtime.InteropServices;
 namespace Matrox.ActiveMIL.BlobAnalysis
 {
   /// <summary>
-  /// The interface exposes only bulk selection; SelectAll and DeselectAll act on the whole feature
-  /// list at once.
+  /// SelectAll and DeselectAll act on the whole feature list at once; Compactness selects that one
+  /// feature.
   /// </summary>
   [Guid("55971081-D3AA-11D1-B8AC-006008BFA272")]
   [ComImport()]
@@ -18,5 +18,7 @@ namespace Matrox.ActiveMIL.BlobAnalysis
     [MethodImpl(MethodImplOptions.InternalCall)]
     [DispId(48)]
     void DeselectAll();
+    [DispId(49)]
+    bool Compactness { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(49)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(49)] [param: In] set; }
   }
 }

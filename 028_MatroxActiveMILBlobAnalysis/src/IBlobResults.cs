@@ -18,6 +18,8 @@ namespace Matrox.ActiveMIL.BlobAnalysis
     [DispId(0)]
     [return: MarshalAs(UnmanagedType.Interface)]
     BlobResult Item([In] Int32 Index);
+    [DispId(1)]
+    Int32 Count { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }
     /// <summary>
     /// AtCoordinates finds the blob lying at the given X, Y point.
     /// </summary>

@@ -201,6 +201,11 @@ namespace Matrox.ActiveMIL.BlobAnalysis
         blobIncludedBlobs = 134217728,
         blobExcludedBlobs = 536870912,
         blobAllBlobs = 1073741824,
+        /// <summary>
+        /// CenterOfGravity is the programs' name for the blobs whose centers of gravity they list:
+        /// the ones the filters keep.
+        /// </summary>
+        CenterOfGravity = blobIncludedBlobs,
     }
     #endregion
     
@@ -249,6 +254,10 @@ namespace Matrox.ActiveMIL.BlobAnalysis
         blobDrawFeretMaximum = 8,
         blobDrawAxis = 512,
         blobDrawCenterOfGravity = 128,
+        /// <summary>
+        /// Mark is the programs' name for marking each blob at its center of gravity.
+        /// </summary>
+        Mark = blobDrawCenterOfGravity,
     }
     #endregion
     
@@ -379,6 +388,12 @@ namespace Matrox.ActiveMIL.BlobAnalysis
         [System.Diagnostics.CodeAnalysis.SuppressMessage("Microsoft.Design", "CA1030:UseEventsWhereAppropriate", Justification="Machine generated.")]
         [DispId(48)]
         public virtual extern void DeselectAll();
+
+        /// <summary>
+        /// Compactness
+        /// </summary>
+        [DispId(49)]
+        public virtual extern bool Compactness { [DispId(49)] get; [DispId(49)] [param: In()] set; }
         #endregion
     }
     #endregion
@@ -519,6 +534,10 @@ namespace Matrox.ActiveMIL.BlobAnalysis
     {
         blobNonZero = 128,
         blobZero = 256,
+        /// <summary>
+        /// UseBlack is the programs' name for dark (zero) foreground pixels.
+        /// </summary>
+        UseBlack = blobZero,
     }
     #endregion
     
@@ -978,6 +997,15 @@ namespace Matrox.ActiveMIL.BlobAnalysis
         [System.Diagnostics.CodeAnalysis.SuppressMessage("Microsoft.Design", "CA1030:UseEventsWhereAppropriate", Justification="Machine generated.")]
         [DispId(69)]
         public virtual extern void Draw([In()] [MarshalAs(UnmanagedType.IDispatch)] object ImageOrGraphicContext, [In()] BlobDrawOperationConstants Operation);
+
+        /// <summary>
+        /// CenterOfGravityX, CenterOfGravityY
+        /// </summary>
+        [DispId(70)]
+        public virtual extern double CenterOfGravityX { [DispId(70)] get; }
+
+        [DispId(71)]
+        public virtual extern double CenterOfGravityY { [DispId(71)] get; }
         #endregion
     }
     #endregion

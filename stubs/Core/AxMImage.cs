@@ -1,8 +1,8 @@
 // Stand-in for the imaging library's image buffer control: a buffer of SizeX x SizeY pixels in
 // NumberOfBands bands, allocated at its design-time size when the designer ends its initialisation.
+// A child image (ParentImage set) shows the region of its parent that ChildRegion gives.
 using System;
-using System.Drawing;
-using System.IO;
+using System.Linq;
 using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
@@ -10,25 +10,33 @@ namespace AxMatrox.ActiveMIL
     public class AxMImage : AxMControl
     {
         private double[] data;
+        private int sizeX, sizeY, bands = 1, depth = 8;
+        private AxMImage parent;
 
-        public int SizeX { get; set; }
-        public int SizeY { get; set; }
-        public int NumberOfBands { get; set; } = 1;
-        public int DataDepth { get; set; } = 8;
+        public int SizeX { get { return parent != null ? ChildRegion.SizeX : sizeX; } set { sizeX = value; } }
+        public int SizeY { get { return parent != null ? ChildRegion.SizeY : sizeY; } set { sizeY = value; } }
+        public int NumberOfBands { get { return parent != null ? parent.NumberOfBands : bands; } set { bands = value; } }
+        public int DataDepth { get { return parent != null ? parent.DataDepth : depth; } set { depth = value; } }
+
+        public object ParentImage { get { return parent; } set { parent = (AxMImage)value; } }
+
+        public ChildRegion ChildRegion { get; } = new ChildRegion();
 
         /// <summary>Raised when the pixels change, so that a display showing them repaints.</summary>
         internal event EventHandler Modified;
 
-        public bool IsAllocated { get { return data != null; } }
+        public bool IsAllocated { get { return parent != null ? parent.IsAllocated : data != null; } }
 
         public override void EndInit()
         {
-            if (!IsAllocated && SizeX > 0 && SizeY > 0) Allocate();
+            if (!IsAllocated && parent == null && SizeX > 0 && SizeY > 0) Allocate();
         }
 
+        /// <summary>Allocates the buffer at its size; a child uses its parent's pixels.</summary>
         public void Allocate()
         {
-            data = new double[SizeX * SizeY * NumberOfBands];
+            if (parent != null) return;
+            data = new double[sizeX * sizeY * bands];
             Changed();
         }
 
@@ -36,28 +44,120 @@ namespace AxMatrox.ActiveMIL
 
         public void Clear()
         {
-            Array.Clear(data, 0, data.Length);
+            ForEach((b, x, y) => this[b, x, y] = 0);
             Changed();
         }
 
         /// <summary>The largest value a pixel of this depth holds.</summary>
         internal double MaxValue { get { return DataDepth >= 32 ? double.MaxValue : (1L << DataDepth) - 1; } }
 
+        /// <summary>The smallest value a pixel holds: 32-bit buffers hold floating-point values.</summary>
+        internal double MinValue { get { return DataDepth >= 32 ? double.MinValue : 0; } }
+
         internal double this[int band, int x, int y]
         {
-            get { return data[(band * SizeY + y) * SizeX + x]; }
-            set { data[(band * SizeY + y) * SizeX + x] = Math.Max(0, Math.Min(MaxValue, value)); }
+            get { return parent != null ? parent[band, x + ChildRegion.OffsetX, y + ChildRegion.OffsetY] : data[(band * sizeY + y) * sizeX + x]; }
+            set
+            {
+                if (parent != null) parent[band, x + ChildRegion.OffsetX, y + ChildRegion.OffsetY] = value;
+                else data[(band * sizeY + y) * sizeX + x] = Math.Max(MinValue, Math.Min(MaxValue, DataDepth >= 32 ? value : Math.Round(value)));
+            }
+        }
+
+        internal void ForEach(Action<int, int, int> action)
+        {
+            for (int b = 0; b < NumberOfBands; b++)
+                for (int y = 0; y < SizeY; y++)
+                    for (int x = 0; x < SizeX; x++)
+                        action(b, x, y);
         }
 
         internal void Changed()
         {
             Modified?.Invoke(this, EventArgs.Empty);
+            parent?.Changed();
+        }
+
+        /// <summary>Loads a file; with Allocate the buffer takes the file's size, else the file fills its top-left part.</summary>
+        public void Load(string FileName, bool Allocate)
+        {
+            var file = ImageFile.Read(FileName);
+            if (Allocate)
+            {
+                Free();
+                sizeX = file.SizeX; sizeY = file.SizeY; bands = file.Bands; depth = file.Depth;
+                this.Allocate();
+            }
+            Fill(file.SizeX, file.SizeY, file.Bands, (b, x, y) => file[b, x, y]);
+        }
+
+        public void Save(string FileName)
+        {
+            ImageFile.Write(FileName, SizeX, SizeY, NumberOfBands, DataDepth, (b, x, y) => this[b, x, y]);
+        }
+
+        /// <summary>Copies the source's pixels into this buffer, as far as both reach.</summary>
+        public void Copy(object Source, ImBandConstants Band = ImBandConstants.M_ALL_BANDS)
+        {
+            var source = (AxMImage)Source;
+            Fill(source.SizeX, source.SizeY, source.NumberOfBands, (b, x, y) => source[b, x, y]);
+        }
+
+        private void Fill(int sizeX, int sizeY, int bands, Func<int, int, int, double> value)
+        {
+            for (int b = 0; b < NumberOfBands; b++)
+                for (int y = 0; y < Math.Min(SizeY, sizeY); y++)
+                    for (int x = 0; x < Math.Min(SizeX, sizeX); x++)
+                        this[b, x, y] = value(Math.Min(b, bands - 1), x, y);
+            Changed();
+        }
+
+        /// <summary>Reads the pixels of a region into the array given (or a new one), band by band, row by row.</summary>
+        public void Get(ref object Array, ImFormatConstants Format, ImBandConstants Band, int OffsetX, int OffsetY, int SizeX, int SizeY)
+        {
+            var values = Region(Band, OffsetX, OffsetY, SizeX, SizeY).Select(p => this[p.Item1, p.Item2, p.Item3]).ToArray();
+            var target = Array as Array ?? new double[values.Length];
+            for (int i = 0; i < Math.Min(values.Length, target.Length); i++)
+                target.SetValue(Convert.ChangeType(values[i], target.GetType().GetElementType()), i);
+            Array = target;
+        }
+
+        /// <summary>Writes the array's values into a region, band by band, row by row.</summary>
+        public void Put(object Array, ImFormatConstants Format, ImBandConstants Band, int OffsetX, int OffsetY, int SizeX, int SizeY)
+        {
+            var values = ((Array)Array).Cast<object>().Select(Convert.ToDouble).ToArray();
+            int i = 0;
+            foreach (var p in Region(Band, OffsetX, OffsetY, SizeX, SizeY))
+                if (i < values.Length) this[p.Item1, p.Item2, p.Item3] = values[i++];
+            Changed();
+        }
+
+        private System.Collections.Generic.IEnumerable<Tuple<int, int, int>> Region(ImBandConstants band, int offsetX, int offsetY, int sizeX, int sizeY)
+        {
+            int first = band == ImBandConstants.M_ALL_BANDS ? 0 : (int)band;
+            int last = band == ImBandConstants.M_ALL_BANDS ? NumberOfBands - 1 : (int)band;
+            for (int b = first; b <= last; b++)
+                for (int y = offsetY; y < offsetY + sizeY; y++)
+                    for (int x = offsetX; x < offsetX + sizeX; x++)
+                        yield return Tuple.Create(b, x, y);
         }
 
         public int FileInquire(string FileName, ImParameterConstants Parameter)
         {
-            using (var bitmap = new Bitmap(FileName))
-                return Parameter == ImParameterConstants.M_SIZE_X ? bitmap.Width : bitmap.Height;
+            var file = ImageFile.Read(FileName);
+            return Parameter == ImParameterConstants.M_SIZE_X ? file.SizeX : file.SizeY;
         }
+    }
+}
+
+namespace Matrox.ActiveMIL
+{
+    /// <summary>The region of its parent that a child image shows.</summary>
+    public class ChildRegion
+    {
+        public int OffsetX { get; set; }
+        public int OffsetY { get; set; }
+        public int SizeX { get; set; }
+        public int SizeY { get; set; }
     }
 }

@@ -14,4 +14,20 @@ namespace Matrox.ActiveMIL
         M_SIZE_Y = 1537,
         imSizeY = M_SIZE_Y,
     }
+
+    public enum ImBandConstants
+    {
+        M_ALL_BANDS = -1,
+        imAllBands = M_ALL_BANDS,
+    }
+
+    /// <summary>Pixel formats for Get and Put; the programs give them as numbers.</summary>
+    public enum ImFormatConstants
+    {
+    }
+
+    /// <summary>Timer synchronisation modes; the programs give them as numbers.</summary>
+    public enum AppTimerSynchronizationModeConstants
+    {
+    }
 }
