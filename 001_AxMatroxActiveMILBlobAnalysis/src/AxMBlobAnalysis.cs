@@ -15,7 +15,7 @@ using System.Windows.Forms;
 	DesignTimeVisible(true),
 	System.Windows.Forms.AxHost.ClsidAttribute("{154919d6-a7da-11d1-9f0c-00608cc9f9fb}")
 ] 
-public class AxMBlobAnalysis : System.Windows.Forms.AxHost
+public class AxMBlobAnalysis : AxMatrox.ActiveMIL.ActiveXContainer
 {
 	/// <summary>
 	/// Null until AttachInterfaces succeeds. Every property and method checks it and throws

@@ -6,7 +6,7 @@ namespace AxMatrox.ActiveMIL.Calibration {
   /// interface pointer.
   /// </summary>
   [System.ComponentModel.DesignTimeVisible(true), System.Windows.Forms.AxHost.ClsidAttribute("{a1592493-137d-11d3-aec0-006008ab3788}")]
-  public class AxMCalibration : System.Windows.Forms.AxHost {
+  public class AxMCalibration : AxMatrox.ActiveMIL.ActiveXContainer {
     /// <summary>
     /// Set only in AttachInterfaces. While it is null, every property and method below throws
     /// InvalidActiveXStateException, which names the member and whether it was a get, a set or a

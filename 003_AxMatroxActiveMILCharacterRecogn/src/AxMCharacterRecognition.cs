@@ -14,7 +14,7 @@ namespace AxMatrox.ActiveMIL.CharacterRecognition
 	[AxHost.ClsidAttribute("{a0eeec96-a7d2-11d1-9f0c-00608cc9f9fb}")]
     [System.ComponentModel.DesignTimeVisible(true)]
 
-	public  class AxMCharacterRecognition : AxHost
+	public  class AxMCharacterRecognition : AxMatrox.ActiveMIL.ActiveXContainer
 	{
 		/// <summary>
 		/// This stays null until AttachInterfaces succeeds. Every member checks it and throws

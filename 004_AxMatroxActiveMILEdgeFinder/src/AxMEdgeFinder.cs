@@ -13,7 +13,7 @@ namespace AxMatrox.ActiveMIL.EdgeFinder
     /// </summary>
     [ClsidAttribute("{ddb937a1-0d5c-48e4-b798-42fc14a150a9}")]
     [DesignTimeVisibleAttribute(true)]
-    public class AxMEdgeFinder : AxHost
+    public class AxMEdgeFinder : AxMatrox.ActiveMIL.ActiveXContainer
     {
 
         /// <summary>

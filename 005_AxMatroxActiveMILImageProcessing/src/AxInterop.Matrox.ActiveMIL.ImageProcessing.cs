@@ -11,7 +11,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
     /// Matrox ImageProcessing Control - This control allows you to perform image processing operations.
     /// </summary>
     [DesignTimeVisible(true), ClsidAttribute("{4fd68bb6-a7e7-11d1-9f0d-00608cc9f9fb}")]
-    public class AxMImageProcessing : AxHost {
+    public class AxMImageProcessing : AxMatrox.ActiveMIL.ActiveXContainer {
         /// <summary>
         /// The GUID string must match the ClsidAttribute on the class; AxHost uses it to create the
         /// ActiveX control.

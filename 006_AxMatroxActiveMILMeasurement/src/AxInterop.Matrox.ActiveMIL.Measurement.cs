@@ -10,7 +10,7 @@ namespace AxMatrox.ActiveMIL.Measurement
     /// </summary>
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.Windows.Forms.AxHost.ClsidAttribute("{242F02F6-A862-11d1-9F0D-00608CC9F9FB}")]
-    public class AxMMeasurement : System.Windows.Forms.AxHost
+    public class AxMMeasurement : AxMatrox.ActiveMIL.ActiveXContainer
     {
         /// <summary>
         /// The CLSID passed to the base must match the ClsidAttribute above, since AxHost creates

@@ -13,7 +13,7 @@ namespace AxMatrox.ActiveMIL.Metrology
     /// </summary>
     [ClsidAttribute("{b247333c-5770-42a4-93dd-55d94988601d}")]
     [DesignTimeVisibleAttribute(true)]
-    public class AxMMetrology : AxHost
+    public class AxMMetrology : AxMatrox.ActiveMIL.ActiveXContainer
     {
 
         /// <summary>

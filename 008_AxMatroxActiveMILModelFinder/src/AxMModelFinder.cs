@@ -13,7 +13,7 @@ namespace AxMatrox.ActiveMIL.ModelFinder
     /// </summary>
     [ClsidAttribute("{7991bcb1-1735-4699-a3ff-90590f019281}")]
     [DesignTimeVisibleAttribute(true)]
-    public class AxMModelFinder : AxHost
+    public class AxMModelFinder : AxMatrox.ActiveMIL.ActiveXContainer
     {
 
         /// <summary>

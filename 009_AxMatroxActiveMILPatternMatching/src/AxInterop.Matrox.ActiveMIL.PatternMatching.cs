@@ -9,7 +9,7 @@ namespace AxMatrox.ActiveMIL.PatternMatching
     
     [ClsidAttribute("{b1599d66-a7ca-11d1-9f0c-00608cc9f9fb}")]
     [DesignTimeVisibleAttribute(true)]
-    public class AxMPatternMatching : AxHost
+    public class AxMPatternMatching : AxMatrox.ActiveMIL.ActiveXContainer
     {
         
         /// <summary>

@@ -84,6 +84,10 @@ Partial Class frmExample
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.Image = Me.ImageBuffer
+        Me.GraphicContext.ForegroundColor = System.Drawing.Color.White
+        Me.GraphicContext.DrawingRegion.StartX = 8
+        Me.GraphicContext.DrawingRegion.StartY = 330
         '
         'Display
         '
@@ -93,6 +97,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 344)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'ImageProcessing
         '
@@ -103,6 +108,7 @@ Partial Class frmExample
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 6
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.ImageBuffer
         '
         'lblStep
         '

@@ -56,13 +56,17 @@ namespace AxMatrox.ActiveMIL
 
         internal static object Wrap(object target, Type type)
         {
-            if (target == null || (!type.IsInterface && type != typeof(object)) || type.IsInstanceOfType(target) || RemotingServices.IsTransparentProxy(target)) return target;
+            if (target == null || RemotingServices.IsTransparentProxy(target) || (type.IsInterface ? type.IsInstanceOfType(target) : type != typeof(object))) return target;
             return new Dispatch(target, type).GetTransparentProxy();
         }
 
         public string TypeName { get; set; }
 
-        public bool CanCastTo(Type fromType, object o) { return fromType.IsInterface || fromType == typeof(object); }
+        /// <summary>Casts to the library's interfaces; a framework interface only where the object has it.</summary>
+        public bool CanCastTo(Type fromType, object o)
+        {
+            return fromType.IsInstanceOfType(target) || (fromType.IsInterface && !fromType.Namespace.StartsWith("System"));
+        }
 
         public override IMessage Invoke(IMessage msg)
         {

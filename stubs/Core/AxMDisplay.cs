@@ -29,6 +29,15 @@ namespace AxMatrox.ActiveMIL
             }
         }
 
+        /// <summary>Each image pixel shows as ZoomX x ZoomY screen pixels.</summary>
+        public double ZoomX { get; set; } = 1;
+        public double ZoomY { get; set; } = 1;
+
+        /// <summary>The image pixel shown at the display's top-left corner.</summary>
+        public double PanX { get { return panX; } set { panX = value; Invalidate(); } }
+        public double PanY { get { return panY; } set { panY = value; Invalidate(); } }
+        private double panX, panY;
+
         private void OnImageModified(object sender, EventArgs e) { Invalidate(); }
 
         /// <summary>The image as the display shows it: 8 bits a channel, grey for one band.</summary>
@@ -56,8 +65,10 @@ namespace AxMatrox.ActiveMIL
         {
             base.OnPaint(e);
             if (image == null || !image.IsAllocated) return;
+            e.Graphics.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.NearestNeighbor;
+            e.Graphics.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.Half;
             using (var bitmap = Render(image))
-                e.Graphics.DrawImageUnscaled(bitmap, 0, 0);
+                e.Graphics.DrawImage(bitmap, new RectangleF((float)(-PanX * ZoomX), (float)(-PanY * ZoomY), (float)(image.SizeX * ZoomX), (float)(image.SizeY * ZoomY)));
         }
     }
 }
