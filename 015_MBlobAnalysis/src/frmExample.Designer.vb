@@ -86,6 +86,8 @@ Partial Class frmExample
 		Me.GraphicContext.TabIndex = 4
 		Me.GraphicContext.TabStop = False
 		Me.GraphicContext.Visible = False
+		Me.GraphicContext.Image = Me.ImageBuffer
+		Me.GraphicContext.ForegroundColor = System.Drawing.Color.Gray
 		'
 		'Display
 		'
@@ -96,6 +98,7 @@ Partial Class frmExample
 		Me.Display.Size = New System.Drawing.Size(424, 208)
 		Me.Display.TabIndex = 5
 		Me.Display.TabStop = False
+		Me.Display.Image = Me.ImageBuffer
 		'
 		'BinarizedImage
 		'
@@ -107,6 +110,8 @@ Partial Class frmExample
 		Me.BinarizedImage.TabIndex = 6
 		Me.BinarizedImage.TabStop = False
 		Me.BinarizedImage.Visible = False
+		Me.BinarizedImage.SizeX = 424
+		Me.BinarizedImage.SizeY = 208
 		'
 		'BlobAnalysis
 		'
@@ -118,6 +123,10 @@ Partial Class frmExample
 		Me.BlobAnalysis.TabIndex = 7
 		Me.BlobAnalysis.TabStop = False
 		Me.BlobAnalysis.Visible = False
+		Me.BlobAnalysis.Image = Me.BinarizedImage
+		Me.BlobAnalysis.Filters.Add(Matrox.ActiveMIL.BlobAnalysis.BlobFilterTypeConstants.blobExclude, Matrox.ActiveMIL.BlobAnalysis.BlobFeatureConstants.blobArea, Matrox.ActiveMIL.BlobAnalysis.BlobFilterConditionConstants.blobLessOrEqualTo, 50)
+		Me.BlobAnalysis.Filters.Add(Matrox.ActiveMIL.BlobAnalysis.BlobFilterTypeConstants.blobExclude, Matrox.ActiveMIL.BlobAnalysis.BlobFeatureConstants.blobArea, Matrox.ActiveMIL.BlobAnalysis.BlobFilterConditionConstants.blobOutOfRange, 50, 50000)
+		Me.BlobAnalysis.Filters.Add(Matrox.ActiveMIL.BlobAnalysis.BlobFilterTypeConstants.blobExclude, Matrox.ActiveMIL.BlobAnalysis.BlobFeatureConstants.blobCompactness, Matrox.ActiveMIL.BlobAnalysis.BlobFilterConditionConstants.blobLessOrEqualTo, 1.5)
 		'
 		'ImageProcessing
 		'
@@ -129,6 +138,8 @@ Partial Class frmExample
 		Me.ImageProcessing.TabIndex = 8
 		Me.ImageProcessing.TabStop = False
 		Me.ImageProcessing.Visible = False
+		Me.ImageProcessing.Source1 = Me.ImageBuffer
+		Me.ImageProcessing.Destination1 = Me.BinarizedImage
 		'
 		'lblComment
 		'

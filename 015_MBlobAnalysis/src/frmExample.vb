@@ -49,7 +49,7 @@ Public Class frmExample
 				' Binarize the image with fixed threshold
 				' First perform a fixed background noise filtering, then close
 				' all the holes in the objects.
-				ImageProcessing.Binarize(Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impGreaterOrEqual, IMAGE_THRESHOLD_VALUE)
+				ImageProcessing.Binarize(Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impGreaterOrEqualTo, IMAGE_THRESHOLD_VALUE)
 				' Open and Close read from BinarizedImage, so they must come after Binarize.
 				ImageProcessing.Source1 = BinarizedImage
 				ImageProcessing.Open(3, Matrox.ActiveMIL.ImageProcessing.ImpProcessingModeConstants.impBinary)

@@ -96,6 +96,8 @@ Partial Class frmExample
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 512
+        Me.ImageBuffer.SizeY = 512
         '
         'GraphicContext1
         '
@@ -106,6 +108,11 @@ Partial Class frmExample
         Me.GraphicContext1.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext1.TabIndex = 4
         Me.GraphicContext1.Visible = False
+        Me.GraphicContext1.Image = Me.ImageBuffer
+        Me.GraphicContext1.DrawingRegion.CenterX = 63
+        Me.GraphicContext1.DrawingRegion.CenterY = 383
+        Me.GraphicContext1.DrawingRegion.SizeX = 16
+        Me.GraphicContext1.DrawingRegion.SizeY = 16
         '
         'Display
         '
@@ -115,6 +122,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 384)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'cmdNext
         '
@@ -149,6 +157,9 @@ Partial Class frmExample
         Me.ChildImage00.Size = New System.Drawing.Size(32, 32)
         Me.ChildImage00.TabIndex = 9
         Me.ChildImage00.Visible = False
+        Me.ChildImage00.ParentImage = Me.ImageBuffer
+        Me.ChildImage00.ChildRegion.SizeX = 256
+        Me.ChildImage00.ChildRegion.SizeY = 256
         '
         'ChildImage01
         '
@@ -159,6 +170,10 @@ Partial Class frmExample
         Me.ChildImage01.Size = New System.Drawing.Size(32, 32)
         Me.ChildImage01.TabIndex = 10
         Me.ChildImage01.Visible = False
+        Me.ChildImage01.ParentImage = Me.ImageBuffer
+        Me.ChildImage01.ChildRegion.OffsetX = 256
+        Me.ChildImage01.ChildRegion.SizeX = 256
+        Me.ChildImage01.ChildRegion.SizeY = 256
         '
         'ChildImage10
         '
@@ -169,6 +184,10 @@ Partial Class frmExample
         Me.ChildImage10.Size = New System.Drawing.Size(32, 32)
         Me.ChildImage10.TabIndex = 11
         Me.ChildImage10.Visible = False
+        Me.ChildImage10.ParentImage = Me.ImageBuffer
+        Me.ChildImage10.ChildRegion.OffsetY = 256
+        Me.ChildImage10.ChildRegion.SizeX = 256
+        Me.ChildImage10.ChildRegion.SizeY = 256
         '
         'ChildImage11
         '
@@ -179,6 +198,11 @@ Partial Class frmExample
         Me.ChildImage11.Size = New System.Drawing.Size(32, 32)
         Me.ChildImage11.TabIndex = 12
         Me.ChildImage11.Visible = False
+        Me.ChildImage11.ParentImage = Me.ImageBuffer
+        Me.ChildImage11.ChildRegion.OffsetX = 256
+        Me.ChildImage11.ChildRegion.OffsetY = 256
+        Me.ChildImage11.ChildRegion.SizeX = 256
+        Me.ChildImage11.ChildRegion.SizeY = 256
         '
         'ImageReal
         '
@@ -189,6 +213,9 @@ Partial Class frmExample
         Me.ImageReal.Size = New System.Drawing.Size(32, 32)
         Me.ImageReal.TabIndex = 13
         Me.ImageReal.Visible = False
+        Me.ImageReal.SizeX = 256
+        Me.ImageReal.SizeY = 256
+        Me.ImageReal.DataDepth = 32
         '
         'ImageImaginary
         '
@@ -199,6 +226,9 @@ Partial Class frmExample
         Me.ImageImaginary.Size = New System.Drawing.Size(32, 32)
         Me.ImageImaginary.TabIndex = 14
         Me.ImageImaginary.Visible = False
+        Me.ImageImaginary.SizeX = 256
+        Me.ImageImaginary.SizeY = 256
+        Me.ImageImaginary.DataDepth = 32
         '
         'GraphicContext2
         '
@@ -209,6 +239,11 @@ Partial Class frmExample
         Me.GraphicContext2.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext2.TabIndex = 15
         Me.GraphicContext2.Visible = False
+        Me.GraphicContext2.Image = Me.ImageBuffer
+        Me.GraphicContext2.DrawingRegion.CenterX = 191
+        Me.GraphicContext2.DrawingRegion.CenterY = 383
+        Me.GraphicContext2.DrawingRegion.SizeX = 16
+        Me.GraphicContext2.DrawingRegion.SizeY = 16
         '
         'ImageProcessing
         '
@@ -219,6 +254,9 @@ Partial Class frmExample
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 16
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.ChildImage00
+        Me.ImageProcessing.Destination1 = Me.ImageReal
+        Me.ImageProcessing.Destination2 = Me.ImageImaginary
         '
         'frmExample
         '

@@ -62,6 +62,9 @@ Partial Public Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 312)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
+        Me.Display.ZoomX = 2
+        Me.Display.ZoomY = 2
         '
         'lblStep
         '
@@ -96,6 +99,10 @@ Partial Public Class frmExample
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 9
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.SourceImage
+        Me.ImageProcessing.Destination1 = Me.ImageBuffer
+        Me.ImageProcessing.Kernels.Add()
+        Me.ImageProcessing.Kernels.Item(1).Put(New Integer(,) {{1, 2, 1}, {2, 4, 2}, {1, 2, 1}})
         '
         'SourceImage
         '

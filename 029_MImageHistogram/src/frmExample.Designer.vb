@@ -87,7 +87,7 @@ Partial Class frmExample
         Me.GraphicContext.Image = Me.ImageBuffer
         Me.GraphicContext.ForegroundColor = System.Drawing.Color.White
         Me.GraphicContext.DrawingRegion.StartX = 8
-        Me.GraphicContext.DrawingRegion.StartY = 330
+        Me.GraphicContext.DrawingRegion.StartY = 290
         '
         'Display
         '

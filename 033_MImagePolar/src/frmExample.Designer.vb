@@ -83,6 +83,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 336)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'ChildImage
         '
@@ -93,6 +94,7 @@ Partial Class frmExample
         Me.ChildImage.Size = New System.Drawing.Size(32, 32)
         Me.ChildImage.TabIndex = 6
         Me.ChildImage.Visible = False
+        Me.ChildImage.ParentImage = Me.ImageBuffer
         '
         'ImageProcessing
         '
@@ -103,6 +105,8 @@ Partial Class frmExample
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 7
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.ImageBuffer
+        Me.ImageProcessing.Destination1 = Me.ChildImage
         '
         'lblStep
         '

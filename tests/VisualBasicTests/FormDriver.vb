@@ -1,6 +1,8 @@
 Imports System.Drawing
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts a program's Sub Main on its own STA thread, as the program starts, and drives its
 ''' form from the test through Invoke.
@@ -10,6 +12,7 @@ Public Class FormDriver
     Public ReadOnly Form As Form
 
     Public Sub New(ByVal Main As Action)
+        Dim Before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
         MainThread = New Thread(Sub() Main())
         MainThread.SetApartmentState(ApartmentState.STA)
         MainThread.IsBackground = True
@@ -17,10 +20,9 @@ Public Class FormDriver
         Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
         Do While Form Is Nothing AndAlso DateTime.Now < Deadline
             Thread.Sleep(50)
-            If Application.OpenForms.Count > 0 Then
-                Dim Candidate As Form = Application.OpenForms(0)
-                If Candidate.IsHandleCreated AndAlso Candidate.Visible Then Form = Candidate
-            End If
+            For Each Candidate As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If Not Before.Contains(Candidate) AndAlso Candidate.IsHandleCreated AndAlso Candidate.Visible Then Form = Candidate
+            Next
         Loop
         Assert.NotNull(Form)
         Idle()
