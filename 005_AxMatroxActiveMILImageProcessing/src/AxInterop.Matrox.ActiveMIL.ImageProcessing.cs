@@ -1178,7 +1178,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
         }
 
         /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.EdgeDetect__2"]/*' />
-        public virtual void EdgeDetect(bool fastAngleComputation, bool fastGradientComputation, int threshold, Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants overscanMode) {
+        public virtual void EdgeDetect(bool fastAngleComputation, bool fastGradientComputation, int threshold = 0, Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants overscanMode = Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants.MIL_ImpOverscanMode_Enable) {
             if (ocx == null) { throw new AxHost.InvalidActiveXStateException("EdgeDetect", AxHost.ActiveXInvokeKind.MethodInvoke); }
             ocx.EdgeDetect(fastAngleComputation, fastGradientComputation, threshold, overscanMode);
         }
@@ -1331,7 +1331,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
         }
 
         /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.Watershed__2"]/*' />
-        public virtual void Watershed(int minimumVariation, Matrox.ActiveMIL.ImageProcessing.ImpWatershedComputationModeConstants computationMode, bool maximaFilled, bool straightLines, bool skipLastLevel, Matrox.ActiveMIL.ImageProcessing.ImpLatticeConstants lattice, bool labeledMarker, bool fillSource) {
+        public virtual void Watershed(int minimumVariation, Matrox.ActiveMIL.ImageProcessing.ImpWatershedComputationModeConstants computationMode, bool maximaFilled, bool straightLines, bool skipLastLevel, Matrox.ActiveMIL.ImageProcessing.ImpLatticeConstants lattice = Matrox.ActiveMIL.ImageProcessing.ImpLatticeConstants.MIL_ImpLattice_4, bool labeledMarker = false, bool fillSource = false) {
             if (ocx == null) { throw new AxHost.InvalidActiveXStateException("Watershed", AxHost.ActiveXInvokeKind.MethodInvoke); }
             ocx.Watershed(minimumVariation, computationMode, maximaFilled, straightLines, skipLastLevel, lattice, labeledMarker, fillSource);
         }

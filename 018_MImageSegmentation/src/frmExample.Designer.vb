@@ -88,6 +88,7 @@ Partial Class frmExample
 		Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
 		Me.Display.Size = New System.Drawing.Size(480, 376)
 		Me.Display.TabIndex = 5
+		Me.Display.Image = Me.ImageBuffer
 		'
 		'lblStep
 		'
@@ -132,6 +133,8 @@ Partial Class frmExample
 		Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
 		Me.ImageProcessing.TabIndex = 10
 		Me.ImageProcessing.Visible = False
+		Me.ImageProcessing.Source1 = Me.ImageWatershed
+		Me.ImageProcessing.Destination1 = Me.ImageWatershed
 		'
 		'frmExample
 		'
