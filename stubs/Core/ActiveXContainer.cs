@@ -71,7 +71,6 @@ namespace AxMatrox.ActiveMIL
         public override IMessage Invoke(IMessage msg)
         {
             var call = (IMethodCallMessage)msg;
-            if (call.MethodName == "GetType" && call.ArgCount == 0) return new ReturnMessage(target.GetType(), null, 0, call.LogicalCallContext, call);
             var args = call.Args;
             var method = target.GetType().GetMethods(BindingFlags.Public | BindingFlags.Instance)
                 .Where(m => m.Name == call.MethodName && m.GetParameters().Length >= args.Length

@@ -11,13 +11,8 @@ namespace AxMatrox.ActiveMIL
         [Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public AxHost.State OcxState { get; set; }
 
-        public object OwnerSystem { get; set; }
-
         public virtual void BeginInit() { }
 
         public virtual void EndInit() { }
-
-        /// <summary>Returns the object the control stands for, as the hosted control's dispatch would.</summary>
-        public object GetOcx() { return this; }
     }
 }

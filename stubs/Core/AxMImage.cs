@@ -91,11 +91,6 @@ namespace AxMatrox.ActiveMIL
             Fill(file.SizeX, file.SizeY, file.Bands, (b, x, y) => file[b, x, y]);
         }
 
-        public void Save(string FileName)
-        {
-            ImageFile.Write(FileName, SizeX, SizeY, NumberOfBands, DataDepth, (b, x, y) => this[b, x, y]);
-        }
-
         /// <summary>Copies the source's pixels into this buffer, as far as both reach.</summary>
         public void Copy(object Source, ImBandConstants Band = ImBandConstants.M_ALL_BANDS)
         {

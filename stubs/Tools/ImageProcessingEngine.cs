@@ -12,7 +12,6 @@ namespace Tools
     [Guid("4FD68BB6-A7E7-11D1-9F0D-00608CC9F9FB")]
     public partial class ImageProcessingEngine
     {
-        public object OwnerSystem { get; set; }
         public object Source1 { get; set; }
         public object Source2 { get; set; }
         public object Destination1 { get; set; }
