@@ -29,8 +29,7 @@ namespace Tools
                 bool inside = x >= 0 && y >= 0 && x < source.SizeX && y < source.SizeY;
                 result[b, u, v] = inside ? source[Math.Min(b, source.NumberOfBands - 1), x, y] : 0;
             });
-            destination.ForEach((b, u, v) => destination[b, u, v] = result[b, u, v]);
-            destination.Changed();
+            Write(destination, destination, (b, u, v) => result[b, u, v]);
         }
     }
 
