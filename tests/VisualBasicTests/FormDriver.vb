@@ -51,6 +51,11 @@ Public Class FormDriver
         Return Run(Function() Form.Controls(Name).Text)
     End Function
 
+    ''' <summary>The pixels of an example image, from the folder the program's Application control reads.</summary>
+    Public Function Image(ByVal Name As String) As Integer(,)
+        Return ReadMim(Run(Function() CType(Form.Controls("Application"), AxMatrox.ActiveMIL.AxMApplication).ActiveMILImagesPath) & Name)
+    End Function
+
     ''' <summary>Clicks a button as the user does.</summary>
     Public Sub Click(ByVal Name As String)
         Run(Function()

@@ -19,8 +19,7 @@ Public Class MImageConvolveTests
     <Fact>
     Public Sub NextSmoothsTheImageAndTimesItAndTheScrollBarsPan()
         Dim Driver As New FormDriver(AddressOf MImageConvolve.frmExample.Main)
-        Dim Folder As String = Driver.Run(Function() CType(Driver.Control("Application"), AxMatrox.ActiveMIL.AxMApplication).ActiveMILImagesPath)
-        Dim Pixels As Integer(,) = ReadMim(Folder & "BaboonMono.mim")
+        Dim Pixels As Integer(,) = Driver.Image("BaboonMono.mim")
         Assert.Equal(CDbl(Pixels(0, 0)), Driver.Snapshot("Display").GetPixel(1, 1).R, 0)
 
         Driver.Click("cmdNext")

@@ -5,8 +5,7 @@ Public Class MImageHistogramTests
     <Fact>
     Public Sub NextDrawsTheHistogramOfCellAsBars()
         Dim Driver As New FormDriver(AddressOf MImageHistogram.frmExample.Main)
-        Dim Folder As String = Driver.Run(Function() CType(Driver.Control("Application"), AxMatrox.ActiveMIL.AxMApplication).ActiveMILImagesPath)
-        Dim Pixels As Integer(,) = ReadMim(Folder & "Cell.mim")
+        Dim Pixels As Integer(,) = Driver.Image("Cell.mim")
         Dim Counts(255) As Integer
         For Each Value As Integer In Pixels
             Counts(Value) += 1

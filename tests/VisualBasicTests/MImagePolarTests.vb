@@ -5,8 +5,7 @@ Public Class MImagePolarTests
     <Fact>
     Public Sub NextUnrollsTheArcTextIntoAStripAtTheTop()
         Dim Driver As New FormDriver(AddressOf MImagePolar.frmExample.Main)
-        Dim Folder As String = Driver.Run(Function() CType(Driver.Control("Application"), AxMatrox.ActiveMIL.AxMApplication).ActiveMILImagesPath)
-        Dim Source As Integer(,) = ReadMim(Folder & "Polar.mim")
+        Dim Source As Integer(,) = Driver.Image("Polar.mim")
         Dim Width As Integer = Source.GetLength(1), Height As Integer = Source.GetLength(0)
         Driver.Click("cmdNext")
         Assert.Equal("Click <Next> or press <Enter> to end.", Driver.Text("lblComment"))

@@ -42,8 +42,7 @@ Public Class MImageSegmentationTests
     <Fact>
     Public Sub NextRemovesTheBackgroundThenCutsTheTouchingPillsApart()
         Dim Driver As New FormDriver(AddressOf MImageSegmentation.frmExample.Main)
-        Dim Folder As String = Driver.Run(Function() CType(Driver.Control("Application"), AxMatrox.ActiveMIL.AxMApplication).ActiveMILImagesPath)
-        Dim Pixels As Integer(,) = ReadMim(Folder & "Pills.mim")
+        Dim Pixels As Integer(,) = Driver.Image("Pills.mim")
         Dim Height As Integer = Pixels.GetLength(0), Width As Integer = Pixels.GetLength(1)
         Dim Picture As Bitmap = Driver.Snapshot("Display")
         Assert.Equal(Width, Picture.Width)
