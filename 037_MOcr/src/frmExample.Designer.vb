@@ -90,6 +90,9 @@ Partial Class frmExample
         Me.GraphicContext1.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext1.TabIndex = 4
         Me.GraphicContext1.Visible = False
+        Me.GraphicContext1.Image = Me.ImageBuffer
+        Me.GraphicContext1.DrawingRegion.StartX = 64
+        Me.GraphicContext1.DrawingRegion.StartY = 150
         '
         'Display
         '
@@ -99,6 +102,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 368)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'lblStep
         '
@@ -134,6 +138,7 @@ Partial Class frmExample
         Me.ChildImage.Size = New System.Drawing.Size(32, 32)
         Me.ChildImage.TabIndex = 9
         Me.ChildImage.Visible = False
+        Me.ChildImage.ParentImage = Me.ImageBuffer
         '
         'Ocr1
         '
@@ -144,6 +149,12 @@ Partial Class frmExample
         Me.Ocr1.Size = New System.Drawing.Size(32, 32)
         Me.Ocr1.TabIndex = 11
         Me.Ocr1.Visible = False
+        Me.Ocr1.Image = Me.ImageBuffer
+        Me.Ocr1.CtlFont.CharacterList = "0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZ-"
+        Me.Ocr1.CtlFont.Character.SizeX = 20
+        Me.Ocr1.CtlFont.Character.SizeY = 40
+        Me.Ocr1.CtlFont.Character.CellSizeX = 28
+        Me.Ocr1.CtlFont.Character.CellSizeY = 48
         '
         'frmExample
         '
