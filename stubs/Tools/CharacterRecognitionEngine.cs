@@ -42,7 +42,7 @@ namespace Tools
                 {
                     double inkStart = glyphs[0].Min(r => Columns(r).DefaultIfEmpty(5).Min()) * sizeX / 5;
                     double inkEnd = (glyphs[n - 1].Max(r => Columns(r).DefaultIfEmpty(-1).Max()) + 1) * sizeX / 5;
-                    double inkTop = glyphs.Min(g => Array.FindIndex(g, r => r != 0) is int i && i >= 0 ? i : 7) * sizeY / 7;
+                    double inkTop = glyphs.Select(g => Array.FindIndex(g, r => r != 0)).Where(r => r >= 0).DefaultIfEmpty(0).Min() * sizeY / 7;
                     double pitch = n > 1 ? (line[2] + 1 - line[0] - inkEnd + inkStart) / (n - 1) : sizeX;
                     double x0 = line[0] - inkStart, y0 = line[1] - inkTop;
                     double score = Enumerable.Range(0, n).Average(i => Match(image, glyphs[i], x0 + i * pitch, y0, sizeX, sizeY));
