@@ -107,6 +107,9 @@ Option Explicit On
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 512
+        Me.ImageBuffer.SizeY = 192
+        Me.ImageBuffer.NumberOfBands = 3
         '
         'Display
         '
@@ -116,6 +119,7 @@ Option Explicit On
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(273, 273)
         Me.Display.TabIndex = 1
+        Me.Display.Image = Me.ImageBuffer
         '
         'GreenBandGraphic
         '
@@ -126,6 +130,9 @@ Option Explicit On
         Me.GreenBandGraphic.Size = New System.Drawing.Size(32, 32)
         Me.GreenBandGraphic.TabIndex = 3
         Me.GreenBandGraphic.Visible = False
+        Me.GreenBandGraphic.Image = Me.GreenBandSubImage
+        Me.GreenBandGraphic.DrawingRegion.StartX = 8
+        Me.GreenBandGraphic.DrawingRegion.StartY = 88
         '
         'RedBandGraphic
         '
@@ -136,6 +143,9 @@ Option Explicit On
         Me.RedBandGraphic.Size = New System.Drawing.Size(32, 32)
         Me.RedBandGraphic.TabIndex = 4
         Me.RedBandGraphic.Visible = False
+        Me.RedBandGraphic.Image = Me.RedBandSubImage
+        Me.RedBandGraphic.DrawingRegion.StartX = 8
+        Me.RedBandGraphic.DrawingRegion.StartY = 8
         '
         'cmdNext
         '
@@ -169,6 +179,9 @@ Option Explicit On
         Me.LeftSubImage.Size = New System.Drawing.Size(32, 32)
         Me.LeftSubImage.TabIndex = 9
         Me.LeftSubImage.Visible = False
+        Me.LeftSubImage.ParentImage = Me.ImageBuffer
+        Me.LeftSubImage.ChildRegion.SizeX = 256
+        Me.LeftSubImage.ChildRegion.SizeY = 192
         '
         'RightSubImage
         '
@@ -179,6 +192,10 @@ Option Explicit On
         Me.RightSubImage.Size = New System.Drawing.Size(32, 32)
         Me.RightSubImage.TabIndex = 10
         Me.RightSubImage.Visible = False
+        Me.RightSubImage.ParentImage = Me.ImageBuffer
+        Me.RightSubImage.ChildRegion.OffsetX = 256
+        Me.RightSubImage.ChildRegion.SizeX = 256
+        Me.RightSubImage.ChildRegion.SizeY = 192
         '
         'LumSubImage
         '
@@ -189,6 +206,10 @@ Option Explicit On
         Me.LumSubImage.Size = New System.Drawing.Size(32, 32)
         Me.LumSubImage.TabIndex = 11
         Me.LumSubImage.Visible = False
+        Me.LumSubImage.ParentImage = Me.RightSubImage
+        Me.LumSubImage.ChildRegion.SizeX = 256
+        Me.LumSubImage.ChildRegion.SizeY = 192
+        Me.LumSubImage.ChildRegion.Band = 1
         '
         'RedBandSubImage
         '
@@ -199,6 +220,10 @@ Option Explicit On
         Me.RedBandSubImage.Size = New System.Drawing.Size(32, 32)
         Me.RedBandSubImage.TabIndex = 12
         Me.RedBandSubImage.Visible = False
+        Me.RedBandSubImage.ParentImage = Me.LeftSubImage
+        Me.RedBandSubImage.ChildRegion.SizeX = 256
+        Me.RedBandSubImage.ChildRegion.SizeY = 192
+        Me.RedBandSubImage.ChildRegion.Band = 0
         '
         'GreenBandSubImage
         '
@@ -209,6 +234,10 @@ Option Explicit On
         Me.GreenBandSubImage.Size = New System.Drawing.Size(32, 32)
         Me.GreenBandSubImage.TabIndex = 13
         Me.GreenBandSubImage.Visible = False
+        Me.GreenBandSubImage.ParentImage = Me.LeftSubImage
+        Me.GreenBandSubImage.ChildRegion.SizeX = 256
+        Me.GreenBandSubImage.ChildRegion.SizeY = 192
+        Me.GreenBandSubImage.ChildRegion.Band = 1
         '
         'BlueBandSubImage
         '
@@ -219,6 +248,10 @@ Option Explicit On
         Me.BlueBandSubImage.Size = New System.Drawing.Size(32, 32)
         Me.BlueBandSubImage.TabIndex = 14
         Me.BlueBandSubImage.Visible = False
+        Me.BlueBandSubImage.ParentImage = Me.LeftSubImage
+        Me.BlueBandSubImage.ChildRegion.SizeX = 256
+        Me.BlueBandSubImage.ChildRegion.SizeY = 192
+        Me.BlueBandSubImage.ChildRegion.Band = 2
         '
         'ImageProcessing
         '
@@ -229,6 +262,8 @@ Option Explicit On
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 16
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.LeftSubImage
+        Me.ImageProcessing.Destination1 = Me.RightSubImage
         '
         'BlueBandGraphic
         '
@@ -239,6 +274,9 @@ Option Explicit On
         Me.BlueBandGraphic.Size = New System.Drawing.Size(32, 32)
         Me.BlueBandGraphic.TabIndex = 17
         Me.BlueBandGraphic.Visible = False
+        Me.BlueBandGraphic.Image = Me.BlueBandSubImage
+        Me.BlueBandGraphic.DrawingRegion.StartX = 8
+        Me.BlueBandGraphic.DrawingRegion.StartY = 172
         '
         'ImageProcessing2
         '
@@ -249,6 +287,9 @@ Option Explicit On
         Me.ImageProcessing2.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing2.TabIndex = 18
         Me.ImageProcessing2.Visible = False
+        Me.ImageProcessing2.Source1 = Me.LumSubImage
+        Me.ImageProcessing2.Source2 = 40
+        Me.ImageProcessing2.Destination1 = Me.LumSubImage
         '
         'frmExample
         '

@@ -102,7 +102,7 @@ Partial Public Class frmExample
                 ImageProcessing.Destination1 = LumSubImage
 
                 ' Clip the luminance band to a max value of 215.
-                ImageProcessing.Clip(ImpConditionConstants.M_GREATER, 215, 0, 215, 0)
+                ImageProcessing.Clip(ImpConditionConstants.impGreaterThan, 215, 0, 215, 0)
 
                 ' Add the offset to the luminance band.
                 ImageProcessing2.Add(True)

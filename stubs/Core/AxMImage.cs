@@ -15,7 +15,7 @@ namespace AxMatrox.ActiveMIL
 
         public int SizeX { get { return parent != null ? ChildRegion.SizeX : sizeX; } set { sizeX = value; } }
         public int SizeY { get { return parent != null ? ChildRegion.SizeY : sizeY; } set { sizeY = value; } }
-        public int NumberOfBands { get { return parent != null ? parent.NumberOfBands : bands; } set { bands = value; } }
+        public int NumberOfBands { get { return parent != null ? (ChildRegion.Band == ImBandConstants.M_ALL_BANDS ? parent.NumberOfBands : 1) : bands; } set { bands = value; } }
         public int DataDepth { get { return parent != null ? parent.DataDepth : depth; } set { depth = value; } }
 
         public object ParentImage { get { return parent; } set { parent = (AxMImage)value; } }
@@ -56,13 +56,16 @@ namespace AxMatrox.ActiveMIL
 
         internal double this[int band, int x, int y]
         {
-            get { return parent != null ? parent[band, x + ChildRegion.OffsetX, y + ChildRegion.OffsetY] : data[(band * sizeY + y) * sizeX + x]; }
+            get { return parent != null ? parent[ParentBand(band), x + ChildRegion.OffsetX, y + ChildRegion.OffsetY] : data[(band * sizeY + y) * sizeX + x]; }
             set
             {
-                if (parent != null) parent[band, x + ChildRegion.OffsetX, y + ChildRegion.OffsetY] = value;
+                if (parent != null) parent[ParentBand(band), x + ChildRegion.OffsetX, y + ChildRegion.OffsetY] = value;
                 else data[(band * sizeY + y) * sizeX + x] = Math.Max(MinValue, Math.Min(MaxValue, DataDepth >= 32 ? value : Math.Round(value)));
             }
         }
+
+        /// <summary>The parent's band that a band of this child shows: a band child shows one band of its parent.</summary>
+        private int ParentBand(int band) { return ChildRegion.Band == ImBandConstants.M_ALL_BANDS ? band : (int)ChildRegion.Band; }
 
         internal void ForEach(Action<int, int, int> action)
         {
@@ -154,5 +157,8 @@ namespace Matrox.ActiveMIL
         public int OffsetY { get; set; }
         public int SizeX { get; set; }
         public int SizeY { get; set; }
+
+        /// <summary>The one band of the parent that the child shows; all of them by default.</summary>
+        public ImBandConstants Band { get; set; } = ImBandConstants.M_ALL_BANDS;
     }
 }
