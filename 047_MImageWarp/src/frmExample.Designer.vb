@@ -86,6 +86,8 @@ Partial Class frmExample
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 512
+        Me.ImageBuffer.SizeY = 512
         '
         'Display
         '
@@ -95,6 +97,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 408)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'lblStep
         '
@@ -129,6 +132,9 @@ Partial Class frmExample
         Me.ImageChild.Size = New System.Drawing.Size(32, 32)
         Me.ImageChild.TabIndex = 10
         Me.ImageChild.Visible = False
+        Me.ImageChild.ParentImage = Me.ImageSource
+        Me.ImageChild.ChildRegion.SizeX = 512
+        Me.ImageChild.ChildRegion.SizeY = 512
         '
         'ImageProcessing
         '
@@ -139,6 +145,8 @@ Partial Class frmExample
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 11
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.ImageSource
+        Me.ImageProcessing.Destination1 = Me.ImageBuffer
         '
         'ImageSource
         '
@@ -149,6 +157,8 @@ Partial Class frmExample
         Me.ImageSource.Size = New System.Drawing.Size(32, 32)
         Me.ImageSource.TabIndex = 12
         Me.ImageSource.Visible = False
+        Me.ImageSource.SizeX = 512
+        Me.ImageSource.SizeY = 512
         '
         'GraphicContext
         '

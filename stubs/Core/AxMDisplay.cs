@@ -38,7 +38,12 @@ namespace AxMatrox.ActiveMIL
         public double PanY { get { return panY; } set { panY = value; Invalidate(); } }
         private double panX, panY;
 
-        private void OnImageModified(object sender, EventArgs e) { Invalidate(); }
+        /// <summary>A program's worker thread may change the image: the repaint is asked for on the display's thread.</summary>
+        private void OnImageModified(object sender, EventArgs e)
+        {
+            if (InvokeRequired && IsHandleCreated) BeginInvoke(new MethodInvoker(Invalidate));
+            else Invalidate();
+        }
 
         /// <summary>The image as the display shows it: 8 bits a channel, grey for one band.</summary>
         internal static Bitmap Render(AxMImage image)
