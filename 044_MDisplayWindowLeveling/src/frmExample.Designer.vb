@@ -121,6 +121,7 @@ Partial Public Class frmExample
         Me.GCMaximum.TabIndex = 6
         Me.GCMaximum.TabStop = False
         Me.GCMaximum.Visible = False
+        Me.GCMaximum.Image = Me.ImageBuffer
         '
         'Display
         '
@@ -142,6 +143,7 @@ Partial Public Class frmExample
         Me.GCMinimum.TabIndex = 7
         Me.GCMinimum.TabStop = False
         Me.GCMinimum.Visible = False
+        Me.GCMinimum.Image = Me.ImageBuffer
         '
         'GCSlope
         '
@@ -153,6 +155,7 @@ Partial Public Class frmExample
         Me.GCSlope.TabIndex = 8
         Me.GCSlope.TabStop = False
         Me.GCSlope.Visible = False
+        Me.GCSlope.Image = Me.ImageBuffer
         '
         'lblStep
         '
@@ -259,6 +262,7 @@ Partial Public Class frmExample
         Me.GCText.TabIndex = 9
         Me.GCText.TabStop = False
         Me.GCText.Visible = False
+        Me.GCText.Image = Me.ImageBuffer
         '
         'ImageProcessing
         '
@@ -270,6 +274,7 @@ Partial Public Class frmExample
         Me.ImageProcessing.TabIndex = 10
         Me.ImageProcessing.TabStop = False
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.ImageBuffer
         '
         'lblComment
         '

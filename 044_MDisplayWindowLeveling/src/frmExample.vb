@@ -50,6 +50,9 @@ Public Class frmExample
             ' ImageBuffer.
             ImageOriginal.Load(sImageFilename, True)
             ExampleHelpers.AdjustFormFromImage(Me, ImageBuffer, "", 1, 1)
+            ' The helper sizes the form to the display only: the LUT Shape sliders go below it.
+            LutShape.Top = Display.Bottom + 8
+            Height += LutShape.Height + 8
             SetDesktopLocation(0, 0)
 
             ' Find the maximum gray value in the image

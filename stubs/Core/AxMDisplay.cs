@@ -7,7 +7,7 @@ using System.Windows.Forms;
 
 namespace AxMatrox.ActiveMIL
 {
-    public class AxMDisplay : AxMControl
+    public partial class AxMDisplay : AxMControl
     {
         private AxMImage image;
 
@@ -45,8 +45,8 @@ namespace AxMatrox.ActiveMIL
             else Invalidate();
         }
 
-        /// <summary>The image as the display shows it: 8 bits a channel, grey for one band.</summary>
-        internal static Bitmap Render(AxMImage image)
+        /// <summary>The image as the display shows it: 8 bits a channel, grey for one band; a level function, where given, maps each pixel to its grey.</summary>
+        internal static Bitmap Render(AxMImage image, Func<double, double> level = null)
         {
             var bitmap = new Bitmap(image.SizeX, image.SizeY, PixelFormat.Format24bppRgb);
             var bits = bitmap.LockBits(new Rectangle(0, 0, image.SizeX, image.SizeY), ImageLockMode.WriteOnly, bitmap.PixelFormat);
@@ -58,7 +58,7 @@ namespace AxMatrox.ActiveMIL
                     for (int c = 0; c < 3; c++)
                     {
                         int band = image.NumberOfBands == 3 ? 2 - c : 0;
-                        row[x * 3 + c] = (byte)Math.Max(0, Math.Min(255, image[band, x, y] * scale));
+                        row[x * 3 + c] = (byte)Math.Max(0, Math.Min(255, level != null ? level(image[band, x, y]) : image[band, x, y] * scale));
                     }
                 System.Runtime.InteropServices.Marshal.Copy(row, 0, bits.Scan0 + y * bits.Stride, bits.Stride);
             }
@@ -72,7 +72,7 @@ namespace AxMatrox.ActiveMIL
             if (image == null || !image.IsAllocated) return;
             e.Graphics.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.NearestNeighbor;
             e.Graphics.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.Half;
-            using (var bitmap = Render(image))
+            using (var bitmap = Render(image, ShownLevel()))
                 e.Graphics.DrawImage(bitmap, new RectangleF((float)(-PanX * ZoomX), (float)(-PanY * ZoomY), (float)(image.SizeX * ZoomX), (float)(image.SizeY * ZoomY)));
         }
     }

@@ -18,6 +18,9 @@ namespace AxMatrox.ActiveMIL
         public int NumberOfBands { get { return parent != null ? (ChildRegion.Band == ImBandConstants.M_ALL_BANDS ? parent.NumberOfBands : 1) : bands; } set { bands = value; } }
         public int DataDepth { get { return parent != null ? parent.DataDepth : depth; } set { depth = value; } }
 
+        /// <summary>The largest value the pixels hold, where the caller knows it.</summary>
+        public int MaximumPixelValue { get; set; }
+
         public object ParentImage { get { return parent; } set { parent = (AxMImage)value; } }
 
         public ChildRegion ChildRegion { get; } = new ChildRegion();

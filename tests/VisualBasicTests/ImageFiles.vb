@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Reads the example images (.mim: binary PGM, 8 bits) to compute what a program must show.</summary>
+''' <summary>Reads the example images (.mim: binary PGM, 8 or 16 bits) to compute what a program must show.</summary>
 Public Module ImageFiles
     ''' <summary>The pixels of a grey image, as Pixels(y, x).</summary>
     Public Function ReadMim(ByVal FileName As String) As Integer(,)
@@ -22,7 +22,11 @@ Public Module ImageFiles
         Dim Pixels(Height - 1, Width - 1) As Integer
         For Y As Integer = 0 To Height - 1
             For X As Integer = 0 To Width - 1
-                Pixels(Y, X) = Bytes(Position + Y * Width + X)
+                If CInt(Fields(3)) > 255 Then
+                    Pixels(Y, X) = CInt(Bytes(Position + 2 * (Y * Width + X))) * 256 + Bytes(Position + 2 * (Y * Width + X) + 1)
+                Else
+                    Pixels(Y, X) = Bytes(Position + Y * Width + X)
+                End If
             Next
         Next
         Return Pixels
