@@ -175,12 +175,25 @@ namespace Matrox.ActiveMIL.Measurement
         measInfiniteSlope = 0x7fffffff
     }
     /// <summary>
-    /// Only measNotApplicable is named, so real parameters for Inquire and Control must be cast
-    /// from int.
+    /// Besides measNotApplicable only the marker settings the forms restore are named, so other
+    /// parameters for Inquire and Control must be cast from int.
     /// </summary>
     public enum MeasInquireAndControlConstants
     {
-        measNotApplicable = 0
+        measNotApplicable = 0,
+        /// <summary>
+        /// A marker's settings, as the forms restore them (values chosen here; no caller casts a
+        /// number): its box's centre, size and angle (degrees counter-clockwise, the box's X axis
+        /// being the direction searched), the polarity of its first edge (a MeasMarkerPolarityConstants
+        /// member) and the number of stripes it finds.
+        /// </summary>
+        measBoxCenterX = 1,
+        measBoxCenterY = 2,
+        measBoxSizeX = 3,
+        measBoxSizeY = 4,
+        measBoxAngle = 5,
+        measPolarity = 6,
+        measNumberOfStripes = 7
     }
     public enum MeasMarkerOrientationConstants
     {

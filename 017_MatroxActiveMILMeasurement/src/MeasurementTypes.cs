@@ -151,6 +151,8 @@ namespace Matrox.ActiveMIL.Measurement
     [ComImport, Guid("7EB72816-EF5B-11D1-AC32-006008AB3788"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IMeasurementMarker
     {
+        [DispId(0x13)]
+        void Control([In] MeasInquireAndControlConstants ControlType, [In, MarshalAs(UnmanagedType.Struct)] object ControlValue);
     }
 
     [ComImport, Guid("7EB72816-EF5B-11D1-AC32-006008AB3788"), CoClass(typeof(MeasurementMarkerClass))]
@@ -161,6 +163,10 @@ namespace Matrox.ActiveMIL.Measurement
     [ComImport, Guid("E790A243-E5E2-11D1-AC22-006008AB3788"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IMeasurementMarkers
     {
+        [DispId(0)] [return: MarshalAs(UnmanagedType.Interface)]
+        MeasurementMarker Item([In] int Index);
+        [DispId(3)]
+        int Add([In, Optional, DefaultParameterValue(MeasMarkerTypeConstants.measEdge)] MeasMarkerTypeConstants MarkerType);
     }
 
     [ComImport, Guid("E790A243-E5E2-11D1-AC22-006008AB3788"), CoClass(typeof(MeasurementMarkersClass))]

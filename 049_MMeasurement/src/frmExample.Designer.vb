@@ -97,6 +97,11 @@ Partial Class frmExample
         Me.GraphicContext1.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext1.TabIndex = 4
         Me.GraphicContext1.Visible = False
+        Me.GraphicContext1.Image = Me.Display.OverlayImage
+        Me.GraphicContext1.DrawingRegion.StartX = 85
+        Me.GraphicContext1.DrawingRegion.StartY = 85
+        Me.GraphicContext1.DrawingRegion.EndX = 235
+        Me.GraphicContext1.DrawingRegion.EndY = 135
         '
         'Display
         '
@@ -106,6 +111,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 296)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'lblStep
         '
@@ -161,6 +167,7 @@ Partial Class frmExample
         Me.GraphicContext2.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext2.TabIndex = 10
         Me.GraphicContext2.Visible = False
+        Me.GraphicContext2.Image = Me.Display.OverlayImage
         '
         'Measurement1
         '
@@ -171,6 +178,13 @@ Partial Class frmExample
         Me.Measurement1.Size = New System.Drawing.Size(32, 32)
         Me.Measurement1.TabIndex = 11
         Me.Measurement1.Visible = False
+        Me.Measurement1.Image = Me.ImageBuffer
+        Me.Measurement1.Markers.Add(Matrox.ActiveMIL.Measurement.MeasMarkerTypeConstants.measStripe)
+        Me.Measurement1.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterX, 160)
+        Me.Measurement1.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterY, 110)
+        Me.Measurement1.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeX, 150)
+        Me.Measurement1.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeY, 50)
+        Me.Measurement1.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measPolarity, Matrox.ActiveMIL.Measurement.MeasMarkerPolarityConstants.measPositive)
         '
         'Measurement2
         '
@@ -181,6 +195,15 @@ Partial Class frmExample
         Me.Measurement2.Size = New System.Drawing.Size(32, 32)
         Me.Measurement2.TabIndex = 12
         Me.Measurement2.Visible = False
+        Me.Measurement2.Image = Me.ImageBuffer
+        Me.Measurement2.Markers.Add(Matrox.ActiveMIL.Measurement.MeasMarkerTypeConstants.measStripe)
+        Me.Measurement2.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterX, 125)
+        Me.Measurement2.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterY, 120)
+        Me.Measurement2.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeX, 200)
+        Me.Measurement2.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeY, 30)
+        Me.Measurement2.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxAngle, 270)
+        Me.Measurement2.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measPolarity, Matrox.ActiveMIL.Measurement.MeasMarkerPolarityConstants.measPositive)
+        Me.Measurement2.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measNumberOfStripes, 8)
         '
         'frmExample
         '

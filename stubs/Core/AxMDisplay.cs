@@ -41,6 +41,7 @@ namespace AxMatrox.ActiveMIL
         /// <summary>A program's worker thread may change the image: the repaint is asked for on the display's thread.</summary>
         private void OnImageModified(object sender, EventArgs e)
         {
+            FitOverlay();
             if (InvokeRequired && IsHandleCreated) BeginInvoke(new MethodInvoker(Invalidate));
             else Invalidate();
         }
@@ -74,6 +75,7 @@ namespace AxMatrox.ActiveMIL
             e.Graphics.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.Half;
             using (var bitmap = Render(image, ShownLevel()))
                 e.Graphics.DrawImage(bitmap, new RectangleF((float)(-PanX * ZoomX), (float)(-PanY * ZoomY), (float)(image.SizeX * ZoomX), (float)(image.SizeY * ZoomY)));
+            PaintOverlay(e.Graphics);
         }
     }
 }

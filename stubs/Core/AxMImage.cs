@@ -45,9 +45,10 @@ namespace AxMatrox.ActiveMIL
 
         public void Free() { data = null; }
 
-        public void Clear()
+        /// <summary>Fills the buffer with a colour (red + 256 green + 65536 blue) or, in one band, a value.</summary>
+        public void Clear(int Color = 0)
         {
-            ForEach((b, x, y) => this[b, x, y] = 0);
+            ForEach((b, x, y) => this[b, x, y] = NumberOfBands == 3 ? (Color >> (8 * b)) & 255 : Color);
             Changed();
         }
 
