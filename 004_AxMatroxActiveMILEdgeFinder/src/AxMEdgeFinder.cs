@@ -53,6 +53,50 @@ namespace AxMatrox.ActiveMIL.EdgeFinder
             }
         }
 
+        /// <summary>
+        /// The image whose edges Calculate extracts.
+        /// </summary>
+        [DispId(8)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [Browsable(false)]
+        public virtual object Image
+        {
+            get
+            {
+                if ((ocx == null))
+                {
+                    throw new AxHost.InvalidActiveXStateException("Image", AxHost.ActiveXInvokeKind.PropertyGet);
+                }
+                return ocx.Image;
+            }
+            set
+            {
+                if ((ocx == null))
+                {
+                    throw new AxHost.InvalidActiveXStateException("Image", AxHost.ActiveXInvokeKind.PropertySet);
+                }
+                ocx.Image = value;
+            }
+        }
+
+        /// <summary>
+        /// The filters ApplyFilter takes by position.
+        /// </summary>
+        [DispId(0x22)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [Browsable(false)]
+        public virtual Matrox.ActiveMIL.EdgeFinder.EdgeFilters Filters
+        {
+            get
+            {
+                if ((ocx == null))
+                {
+                    throw new AxHost.InvalidActiveXStateException("Filters", AxHost.ActiveXInvokeKind.PropertyGet);
+                }
+                return ocx.Filters;
+            }
+        }
+
         public event System.EventHandler ResultsModified
         {
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]

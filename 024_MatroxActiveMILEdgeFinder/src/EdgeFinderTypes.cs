@@ -156,9 +156,15 @@ namespace Matrox.ActiveMIL.EdgeFinder
         MeanFeretDiameter = 18
     }
 
+    /// <summary>
+    /// The features filters test; edgeFeretElongation is valued as the result type edgeFeretElongations.
+    /// edgeEnclosingEdges counts the closed edges around an edge: any makes it an inner edge.
+    /// </summary>
     public enum EdgeFeatureConstants
     {
-        edgeLabelValue = 1
+        edgeLabelValue = 1,
+        edgeFeretElongation = 27,
+        edgeEnclosingEdges = 2
     }
 
     public enum EdgeFileTypeConstants
@@ -167,7 +173,8 @@ namespace Matrox.ActiveMIL.EdgeFinder
 
     public enum EdgeFilterConditionConstants
     {
-        edgeLessThan = 1
+        edgeLessThan = 1,
+        edgeGreaterThan = 2
     }
 
     public enum EdgeFilterTypeConstants

@@ -139,6 +139,8 @@ Partial Class frmExample
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 15
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.Image = Me.Display.OverlayImage
+        Me.GraphicContext.ForegroundColor = System.Drawing.Color.Lime
         '
         'EdgeFinder
         '
@@ -149,6 +151,9 @@ Partial Class frmExample
         Me.EdgeFinder.Size = New System.Drawing.Size(32, 32)
         Me.EdgeFinder.TabIndex = 16
         Me.EdgeFinder.Visible = False
+        Me.EdgeFinder.Image = Me.ImageBuffer
+        Me.EdgeFinder.Filters.Add(Matrox.ActiveMIL.EdgeFinder.EdgeFilterTypeConstants.edgeExclude, Matrox.ActiveMIL.EdgeFinder.EdgeFeatureConstants.edgeFeretElongation, Matrox.ActiveMIL.EdgeFinder.EdgeFilterConditionConstants.edgeGreaterThan, 2)
+        Me.EdgeFinder.Filters.Add(Matrox.ActiveMIL.EdgeFinder.EdgeFilterTypeConstants.edgeExclude, Matrox.ActiveMIL.EdgeFinder.EdgeFeatureConstants.edgeEnclosingEdges, Matrox.ActiveMIL.EdgeFinder.EdgeFilterConditionConstants.edgeGreaterThan, 0)
         '
         'Display
         '
@@ -158,6 +163,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 248)
         Me.Display.TabIndex = 14
+        Me.Display.Image = Me.ImageBuffer
         '
         'frmExample
         '
