@@ -327,5 +327,9 @@ namespace Matrox.ActiveMIL.PatternMatching
 
         [DispId(7)]
         PatHighLowConstants Speed { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(7)] [param: In] set; }
+
+        /// <summary>How far (in degrees, either way) the model is searched turned; 0 searches it upright only.</summary>
+        [DispId(8)]
+        double SearchAngleRange { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(8)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(8)] [param: In] set; }
     }
 }

@@ -108,6 +108,7 @@ Partial Class frmExample
         Me.GraphicContext.Location = New System.Drawing.Point(496, 384)
         Me.GraphicContext.Name = "GraphicContext"
         Me.GraphicContext.OcxState = CType(resources.GetObject("GraphicContext.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GraphicContext.Image = Me.Display.OverlayImage
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
@@ -118,6 +119,7 @@ Partial Class frmExample
         Me.Display.Location = New System.Drawing.Point(8, 120)
         Me.Display.Name = "Display"
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Display.Image = Me.ImageBuffer
         Me.Display.Size = New System.Drawing.Size(480, 336)
         Me.Display.TabIndex = 5
         '
@@ -181,6 +183,12 @@ Partial Class frmExample
         Me.PatternMatching.Location = New System.Drawing.Point(496, 352)
         Me.PatternMatching.Name = "PatternMatching"
         Me.PatternMatching.OcxState = CType(resources.GetObject("PatternMatching.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.PatternMatching.Image = Me.ImageTarget
+        Dim ModelSource As New AxMatrox.ActiveMIL.AxMImage
+        ModelSource.Load(Me.Application.ActiveMILImagesPath & "CircuitsBoard.mim", True)
+        Me.PatternMatching.Models.Add(ModelSource, 160, 80, 64, 64)
+        Me.PatternMatching.Models.Add(ModelSource, 140, 160, 64, 64)
+        Me.PatternMatching.Models(2).SearchAngleRange = 15
         Me.PatternMatching.Size = New System.Drawing.Size(32, 32)
         Me.PatternMatching.TabIndex = 12
         Me.PatternMatching.Visible = False
@@ -191,6 +199,8 @@ Partial Class frmExample
         Me.ImageProcessing.Location = New System.Drawing.Point(528, 352)
         Me.ImageProcessing.Name = "ImageProcessing"
         Me.ImageProcessing.OcxState = CType(resources.GetObject("ImageProcessing.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.ImageProcessing.Source1 = Me.ImageSource
+        Me.ImageProcessing.Destination1 = Me.ImageTarget
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 13
         Me.ImageProcessing.Visible = False
@@ -201,6 +211,7 @@ Partial Class frmExample
         Me.ImageSourceChild.Location = New System.Drawing.Point(496, 288)
         Me.ImageSourceChild.Name = "ImageSourceChild"
         Me.ImageSourceChild.OcxState = CType(resources.GetObject("ImageSourceChild.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.ImageSourceChild.ParentImage = Me.ImageSourceAuto
         Me.ImageSourceChild.Size = New System.Drawing.Size(32, 32)
         Me.ImageSourceChild.TabIndex = 14
         Me.ImageSourceChild.Visible = False
@@ -211,6 +222,7 @@ Partial Class frmExample
         Me.ImageTargetChild.Location = New System.Drawing.Point(528, 288)
         Me.ImageTargetChild.Name = "ImageTargetChild"
         Me.ImageTargetChild.OcxState = CType(resources.GetObject("ImageTargetChild.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.ImageTargetChild.ParentImage = Me.ImageTargetAuto
         Me.ImageTargetChild.Size = New System.Drawing.Size(32, 32)
         Me.ImageTargetChild.TabIndex = 15
         Me.ImageTargetChild.Visible = False
@@ -221,6 +233,7 @@ Partial Class frmExample
         Me.ImageOverlayChild.Location = New System.Drawing.Point(496, 320)
         Me.ImageOverlayChild.Name = "ImageOverlayChild"
         Me.ImageOverlayChild.OcxState = CType(resources.GetObject("ImageOverlayChild.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.ImageOverlayChild.ParentImage = Me.Display.OverlayImage
         Me.ImageOverlayChild.Size = New System.Drawing.Size(32, 32)
         Me.ImageOverlayChild.TabIndex = 16
         Me.ImageOverlayChild.Visible = False

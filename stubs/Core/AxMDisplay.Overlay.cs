@@ -3,6 +3,7 @@
 // contexts draw into it; clearing it to the key colour erases their drawings.
 using System.Drawing;
 using System.Drawing.Imaging;
+using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
@@ -26,6 +27,12 @@ namespace AxMatrox.ActiveMIL
                 }
                 return overlay;
             }
+        }
+
+        /// <summary>Erases the drawings: every overlay pixel takes the key colour.</summary>
+        public void ClearOverlay(DispClearOverlayConstants Color = DispClearOverlayConstants.M_DEFAULT)
+        {
+            OverlayImage.Clear(ColorTranslator.ToOle(OverlayKeyColor));
         }
 
         /// <summary>Gives the overlay the displayed image's size, see-through, when that size changes.</summary>

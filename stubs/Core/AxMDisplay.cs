@@ -4,6 +4,7 @@ using System;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.Windows.Forms;
+using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
@@ -44,7 +45,11 @@ namespace AxMatrox.ActiveMIL
             FitOverlay();
             if (InvokeRequired && IsHandleCreated) BeginInvoke(new MethodInvoker(Invalidate));
             else Invalidate();
+            if (UpdateSynchronizationMode == DispSynchronizationModeConstants.dispSynchronizationModeAutomatic && !InvokeRequired) Update();
         }
+
+        /// <summary>In automatic mode the display repaints as soon as its image changes, even during a busy loop.</summary>
+        public DispSynchronizationModeConstants UpdateSynchronizationMode { get; set; }
 
         /// <summary>The image as the display shows it: 8 bits a channel, grey for one band; a level function, where given, maps each pixel to its grey.</summary>
         internal static Bitmap Render(AxMImage image, Func<double, double> level = null)

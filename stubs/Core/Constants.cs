@@ -26,8 +26,20 @@ namespace Matrox.ActiveMIL
     {
     }
 
-    /// <summary>Timer synchronisation modes; the programs give them as numbers.</summary>
+    /// <summary>Timer synchronisation modes; the programs give them as numbers or by name.</summary>
     public enum AppTimerSynchronizationModeConstants
     {
+        M_SYNCHRONOUS = 1,
+        appTimerSynchronizationHost = M_SYNCHRONOUS,
+    }
+
+    public enum DispSynchronizationModeConstants
+    {
+        dispSynchronizationModeAutomatic = 1,
+    }
+
+    public enum DispClearOverlayConstants
+    {
+        M_DEFAULT = 0x10000000,
     }
 }
