@@ -54,5 +54,29 @@ namespace Matrox.ActiveMIL.ModelFinder
 
 		[DispId(3)]
 		ModelFinderModelImageDefinition ImageDefinition { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(3)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+		/// <summary>
+		/// The most occurrences a search reports.
+		/// </summary>
+		[DispId(64)]
+		int NumberOfOccurrences { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(64)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(64)] [param: In] set; }
+
+		/// <summary>
+		/// How far (in degrees, either way) the model is searched turned; 180 searches every angle.
+		/// </summary>
+		[DispId(65)]
+		double SearchAngleRange { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(65)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(65)] [param: In] set; }
+
+		/// <summary>
+		/// The smallest scale the model is searched at.
+		/// </summary>
+		[DispId(66)]
+		double MinimumScale { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(66)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(66)] [param: In] set; }
+
+		/// <summary>
+		/// The largest scale the model is searched at.
+		/// </summary>
+		[DispId(67)]
+		double MaximumScale { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(67)] get; [MethodImpl(MethodImplOptions.InternalCall)] [DispId(67)] [param: In] set; }
 	}
 }

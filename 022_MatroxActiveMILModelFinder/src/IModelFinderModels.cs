@@ -12,17 +12,15 @@ namespace Matrox.ActiveMIL.ModelFinder
 	/// </summary>
 	[Guid("D08316FA-6C12-4778-BB84-E3C6B4E7C0D0")]
 	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-	[DefaultMember("Item")]
 	[ComImport]
 	public interface IModelFinderModels : IEnumerable
 	{
 		/// <summary>
 		/// DispId 0 makes Item the default member for indexed access.
 		/// </summary>
-		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(0)]
-		[return: MarshalAs(UnmanagedType.Interface)]
-		ModelFinderModel Item([In] int Index);
+		[IndexerName("Item")]
+		ModelFinderModel this[[In] int Index] { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(0)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 
 		[DispId(1)]
 		int Count { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }

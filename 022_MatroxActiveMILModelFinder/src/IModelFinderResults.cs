@@ -12,14 +12,12 @@ namespace Matrox.ActiveMIL.ModelFinder
 	/// </summary>
 	[Guid("0A338E1C-8B26-440E-8488-7A9005141906")]
 	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
-	[DefaultMember("Item")]
 	[ComImport]
 	public interface IModelFinderResults : IEnumerable
 	{
-		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(0)]
-		[return: MarshalAs(UnmanagedType.Interface)]
-		ModelFinderResult Item([In] int Index);
+		[IndexerName("Item")]
+		ModelFinderResult this[[In] int Index] { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(0)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 
 		[DispId(1)]
 		int Count { [MethodImpl(MethodImplOptions.InternalCall)] [DispId(1)] get; }

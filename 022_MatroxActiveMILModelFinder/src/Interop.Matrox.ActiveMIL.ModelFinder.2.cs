@@ -94,6 +94,14 @@ namespace Matrox.ActiveMIL.ModelFinder
 
         [DispId(3)]
         public virtual extern ModelFinderModelImageDefinition ImageDefinition { [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(64)]
+        public virtual extern int NumberOfOccurrences { [MethodImpl(MethodImplOptions.InternalCall), DispId(64)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(64)] [param: In] set; }
+        [DispId(65)]
+        public virtual extern double SearchAngleRange { [MethodImpl(MethodImplOptions.InternalCall), DispId(65)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(65)] [param: In] set; }
+        [DispId(66)]
+        public virtual extern double MinimumScale { [MethodImpl(MethodImplOptions.InternalCall), DispId(66)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(66)] [param: In] set; }
+        [DispId(67)]
+        public virtual extern double MaximumScale { [MethodImpl(MethodImplOptions.InternalCall), DispId(67)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(67)] [param: In] set; }
     }
 
     [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), DefaultMember("Item"), Guid("B7600450-98FF-4057-BB41-317315F05754")]
@@ -103,6 +111,7 @@ namespace Matrox.ActiveMIL.ModelFinder
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ModelFinderModel Item([In] int Index);
+        extern ModelFinderModel IModelFinderModels.this[[In] int Index] { [MethodImpl(MethodImplOptions.InternalCall), DispId(0)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 
         [DispId(1)]
         public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
@@ -262,6 +271,7 @@ namespace Matrox.ActiveMIL.ModelFinder
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ModelFinderResult Item([In] int Index);
+        extern ModelFinderResult IModelFinderResults.this[[In] int Index] { [MethodImpl(MethodImplOptions.InternalCall), DispId(0)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 
         [DispId(1)]
         public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }

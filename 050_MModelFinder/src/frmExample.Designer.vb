@@ -106,6 +106,7 @@ Partial Class frmExample
     Me.GraphicContext.Location = New System.Drawing.Point(496, 312)
     Me.GraphicContext.Name = "GraphicContext"
     Me.GraphicContext.OcxState = CType(resources.GetObject("GraphicContext.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.GraphicContext.Image = Me.Display.OverlayImage
     Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
     Me.GraphicContext.TabIndex = 4
     Me.GraphicContext.Visible = False
@@ -116,6 +117,7 @@ Partial Class frmExample
     Me.Display.Location = New System.Drawing.Point(8, 216)
     Me.Display.Name = "Display"
     Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.Display.Image = Me.ImageBuffer
     Me.Display.Size = New System.Drawing.Size(480, 224)
     Me.Display.TabIndex = 5
     '
@@ -192,6 +194,10 @@ Partial Class frmExample
     Me.ModelFinderSingle.Location = New System.Drawing.Point(496, 344)
     Me.ModelFinderSingle.Name = "ModelFinderSingle"
     Me.ModelFinderSingle.OcxState = CType(resources.GetObject("ModelFinderSingle.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.ModelFinderSingle.Image = Me.ImageBuffer
+    Dim ModelImage As New AxMatrox.ActiveMIL.AxMImage
+    ModelImage.Load(Me.Application.ActiveMILImagesPath & "SingleModel.mim", True)
+    Me.ModelFinderSingle.Models.AddImageModel(ModelImage, 70, 65, 81, 71)
     Me.ModelFinderSingle.Size = New System.Drawing.Size(32, 32)
     Me.ModelFinderSingle.TabIndex = 12
     Me.ModelFinderSingle.Visible = False
@@ -202,6 +208,16 @@ Partial Class frmExample
     Me.ModelFinderMultiple.Location = New System.Drawing.Point(496, 376)
     Me.ModelFinderMultiple.Name = "ModelFinderMultiple"
     Me.ModelFinderMultiple.OcxState = CType(resources.GetObject("ModelFinderMultiple.OcxState"), System.Windows.Forms.AxHost.State)
+    Me.ModelFinderMultiple.Image = Me.ImageBuffer
+    ModelImage.Load(Me.Application.ActiveMILImagesPath & "MultipleModel.mim", True)
+    Me.ModelFinderMultiple.Models.AddImageModel(ModelImage, 25, 45, 81, 71)
+    Me.ModelFinderMultiple.Models.AddImageModel(ModelImage, 140, 55, 81, 51)
+    Me.ModelFinderMultiple.Models.AddImageModel(ModelImage, 255, 60, 81, 41)
+    For Index As Integer = 1 To 3
+      Me.ModelFinderMultiple.Models(Index).NumberOfOccurrences = 10
+      Me.ModelFinderMultiple.Models(Index).MinimumScale = 0.9
+      Me.ModelFinderMultiple.Models(Index).MaximumScale = 1.2
+    Next
     Me.ModelFinderMultiple.Size = New System.Drawing.Size(32, 32)
     Me.ModelFinderMultiple.TabIndex = 13
     Me.ModelFinderMultiple.Visible = False

@@ -48,7 +48,7 @@ Public Class frmExample
       Me.SetDesktopLocation(0, 0)
 
       ModelFinderSingle.Models(1).Draw(GraphicContext, CType(&H100000, ModDrawOperationConstants) Or _
-        ModDrawOperationConstants.M_DRAW_POSITION Or ModDrawOperationConstants.M_DRAW_BOX)
+        ModDrawOperationConstants.modDrawPosition Or ModDrawOperationConstants.modDrawBox)
 
       lblComment.Text = _
         "A model context was defined with the model in the displayed image." + _
@@ -113,8 +113,8 @@ Public Class frmExample
           MIndexResult.PositionX, MIndexResult.PositionY, _
           MIndexResult.Angle, MIndexResult.Scale, _
           MIndexResult.Score)
-          MIndexResult.Draw(GraphicContext, ModDrawOperationConstants.M_DRAW_EDGES Or _
-          ModDrawOperationConstants.M_DRAW_BOX Or ModDrawOperationConstants.M_DRAW_POSITION)
+          MIndexResult.Draw(GraphicContext, ModDrawOperationConstants.modDrawEdges Or _
+          ModDrawOperationConstants.modDrawBox Or ModDrawOperationConstants.modDrawPosition)
           MIndexResult = Nothing
         Next i
 
@@ -161,7 +161,7 @@ Public Class frmExample
           End If
 
           ModelIndex.Draw(GraphicContext, CType(&H100000, ModDrawOperationConstants) Or _
-          ModDrawOperationConstants.M_DRAW_POSITION Or ModDrawOperationConstants.M_DRAW_BOX)
+          ModDrawOperationConstants.modDrawPosition Or ModDrawOperationConstants.modDrawBox)
           ModelIndex = Nothing
         Next i
 
@@ -221,8 +221,8 @@ Public Class frmExample
             GraphicContext.ForegroundColor = Color.Blue
           End If
 
-          ModelResult.Draw(GraphicContext, ModDrawOperationConstants.M_DRAW_POSITION Or _
-            ModDrawOperationConstants.M_DRAW_EDGES)
+          ModelResult.Draw(GraphicContext, ModDrawOperationConstants.modDrawPosition Or _
+            ModDrawOperationConstants.modDrawEdges)
           ModelResult = Nothing
         Next i
 
