@@ -36,7 +36,8 @@ Public Class MModelFinderTests
         Assert.Equal(5, Found.Length)
         For i As Integer = 0 To 4
             Dim Model As Integer = CInt(Shown(i, 0)), X As Integer = CInt(Shown(i, 1)), Y As Integer = CInt(Shown(i, 2))
-            Assert.Single(Found.Where(Function(Row) Lists(Row, Model, X, Shown(i, 2), Shown(i, 3), Shown(i, 4))))
+            Dim Angle As Double = Shown(i, 3), Scale As Double = Shown(i, 4)
+            Assert.Single(Found.Where(Function(Row) Lists(Row, Model, X, Y, Angle, Scale)))
             Assert.Equal(Colours(Model - 1).ToArgb(), Picture.GetPixel(X, Y).ToArgb())
         Next
 
