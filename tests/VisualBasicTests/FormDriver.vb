@@ -25,6 +25,12 @@ Public Class FormDriver
             Next
         Loop
         Assert.NotNull(Form)
+        ' Mono shows the form before its Load handler has run; the program is ready once Shown,
+        ' raised after Load, has been raised.
+        Dim ShownRaised As Reflection.FieldInfo = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Do While ShownRaised IsNot Nothing AndAlso Not CBool(ShownRaised.GetValue(Form)) AndAlso DateTime.Now < Deadline
+            Thread.Sleep(20)
+        Loop
         Idle()
     End Sub
 
