@@ -40,7 +40,9 @@ namespace MILPerfViewer
 			m_CounterItemRef = null;
 			m_PerfListItemRef = null;
 			m_Type = NodeType.CATEGORY;
-			m_HelpString = PCC.CategoryHelp;
+			// Mono lacks the category help (MissingMethodException): the node then has none.
+			try { m_HelpString = PCC.CategoryHelp; }
+			catch (MissingMethodException) { m_HelpString = ""; }
 		}
 
 		/// <summary>
