@@ -140,14 +140,6 @@ namespace MILPerfViewer
             m_Owner.Invalidate();
         }
 
-        protected override void OnMouseUp(MouseEventArgs e)
-        {
-            // The owner puts the graph's menu on the panel that holds this one.
-            base.OnMouseUp(e);
-            if (e.Button == MouseButtons.Right && ContextMenu == null && Parent != null && Parent.ContextMenu != null)
-                Parent.ContextMenu.Show(this, e.Location);
-        }
-
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);

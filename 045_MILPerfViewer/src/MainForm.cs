@@ -725,8 +725,8 @@ namespace MILPerfViewer
             FileStream ListFileStream=null;
             StreamReader ListStreamReader=null;
 
-            // Uncheck all node
-            foreach(PerfListItem CounterLstItem in m_lCounterList.Items)
+            // Uncheck all node (over a copy: on Mono the list's enumerator sees the removals)
+            foreach(PerfListItem CounterLstItem in new System.Collections.ArrayList(m_lCounterList.Items))
             {
                 CounterLstItem.NodeItem.Checked=false;
                 OnNodeCheck(CounterLstItem.NodeItem);
@@ -1653,7 +1653,7 @@ namespace MILPerfViewer
             if(e.KeyCode.Equals(Keys.Delete) && m_lCounterList.SelectedItems.Count>0)
             {
                 int index = m_lCounterList.SelectedIndices[0];
-                foreach (PerfListItem TmpItem in m_lCounterList.SelectedItems)
+                foreach (PerfListItem TmpItem in new System.Collections.ArrayList(m_lCounterList.SelectedItems))
                 {
                     TmpItem.NodeItem.Checked = false; 
                     OnNodeCheck(TmpItem.NodeItem);
