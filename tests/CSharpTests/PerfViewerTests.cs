@@ -9,13 +9,13 @@ using Xunit;
 
 namespace CSharpTests
 {
-  public class MILPerfViewerTests : IDisposable
+  public class PerfViewerTests : IDisposable
   {
     MainForm form;
     readonly string dir = Path.Combine(Path.GetTempPath(), "perfviewer-" + Guid.NewGuid().ToString("N"));
 
     // Starts the program as it starts from the command line (administrator: the tests run as root).
-    public MILPerfViewerTests() { Directory.CreateDirectory(dir); }
+    public PerfViewerTests() { Directory.CreateDirectory(dir); }
 
     void Start(params string[] args)
     {
