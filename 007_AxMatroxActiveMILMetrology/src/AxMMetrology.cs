@@ -39,6 +39,32 @@ namespace AxMatrox.ActiveMIL.Metrology
         }
 
         /// <summary>
+        /// The image the features are measured in.
+        /// </summary>
+        [DispId(8)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        [Browsable(false)]
+        public virtual object Image
+        {
+            get
+            {
+                if ((ocx == null))
+                {
+                    throw new AxHost.InvalidActiveXStateException("Image", AxHost.ActiveXInvokeKind.PropertyGet);
+                }
+                return ocx.Image;
+            }
+            set
+            {
+                if ((ocx == null))
+                {
+                    throw new AxHost.InvalidActiveXStateException("Image", AxHost.ActiveXInvokeKind.PropertySet);
+                }
+                ocx.Image = value;
+            }
+        }
+
+        /// <summary>
         /// Read after Calculate: the features found and the tolerances evaluated.
         /// </summary>
         [DispId(10)]

@@ -44,6 +44,7 @@ namespace Matrox.ActiveMIL.Metrology
 		[DispId(0)]
 		MetrologyResultsTolerance Item([In] int Index);
 
+
 		[DispId(1)]
 		int Count {[DispId(1)] get;}
 
@@ -76,12 +77,19 @@ namespace Matrox.ActiveMIL.Metrology
 	{
 		[DispId(0)]
 		MetrologyTolerance Item([In] int Index);
+
+		[DispId(3)]
+		int Add([In] MetToleranceTypeConstants ToleranceType, [In, MarshalAs(UnmanagedType.Struct)] object FeatureArray, [In, MarshalAs(UnmanagedType.Struct)] object SubFeatureArray);
 	}
 
 	public interface IMetrologyTolerance
 	{
 		[DispId(1)]
 		MetToleranceTypeConstants ToleranceType {[DispId(1)] get;}
+
+		/// <summary>Sets the tolerance's limits (metValueMin, metValueMax).</summary>
+		[DispId(8)]
+		void Control([In] MetInquireAndControlConstants ControlType, [In, MarshalAs(UnmanagedType.Struct)] object ControlValue);
 	}
 
 	/// <summary>
@@ -199,6 +207,9 @@ namespace Matrox.ActiveMIL.Metrology
 
 		int AddMeasuredFeature([In] MetMeasuredGeometryConstants Geometry, [In] MetMeasuredBuildOperationConstants BuildOperation);
 
+		/// <summary>Adds a feature built from the features whose numbers the array holds.</summary>
+		int AddConstructedFeature([In] MetConstructedGeometryConstants Geometry, [In, MarshalAs(UnmanagedType.Struct)] object FeatureArray);
+
 		void Remove([In] int Index);
 
 		MetrologyFeaturesGlobalFrame GlobalFrame { get; }
@@ -215,6 +226,13 @@ namespace Matrox.ActiveMIL.Metrology
 	public interface MetrologyFeaturesGlobalFramePosition
 	{
 		void PositionFromResult([In, MarshalAs(UnmanagedType.IDispatch)] object ResultControl, [In] int Index, [In] MetPositionFromResultOptionConstants Option);
+
+		/// <summary>The frame's origin and its angle in degrees (counter-clockwise on the screen).</summary>
+		double X { get; set; }
+
+		double Y { get; set; }
+
+		double Angle { get; set; }
 	}
 
 	/// <summary>
@@ -228,6 +246,25 @@ namespace Matrox.ActiveMIL.Metrology
 	public interface MetrologyRegion
 	{
 		MetrologyRegionRing Ring { get; }
+
+		MetrologyRegionRectangle Rectangle { get; }
+	}
+
+	/// <summary>
+	/// A rectangular region: SizeX along its Angle (degrees, counter-clockwise on the screen),
+	/// SizeY across it.
+	/// </summary>
+	public interface MetrologyRegionRectangle
+	{
+		double CenterX { get; set; }
+
+		double CenterY { get; set; }
+
+		double SizeX { get; set; }
+
+		double SizeY { get; set; }
+
+		double Angle { get; set; }
 	}
 
 	/// <summary>
@@ -262,6 +299,8 @@ namespace Matrox.ActiveMIL.Metrology
 
 	public enum MetInquireAndControlConstants
 	{
+		metValueMin = 1,
+		metValueMax = 2
 	}
 
 	public enum MetMeasuredBuildOperationConstants
@@ -271,7 +310,16 @@ namespace Matrox.ActiveMIL.Metrology
 
 	public enum MetMeasuredGeometryConstants
 	{
-		M_RING_SEGMENT = 1
+		M_RING_SEGMENT = 1,
+		M_SEGMENT = 2,
+		M_POINT = 3
+	}
+
+	/// <summary>A constructed point is the centre of a circle; a constructed segment joins two features' centres or points.</summary>
+	public enum MetConstructedGeometryConstants
+	{
+		M_POINT = 1,
+		M_SEGMENT = 2
 	}
 
 	public enum MetPositionFromResultOptionConstants
@@ -298,7 +346,8 @@ namespace Matrox.ActiveMIL.Metrology
 
 	public enum MetToleranceStatusConstants
 	{
-		metToleranceStatusInTolerance = 1
+		metToleranceStatusInTolerance = 1,
+		metToleranceStatusOutOfTolerance = 2
 	}
 
 	/// <summary>
@@ -306,6 +355,9 @@ namespace Matrox.ActiveMIL.Metrology
 	/// </summary>
 	public enum MetToleranceTypeConstants
 	{
-		metPerpendicularity = 1
+		metPerpendicularity = 1,
+		metParallelism = 2,
+		metDistance = 3,
+		metRadius = 4
 	}
 }

@@ -34,8 +34,11 @@ namespace Matrox.ActiveMIL.Calibration
     {
     }
 
+    /// <summary>How the grid's dots are fitted: a polynomial for a distorting lens, or a perspective camera.</summary>
     public enum CalCalibrationModeConstants
     {
+        calPolynomial = 1,
+        calPerspective = 2
     }
 
     public enum CalCalibrationPlaneConstants
@@ -124,5 +127,6 @@ namespace Matrox.ActiveMIL.Calibration
 
     public enum CalTransformationTypeConstants
     {
+        calTranslationAndRotation = 1
     }
 }

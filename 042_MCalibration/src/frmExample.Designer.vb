@@ -107,6 +107,7 @@ Partial Class frmExample
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.Image = Me.Display.OverlayImage
         '
         'Display
         '
@@ -116,6 +117,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(384, 304)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'Calibration
         '
@@ -126,6 +128,11 @@ Partial Class frmExample
         Me.Calibration.Size = New System.Drawing.Size(32, 32)
         Me.Calibration.TabIndex = 6
         Me.Calibration.Visible = False
+        Me.Calibration.CalibrationMode = Matrox.ActiveMIL.Calibration.CalCalibrationModeConstants.calPolynomial
+        Me.Calibration.Grid.NumberOfRows = 10
+        Me.Calibration.Grid.NumberOfColumns = 13
+        Me.Calibration.Grid.RowSpacing = 1
+        Me.Calibration.Grid.ColumnSpacing = 1
         '
         'cmdNext
         '
@@ -160,6 +167,7 @@ Partial Class frmExample
         Me.Measurement.Size = New System.Drawing.Size(32, 32)
         Me.Measurement.TabIndex = 10
         Me.Measurement.Visible = False
+        Me.Measurement.Image = Me.ImageBuffer
         '
         'GraphicContextText
         '
@@ -170,6 +178,8 @@ Partial Class frmExample
         Me.GraphicContextText.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContextText.TabIndex = 11
         Me.GraphicContextText.Visible = False
+        Me.GraphicContextText.Image = Me.Display.OverlayImage
+        Me.GraphicContextText.ForegroundColor = System.Drawing.Color.Yellow
         '
         'listResults
         '
@@ -207,6 +217,20 @@ Partial Class frmExample
         Me.TsaiCalibration.Size = New System.Drawing.Size(32, 32)
         Me.TsaiCalibration.TabIndex = 13
         Me.TsaiCalibration.Visible = False
+        Me.TsaiCalibration.CalibrationMode = Matrox.ActiveMIL.Calibration.CalCalibrationModeConstants.calPerspective
+        Me.TsaiCalibration.Grid.NumberOfRows = 15
+        Me.TsaiCalibration.Grid.NumberOfColumns = 14
+        Me.TsaiCalibration.Grid.RowSpacing = 1
+        Me.TsaiCalibration.Grid.ColumnSpacing = 1
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Add(Matrox.ActiveMIL.Calibration.CalTransformationTypeConstants.calTranslationAndRotation)
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Item(1).Translation.Z = -0.175
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Add(Matrox.ActiveMIL.Calibration.CalTransformationTypeConstants.calTranslationAndRotation)
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Item(2).Translation.Z = -4.175
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Add(Matrox.ActiveMIL.Calibration.CalTransformationTypeConstants.calTranslationAndRotation)
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Item(3).Translation.X = 1
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Item(3).Translation.Y = 0.3
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Add(Matrox.ActiveMIL.Calibration.CalTransformationTypeConstants.calTranslationAndRotation)
+        Me.TsaiCalibration.CoordinateSystem.Transformations.Item(4).Rotation.Z = 12
         '
         'Metrology
         '
@@ -217,6 +241,7 @@ Partial Class frmExample
         Me.Metrology.Size = New System.Drawing.Size(32, 32)
         Me.Metrology.TabIndex = 14
         Me.Metrology.Visible = False
+        Me.Metrology.Image = Me.ImageBuffer
         '
         'frmExample
         '

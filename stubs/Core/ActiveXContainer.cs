@@ -38,6 +38,13 @@ namespace AxMatrox.ActiveMIL
 
         public new object GetOcx() { return ocx; }
 
+        /// <summary>The engine behind a tool control (or behind a dispatch proxy); other objects as they are.</summary>
+        internal static object Engine(object control)
+        {
+            object engine = control is ActiveXContainer container ? container.ocx : control;
+            return RemotingServices.IsTransparentProxy(engine) ? ((Dispatch)RemotingServices.GetRealProxy(engine)).Target : engine;
+        }
+
         /// <summary>The control shows nothing, so it needs no window.</summary>
         protected override void CreateHandle() { }
 
@@ -59,6 +66,8 @@ namespace AxMatrox.ActiveMIL
             if (target == null || RemotingServices.IsTransparentProxy(target) || (type.IsInterface ? type.IsInstanceOfType(target) : type != typeof(object))) return target;
             return new Dispatch(target, type).GetTransparentProxy();
         }
+
+        internal object Target { get { return target; } }
 
         public string TypeName { get; set; }
 

@@ -52,6 +52,16 @@ namespace AxMatrox.ActiveMIL
             Changed();
         }
 
+        /// <summary>The calibration control whose model converts this image's pixels to world units.</summary>
+        public object Calibration { get; set; }
+
+        /// <summary>Links the calibration control of that name on the same form.</summary>
+        public string CalibrationName
+        {
+            get { return (Calibration as System.Windows.Forms.Control)?.Name ?? ""; }
+            set { Calibration = TopLevelControl?.Controls.Find(value, true).FirstOrDefault(); }
+        }
+
         /// <summary>The largest value a pixel of this depth holds.</summary>
         internal double MaxValue { get { return DataDepth >= 32 ? double.MaxValue : (1L << DataDepth) - 1; } }
 

@@ -41,5 +41,6 @@ namespace Matrox.ActiveMIL
     public enum DispClearOverlayConstants
     {
         M_DEFAULT = 0x10000000,
+        M_OVERLAY_CLEAR = 1,
     }
 }

@@ -15,6 +15,7 @@ namespace AxMatrox.ActiveMIL
 
         public static ImageFile Read(string fileName)
         {
+            if (!fileName.EndsWith(".mim", StringComparison.OrdinalIgnoreCase)) return ReadPicture(fileName);
             using (var stream = new BufferedStream(File.OpenRead(fileName)))
             {
                 string magic = Token(stream);
@@ -25,6 +26,25 @@ namespace AxMatrox.ActiveMIL
                 file.pixels = new double[file.SizeX * file.SizeY * file.Bands];
                 for (int i = 0; i < file.pixels.Length; i++)
                     file.pixels[i] = file.Depth == 16 ? stream.ReadByte() << 8 | stream.ReadByte() : stream.ReadByte();
+                return file;
+            }
+        }
+
+        /// <summary>Reads a .bmp or .tif file through System.Drawing: one band when every pixel is grey.</summary>
+        private static ImageFile ReadPicture(string fileName)
+        {
+            using (var bitmap = new System.Drawing.Bitmap(fileName))
+            {
+                var file = new ImageFile { SizeX = bitmap.Width, SizeY = bitmap.Height, Depth = 8, Bands = 1 };
+                var colours = new System.Drawing.Color[file.SizeX * file.SizeY];
+                for (int i = 0; i < colours.Length; i++) colours[i] = bitmap.GetPixel(i % file.SizeX, i / file.SizeX);
+                foreach (var c in colours) if (c.R != c.G || c.G != c.B) file.Bands = 3;
+                file.pixels = new double[colours.Length * file.Bands];
+                for (int i = 0; i < file.pixels.Length; i++)
+                {
+                    var c = colours[i / file.Bands];
+                    file.pixels[i] = i % file.Bands == 0 ? c.R : i % file.Bands == 1 ? c.G : c.B;
+                }
                 return file;
             }
         }
