@@ -102,6 +102,7 @@ Partial Class frmExample
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.Image = Me.Display.OverlayImage
         '
         'Display
         '
@@ -111,6 +112,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(368, 368)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'lblStep
         '
@@ -145,6 +147,28 @@ Partial Class frmExample
         Me.MetrologySimple.Size = New System.Drawing.Size(32, 32)
         Me.MetrologySimple.TabIndex = 14
         Me.MetrologySimple.Visible = False
+        Me.MetrologySimple.Image = Me.ImageBuffer
+        Me.MetrologySimple.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.CenterX = 110
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.CenterY = 120
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.StartRadius = 10
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.EndRadius = 35
+        Me.MetrologySimple.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.CenterX = 220
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.CenterY = 120
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.StartRadius = 15
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.EndRadius = 45
+        Me.MetrologySimple.Features.AddConstructedFeature(Matrox.ActiveMIL.Metrology.MetConstructedGeometryConstants.M_POINT, New Integer() {1})
+        Me.MetrologySimple.Features.AddConstructedFeature(Matrox.ActiveMIL.Metrology.MetConstructedGeometryConstants.M_POINT, New Integer() {2})
+        Me.MetrologySimple.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterX = 40
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterY = 120
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeX = 110
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeY = 30
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.Angle = 90
+        Me.MetrologySimple.Features.AddConstructedFeature(Matrox.ActiveMIL.Metrology.MetConstructedGeometryConstants.M_SEGMENT, New Integer() {3, 4})
+        Me.MetrologySimple.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metPerpendicularity, New Integer() {5, 6}, Nothing)
+        Me.MetrologySimple.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 2.0)
         '
         'listResults
         '
@@ -184,6 +208,48 @@ Partial Class frmExample
         Me.MetrologyComplete.Size = New System.Drawing.Size(32, 32)
         Me.MetrologyComplete.TabIndex = 16
         Me.MetrologyComplete.Visible = False
+        Me.MetrologyComplete.Image = Me.ImageBuffer
+        Me.MetrologyComplete.Features.GlobalFrame.Position.X = 160
+        Me.MetrologyComplete.Features.GlobalFrame.Position.Y = 120
+        Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.CenterX = -70
+        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.CenterY = 0
+        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.StartRadius = 8
+        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.EndRadius = 32
+        Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.CenterX = 15
+        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.CenterY = 0
+        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.StartRadius = 10
+        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.EndRadius = 40
+        Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.CenterX = -25
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.CenterY = -50
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.SizeX = 130
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.SizeY = 36
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.Angle = 0
+        Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.CenterX = -25
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.CenterY = 50
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.SizeX = 130
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.SizeY = 36
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.Angle = 0
+        Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_POINT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterX = 100
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterY = 0
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeX = 60
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeY = 10
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.Angle = 90
+        Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metDistance, New Integer() {1, 2}, Nothing)
+        Me.MetrologyComplete.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 84.0)
+        Me.MetrologyComplete.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 86.0)
+        Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metParallelism, New Integer() {3, 4}, Nothing)
+        Me.MetrologyComplete.Tolerances.Item(2).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 1.0)
+        Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metDistance, New Integer() {5, 5}, New Integer() {1, 2})
+        Me.MetrologyComplete.Tolerances.Item(3).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 23.8)
+        Me.MetrologyComplete.Tolerances.Item(3).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 24.2)
+        Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metRadius, New Integer() {2}, Nothing)
+        Me.MetrologyComplete.Tolerances.Item(4).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 24.5)
+        Me.MetrologyComplete.Tolerances.Item(4).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 25.5)
         '
         'ModelFinder
         '
@@ -194,6 +260,7 @@ Partial Class frmExample
         Me.ModelFinder.Size = New System.Drawing.Size(32, 32)
         Me.ModelFinder.TabIndex = 17
         Me.ModelFinder.Visible = False
+        Me.ModelFinder.Image = Me.ImageBuffer
         '
         'Calibration
         '

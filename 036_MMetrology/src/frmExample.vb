@@ -359,7 +359,7 @@ Public Class frmExample
                     ' Exactly one occurrence is required. Zero or several occurrences take the
                     ' Else branch, because step 10 uses occurrence 1 only.
                     Me.GraphicContext.ForegroundColor = Drawing.Color.Lime
-                    Me.ModelFinder.Results.Draw(Me.GraphicContext, ModDrawResultsOperationConstants.mmfDrawResultsCenter)
+                    Me.ModelFinder.Results.Draw(Me.GraphicContext, ModDrawResultsOperationConstants.modDrawResultsPosition)
 
                     lblComment.Text = "An image model has been defined and found using the ModelFinder control." & vbNewLine & _
                         "Click <Next> or press <Enter> to continue."

@@ -89,12 +89,17 @@ namespace Tools
             const double threshold = 8;
             var peaks = Enumerable.Range(0, n).Where(i => change[i] >= threshold && (i == 0 || change[i] >= change[i - 1]) && (i == n - 1 || change[i] > change[i + 1])).ToList();
             if (!all && peaks.Count > 0) peaks = new List<int> { peaks.OrderByDescending(i => change[i]).First() };
+            // Each edge lies at the centre of the change around its peak (same direction, 3 samples each way).
             return peaks.Select(i =>
             {
-                double before = i > 0 ? change[i - 1] : change[i], after = i < n - 1 ? change[i + 1] : change[i];
-                double curve = before - 2 * change[i] + after;
-                double offset = curve == 0 ? 0 : Math.Max(-0.5, Math.Min(0.5, (before - after) / (2 * curve)));
-                return at((i + 0.5 + offset) / n);
+                double sign = Math.Sign(grey[i + 1] - grey[i]), weight = 0, sum = 0;
+                for (int j = Math.Max(0, i - 3); j <= Math.Min(n - 1, i + 3); j++)
+                {
+                    double w = Math.Max(0, sign * (grey[j + 1] - grey[j]));
+                    weight += w;
+                    sum += w * (j + 0.5);
+                }
+                return at(sum / weight / n);
             }).ToList();
         }
 
