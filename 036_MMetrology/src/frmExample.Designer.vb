@@ -113,6 +113,7 @@ Partial Class frmExample
         Me.Display.Size = New System.Drawing.Size(368, 368)
         Me.Display.TabIndex = 5
         Me.Display.Image = Me.ImageBuffer
+        Me.Display.OverlayKeyColor = System.Drawing.Color.Black
         '
         'lblStep
         '

@@ -108,6 +108,7 @@ Partial Class frmExample
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
         Me.GraphicContext.Image = Me.Display.OverlayImage
+        Me.GraphicContext.ForegroundColor = System.Drawing.Color.Red
         '
         'Display
         '
@@ -118,6 +119,7 @@ Partial Class frmExample
         Me.Display.Size = New System.Drawing.Size(384, 304)
         Me.Display.TabIndex = 5
         Me.Display.Image = Me.ImageBuffer
+        Me.Display.OverlayKeyColor = System.Drawing.Color.Black
         '
         'Calibration
         '
@@ -168,6 +170,19 @@ Partial Class frmExample
         Me.Measurement.TabIndex = 10
         Me.Measurement.Visible = False
         Me.Measurement.Image = Me.ImageBuffer
+        Me.Measurement.Markers.Add(Matrox.ActiveMIL.Measurement.MeasMarkerTypeConstants.measStripe)
+        Me.Measurement.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterX, 160)
+        Me.Measurement.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterY, 100)
+        Me.Measurement.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeX, 270)
+        Me.Measurement.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeY, 20)
+        Me.Measurement.Markers.Item(1).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measPolarity, Matrox.ActiveMIL.Measurement.MeasMarkerPolarityConstants.measPositive)
+        Me.Measurement.Markers.Add(Matrox.ActiveMIL.Measurement.MeasMarkerTypeConstants.measStripe)
+        Me.Measurement.Markers.Item(2).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterX, 130)
+        Me.Measurement.Markers.Item(2).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxCenterY, 120)
+        Me.Measurement.Markers.Item(2).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeX, 220)
+        Me.Measurement.Markers.Item(2).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxSizeY, 20)
+        Me.Measurement.Markers.Item(2).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measBoxAngle, 270)
+        Me.Measurement.Markers.Item(2).Control(Matrox.ActiveMIL.Measurement.MeasInquireAndControlConstants.measPolarity, Matrox.ActiveMIL.Measurement.MeasMarkerPolarityConstants.measPositive)
         '
         'GraphicContextText
         '

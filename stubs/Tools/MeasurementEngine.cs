@@ -1,6 +1,7 @@
 // Stand-in for the engine behind the measurement control: finds the stripes (a bright or dark band
 // between two edges of opposite polarity) that cross a marker's box, from the grey levels along the
-// box, and measures each stripe's position, width and angle. Only the members the programs call
+// box, and measures each stripe's position, width and angle (in world units where the image's
+// calibration asks for them). Only the members the programs call
 // are here; the control reaches them by name through the container's dispatch.
 using System;
 using System.Collections.Generic;
@@ -105,7 +106,8 @@ namespace Tools
                     .Where(r => r.run.Count == 1).Select(r => new[] { r.s, t(0) + r.run[0][0] }).ToList();
                 return Fit(found, t(0) + edges[k][0]);
             };
-            return pairs.Select(k => new MeasurementResultEngine(this, line(k), line(k + 1))).ToList();
+            var calibration = CalibrationEngine.Of(image);
+            return pairs.Select(k => new MeasurementResultEngine(this, line(k), line(k + 1), calibration)).ToList();
         }
 
         private static double Sample(AxMImage image, double[] p)
@@ -150,6 +152,15 @@ namespace Tools
         }
     }
 
+    /// <summary>An edge's position.</summary>
+    public class MeasurementEdgeEngine
+    {
+        internal MeasurementEdgeEngine(double[] position) { PositionX = position[0]; PositionY = position[1]; }
+
+        public double PositionX { get; }
+        public double PositionY { get; }
+    }
+
     /// <summary>The stripes found, numbered from 1 in the order of the box's X axis.</summary>
     public class MeasurementResultList
     {
@@ -180,29 +191,53 @@ namespace Tools
         }
     }
 
-    /// <summary>A stripe: its two edges, each the line t = a + b s in its marker's box.</summary>
+    /// <summary>
+    /// A stripe: its two edges, each the line t = a + b s in its marker's box. In an image with a
+    /// calibration whose output units are world units, positions and widths read in world units.
+    /// </summary>
     public class MeasurementResultEngine
     {
         private readonly MeasurementMarkerEngine marker;
         private readonly double[][] edges;
+        private readonly CalibrationEngine calibration;
 
-        internal MeasurementResultEngine(MeasurementMarkerEngine marker, double[] edge1, double[] edge2)
+        internal MeasurementResultEngine(MeasurementMarkerEngine marker, double[] edge1, double[] edge2, CalibrationEngine calibration = null)
         {
             this.marker = marker;
             edges = new[] { edge1, edge2 };
+            this.calibration = calibration;
+        }
+
+        private bool World { get { return calibration != null && calibration.OutputUnits == Matrox.ActiveMIL.Calibration.CalOutputUnitConstants.M_CALIBRATION_UNITS_WORLD; } }
+
+        private double[] Output(double[] pixel) { return World ? calibration.ToWorld(pixel[0], pixel[1]) : pixel; }
+
+        /// <summary>Where the edges cross the box's centre line.</summary>
+        public MeasurementEdgeEngine Edge1 { get { return new MeasurementEdgeEngine(Output(marker.Point(edges[0][0], 0))); } }
+        public MeasurementEdgeEngine Edge2 { get { return new MeasurementEdgeEngine(Output(marker.Point(edges[1][0], 0))); } }
+
+        /// <summary>World units per pixel along the box's centre line, between the edges.</summary>
+        private double Scale
+        {
+            get
+            {
+                if (!World) return 1;
+                double[] a = marker.Point(edges[0][0], 0), b = marker.Point(edges[1][0], 0);
+                return MetrologyFeatureEngine.Distance(Output(a), Output(b)) / MetrologyFeatureEngine.Distance(a, b);
+            }
         }
 
         /// <summary>The slope of the stripe across the box: the mean of its edges'.</summary>
         private double Slope { get { return (edges[0][1] + edges[1][1]) / 2; } }
 
-        private double[] Center { get { return marker.Point((edges[0][0] + edges[1][0]) / 2, 0); } }
+        private double[] Center { get { return Output(marker.Point((edges[0][0] + edges[1][0]) / 2, 0)); } }
 
         /// <summary>The stripe's middle on the box's centre line.</summary>
         public double PositionX { get { return Center[0]; } }
         public double PositionY { get { return Center[1]; } }
 
         /// <summary>The distance between the edges, across the stripe.</summary>
-        public double Width { get { return Math.Abs(edges[1][0] - edges[0][0]) / Math.Sqrt(1 + Slope * Slope); } }
+        public double Width { get { return Math.Abs(edges[1][0] - edges[0][0]) / Math.Sqrt(1 + Slope * Slope) * Scale; } }
 
         /// <summary>The direction of the stripe, in degrees counter-clockwise from the X axis as seen on the screen, from -180 to 180.</summary>
         public double Angle
@@ -217,7 +252,8 @@ namespace Tools
         /// <summary>
         /// Draws through the graphic context: the marker's box (region); with an edge named, that
         /// edge across the box (position); else the stripe's middle: a line along it across the box
-        /// and one across it, as wide as the stripe (position).
+        /// and one across it, as wide as the stripe (position); the distance segment: the line between
+        /// the edges along the box's centre line.
         /// </summary>
         public void Draw(object ImageOrGraphicContext, MeasDrawOperationConstants Operation)
         {
@@ -239,6 +275,8 @@ namespace Tools
                     lines.Add(new[] { marker.Point(Math.Min(edges[0][0], edges[1][0]), 0), marker.Point(Math.Max(edges[0][0], edges[1][0]), 0) });
                 }
             }
+            if ((Operation & MeasDrawOperationConstants.M_DISTANCE_SEGMENT) != 0)
+                lines.Add(new[] { marker.Point(edges[0][0], 0), marker.Point(edges[1][0], 0) });
             if (lines.Count > 0)
                 ((AxMGraphicContext)ImageOrGraphicContext).LineSegments(lines.Select(l => l[0][0]).ToArray(), lines.Select(l => l[0][1]).ToArray(),
                     lines.Select(l => l[1][0]).ToArray(), lines.Select(l => l[1][1]).ToArray());
