@@ -168,7 +168,7 @@ namespace Tools
         {
             object engine = ActiveXContainer.Engine(ResultControl);
             object results = engine.GetType().GetProperty("Results").GetValue(engine);
-            object occurrence = results.GetType().GetMethod("Item").Invoke(results, new object[] { Index });
+            object occurrence = results.GetType().GetProperty("Item").GetValue(results, new object[] { Index });
             Func<string, double> read = name => Convert.ToDouble(occurrence.GetType().GetProperty(name).GetValue(occurrence));
             X = read("PositionX");
             Y = read("PositionY");
