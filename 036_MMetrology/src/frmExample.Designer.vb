@@ -150,26 +150,26 @@ Partial Class frmExample
         Me.MetrologySimple.Visible = False
         Me.MetrologySimple.Image = Me.ImageBuffer
         Me.MetrologySimple.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.CenterX = 110
-        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.CenterY = 120
-        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.StartRadius = 10
-        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.EndRadius = 35
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.CenterX = 60
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.CenterY = 200
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.StartRadius = 4
+        Me.MetrologySimple.Features.Item(1).MeasuredParameters.Region.Ring.EndRadius = 18
         Me.MetrologySimple.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.CenterX = 220
-        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.CenterY = 120
-        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.StartRadius = 15
-        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.EndRadius = 45
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.CenterX = 280
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.CenterY = 180
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.StartRadius = 10
+        Me.MetrologySimple.Features.Item(2).MeasuredParameters.Region.Ring.EndRadius = 36
         Me.MetrologySimple.Features.AddConstructedFeature(Matrox.ActiveMIL.Metrology.MetConstructedGeometryConstants.M_POINT, New Integer() {1})
         Me.MetrologySimple.Features.AddConstructedFeature(Matrox.ActiveMIL.Metrology.MetConstructedGeometryConstants.M_POINT, New Integer() {2})
         Me.MetrologySimple.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterX = 40
-        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterY = 120
-        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeX = 110
-        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeY = 30
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterX = 75
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterY = 100
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeX = 50
+        Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeY = 12
         Me.MetrologySimple.Features.Item(5).MeasuredParameters.Region.Rectangle.Angle = 90
         Me.MetrologySimple.Features.AddConstructedFeature(Matrox.ActiveMIL.Metrology.MetConstructedGeometryConstants.M_SEGMENT, New Integer() {3, 4})
         Me.MetrologySimple.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metPerpendicularity, New Integer() {5, 6}, Nothing)
-        Me.MetrologySimple.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 2.0)
+        Me.MetrologySimple.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 6.0)
         '
         'listResults
         '
@@ -262,6 +262,9 @@ Partial Class frmExample
         Me.ModelFinder.TabIndex = 17
         Me.ModelFinder.Visible = False
         Me.ModelFinder.Image = Me.ImageBuffer
+        Dim ModelImage As New AxMatrox.ActiveMIL.AxMImage
+        ModelImage.Load(Me.Application1.ActiveMILImagesPath & "HookModel.mim", True)
+        Me.ModelFinder.Models.AddImageModel(ModelImage)
         '
         'Calibration
         '

@@ -163,16 +163,13 @@ namespace Tools
         public double Y { get; set; }
         public double Angle { get; set; }
 
-        /// <summary>Places the frame on the occurrence at Index that the other tool control found.</summary>
+        /// <summary>Places the frame on the occurrence at Index that the model finder control found (the model's centre and angle).</summary>
         public void PositionFromResult(object ResultControl, int Index, MetPositionFromResultOptionConstants Option)
         {
-            object engine = ActiveXContainer.Engine(ResultControl);
-            object results = engine.GetType().GetProperty("Results").GetValue(engine);
-            object occurrence = results.GetType().GetProperty("Item").GetValue(results, new object[] { Index });
-            Func<string, double> read = name => Convert.ToDouble(occurrence.GetType().GetProperty(name).GetValue(occurrence));
-            X = read("PositionX");
-            Y = read("PositionY");
-            Angle = read("Angle");
+            var occurrence = ((ModelFinderEngine)ActiveXContainer.Engine(ResultControl)).Results[Index];
+            X = occurrence.PositionX;
+            Y = occurrence.PositionY;
+            Angle = occurrence.Angle;
         }
     }
 

@@ -81,6 +81,9 @@ namespace Tools
             Samples = Points.Where((p, i) => i % every == 0).ToList();
         }
 
+        /// <summary>The calibration the model is given in (kept: the search works in pixels).</summary>
+        public string CalibrationName { get; set; } = "";
+
         /// <summary>The lowest score (in %) of an occurrence.</summary>
         public double Acceptance { get; set; } = 60;
 
@@ -249,6 +252,12 @@ namespace Tools
 
         [IndexerName("Item")]
         public GeometricResultEngine this[int Index] { get { return results[Index - 1]; } }
+
+        /// <summary>Draws every occurrence; the box, position and edges bits are those of one occurrence's drawing.</summary>
+        public void Draw(object ImageOrGraphicContext, ModDrawResultsOperationConstants Operation)
+        {
+            foreach (var result in results) result.Draw(ImageOrGraphicContext, (ModDrawOperationConstants)((int)Operation & 0x64));
+        }
     }
 
     public class GeometricResultEngine
