@@ -210,47 +210,47 @@ Partial Class frmExample
         Me.MetrologyComplete.TabIndex = 16
         Me.MetrologyComplete.Visible = False
         Me.MetrologyComplete.Image = Me.ImageBuffer
-        Me.MetrologyComplete.Features.GlobalFrame.Position.X = 160
-        Me.MetrologyComplete.Features.GlobalFrame.Position.Y = 120
+        Me.MetrologyComplete.Features.GlobalFrame.Position.X = 40
+        Me.MetrologyComplete.Features.GlobalFrame.Position.Y = 30
         Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.CenterX = -70
+        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.CenterX = -17.5
         Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.CenterY = 0
-        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.StartRadius = 8
-        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.EndRadius = 32
+        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.StartRadius = 2
+        Me.MetrologyComplete.Features.Item(1).MeasuredParameters.Region.Ring.EndRadius = 8
         Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_RING_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.CenterX = 15
+        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.CenterX = 3.75
         Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.CenterY = 0
-        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.StartRadius = 10
-        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.EndRadius = 40
+        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.StartRadius = 2.5
+        Me.MetrologyComplete.Features.Item(2).MeasuredParameters.Region.Ring.EndRadius = 10
         Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.CenterX = -25
-        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.CenterY = -50
-        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.SizeX = 130
-        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.SizeY = 36
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.CenterX = -6.25
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.CenterY = -12.5
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.SizeX = 32.5
+        Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.SizeY = 9
         Me.MetrologyComplete.Features.Item(3).MeasuredParameters.Region.Rectangle.Angle = 0
         Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_SEGMENT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.CenterX = -25
-        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.CenterY = 50
-        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.SizeX = 130
-        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.SizeY = 36
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.CenterX = -6.25
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.CenterY = 12.5
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.SizeX = 32.5
+        Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.SizeY = 9
         Me.MetrologyComplete.Features.Item(4).MeasuredParameters.Region.Rectangle.Angle = 0
         Me.MetrologyComplete.Features.AddMeasuredFeature(Matrox.ActiveMIL.Metrology.MetMeasuredGeometryConstants.M_POINT, Matrox.ActiveMIL.Metrology.MetMeasuredBuildOperationConstants.M_DEFAULT)
-        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterX = 100
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterX = 25
         Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.CenterY = 0
-        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeX = 60
-        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeY = 10
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeX = 15
+        Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.SizeY = 2.5
         Me.MetrologyComplete.Features.Item(5).MeasuredParameters.Region.Rectangle.Angle = 90
         Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metDistance, New Integer() {1, 2}, Nothing)
-        Me.MetrologyComplete.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 84.0)
-        Me.MetrologyComplete.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 86.0)
+        Me.MetrologyComplete.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 21.0)
+        Me.MetrologyComplete.Tolerances.Item(1).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 21.5)
         Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metParallelism, New Integer() {3, 4}, Nothing)
         Me.MetrologyComplete.Tolerances.Item(2).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 1.0)
         Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metDistance, New Integer() {5, 5}, New Integer() {1, 2})
-        Me.MetrologyComplete.Tolerances.Item(3).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 23.8)
-        Me.MetrologyComplete.Tolerances.Item(3).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 24.2)
+        Me.MetrologyComplete.Tolerances.Item(3).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 5.97)
+        Me.MetrologyComplete.Tolerances.Item(3).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 6.03)
         Me.MetrologyComplete.Tolerances.Add(Matrox.ActiveMIL.Metrology.MetToleranceTypeConstants.metRadius, New Integer() {2}, Nothing)
-        Me.MetrologyComplete.Tolerances.Item(4).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 24.5)
-        Me.MetrologyComplete.Tolerances.Item(4).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 25.5)
+        Me.MetrologyComplete.Tolerances.Item(4).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMin, 6.15)
+        Me.MetrologyComplete.Tolerances.Item(4).Control(Matrox.ActiveMIL.Metrology.MetInquireAndControlConstants.metValueMax, 6.35)
         '
         'ModelFinder
         '
@@ -275,6 +275,12 @@ Partial Class frmExample
         Me.Calibration.Size = New System.Drawing.Size(32, 32)
         Me.Calibration.TabIndex = 18
         Me.Calibration.Visible = False
+        For Row As Integer = 0 To 3
+            For Column As Integer = 0 To 3
+                Me.Calibration.CalibrationPoints.Add(Column * 100, Row * 80, Column * 25, Row * 20, 0)
+            Next
+        Next
+        Me.Calibration.CalibratePoints()
         '
         'frmExample
         '

@@ -54,14 +54,26 @@ namespace Tools
                 centerY = (image.SizeY - 1) / 2.0;
                 FitCamera(Geometry.Homography(world, pixels));
             }
-            else
-            {
-                toWorldX = Geometry.FitCubic(pixels, world.Select(w => w[0]));
-                toWorldY = Geometry.FitCubic(pixels, world.Select(w => w[1]));
-                toPixelX = Geometry.FitCubic(world, pixels.Select(p => p[0]));
-                toPixelY = Geometry.FitCubic(world, pixels.Select(p => p[1]));
-            }
+            else FitPolynomial(pixels, world);
             IsCalibrated = true;
+        }
+
+        /// <summary>The pixel and world positions CalibratePoints fits.</summary>
+        public CalibrationPointList CalibrationPoints { get; } = new CalibrationPointList();
+
+        /// <summary>Fits the polynomial model to the calibration points (at least 16, four distinct values each way).</summary>
+        public void CalibratePoints()
+        {
+            FitPolynomial(CalibrationPoints.Pixels, CalibrationPoints.World);
+            IsCalibrated = true;
+        }
+
+        private void FitPolynomial(List<double[]> pixels, List<double[]> world)
+        {
+            toWorldX = Geometry.FitCubic(pixels, world.Select(w => w[0]));
+            toWorldY = Geometry.FitCubic(pixels, world.Select(w => w[1]));
+            toPixelX = Geometry.FitCubic(world, pixels.Select(p => p[0]));
+            toPixelY = Geometry.FitCubic(world, pixels.Select(p => p[1]));
         }
 
         /// <summary>
@@ -221,6 +233,19 @@ namespace Tools
                 }
             }
             return steps.Keys.ToList();
+        }
+    }
+
+    /// <summary>Pairs of a pixel position and the world position it shows, numbered from 1.</summary>
+    public class CalibrationPointList
+    {
+        internal readonly List<double[]> Pixels = new List<double[]>(), World = new List<double[]>();
+
+        public int Add(double PixelX = 0, double PixelY = 0, double WorldX = 0, double WorldY = 0, double WorldZ = 0)
+        {
+            Pixels.Add(new[] { PixelX, PixelY });
+            World.Add(new[] { WorldX, WorldY });
+            return Pixels.Count;
         }
     }
 

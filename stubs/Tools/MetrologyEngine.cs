@@ -15,6 +15,8 @@ namespace Tools
     [Guid("b247333c-5770-42a4-93dd-55d94988601d")]
     public class MetrologyEngine
     {
+        public MetrologyEngine() { Features.GlobalFrame.Position.Owner = this; }
+
         public object Image { get; set; }
 
         public MetrologyFeatureList Features { get; } = new MetrologyFeatureList();
@@ -163,6 +165,8 @@ namespace Tools
         public double Y { get; set; }
         public double Angle { get; set; }
 
+        internal MetrologyEngine Owner;
+
         /// <summary>Places the frame on the occurrence at Index that the model finder control found (the model's centre and angle).</summary>
         public void PositionFromResult(object ResultControl, int Index, MetPositionFromResultOptionConstants Option)
         {
@@ -170,6 +174,15 @@ namespace Tools
             X = occurrence.PositionX;
             Y = occurrence.PositionY;
             Angle = occurrence.Angle;
+            // The model finder reports pixels: a calibrated image's frame is in world units.
+            var calibration = CalibrationEngine.Of(Owner.Image);
+            if (calibration == null) return;
+            double a = Angle * Math.PI / 180;
+            var origin = calibration.ToWorld(X, Y);
+            var along = calibration.ToWorld(X + Math.Cos(a), Y - Math.Sin(a));
+            X = origin[0];
+            Y = origin[1];
+            Angle = Math.Atan2(origin[1] - along[1], along[0] - origin[0]) * 180 / Math.PI;
         }
     }
 

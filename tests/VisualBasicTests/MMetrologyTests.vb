@@ -43,29 +43,30 @@ Public Class MMetrologyTests
         AssertNear({5.3}, {Double.Parse(Rows(Driver)(1)(2))}, 0.3)
         Assert.True(Drawn(Driver.Snapshot("Display"), Color.Lime, 168, 172, 190))
 
-        ' Hook.tif: the hook turned 8 degrees counter-clockwise about (165, 125), 5 pixels right of and below
-        ' where the regions expect it: holes of radius 18 and 25 pixels 85 apart, a bar 24 pixels thick.
+        ' Hook.tif, a quarter of a millimetre a pixel: the hook turned 8 degrees counter-clockwise about (165, 125),
+        ' 5 pixels right of and below where the regions expect it: holes of radius 4.5 and 6.25 mm 21.25 mm apart,
+        ' a bar 6 mm thick.
         Driver.Click("cmdNext")
         Driver.Click("cmdNext")
         Driver.Click("cmdNext")
-        AssertNear({18, 25}, Values(Driver).Take(2).ToArray(), 0.1)
+        AssertNear({4.5, 6.25}, Values(Driver).Take(2).ToArray(), 0.03)
         Driver.Click("cmdNext")
         Dim Tolerances As String()() = Rows(Driver)
         Assert.Equal({"Distance Tolerance:", "Distance Tolerance:", "Parallelism Tolerance:", "Parallelism Tolerance:",
                       "Distance Tolerance:", "Distance Tolerance:", "Radius Tolerance:", "Radius Tolerance:"}, Tolerances.Select(Function(Row) Row(0)).ToArray())
         Assert.Equal("Failed", Tolerances(4)(2))
-        AssertNear({24.24}, {Double.Parse(Tolerances(5)(2))}, 0.1)
+        AssertNear({6.06}, {Double.Parse(Tolerances(5)(2))}, 0.02)
 
         ' The hook found, the regions follow it: the bar is now measured square across.
         Driver.Click("cmdNext")
         Assert.StartsWith("An image model has been defined and found", Driver.Text("lblComment"))
         Driver.Click("cmdNext")
         Driver.Click("cmdNext")
-        AssertNear({18, 25, 127, 127}, Values(Driver).Take(4).ToArray(), 0.5)
+        AssertNear({4.5, 6.25, 31.75, 31.75}, Values(Driver).Take(4).ToArray(), 0.15)
         Driver.Click("cmdNext")
         Tolerances = Rows(Driver)
         Assert.All(Enumerable.Range(0, 4).Select(Function(K) Tolerances(2 * K)(2)), Sub(Status) Assert.Equal("Passed", Status))
-        AssertNear({85, 0, 24, 25}, Enumerable.Range(0, 4).Select(Function(K) Double.Parse(Tolerances(2 * K + 1)(2))).ToArray(), 0.1)
+        AssertNear({21.25, 0, 6, 6.25}, Enumerable.Range(0, 4).Select(Function(K) Double.Parse(Tolerances(2 * K + 1)(2))).ToArray(), 0.03)
 
         Driver.Click("cmdNext")
         Assert.Empty(Rows(Driver))
