@@ -24,7 +24,7 @@ namespace Tools
 
         public CoordinateSystemEngine CoordinateSystem { get; } = new CoordinateSystemEngine();
 
-        public bool IsCalibrated { get; private set; }
+        internal bool IsCalibrated { get; private set; }
 
         private double[] toWorldX, toWorldY, toPixelX, toPixelY;
         private double focal, centerX, centerY;

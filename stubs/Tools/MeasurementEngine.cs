@@ -201,7 +201,7 @@ namespace Tools
         private readonly double[][] edges;
         private readonly CalibrationEngine calibration;
 
-        internal MeasurementResultEngine(MeasurementMarkerEngine marker, double[] edge1, double[] edge2, CalibrationEngine calibration = null)
+        internal MeasurementResultEngine(MeasurementMarkerEngine marker, double[] edge1, double[] edge2, CalibrationEngine calibration)
         {
             this.marker = marker;
             edges = new[] { edge1, edge2 };
