@@ -84,6 +84,7 @@ Partial Class frmExample
         Me.ImageBuffer.Name = "ImageBuffer"
         Me.ImageBuffer.OcxState = CType(resources.GetObject("ImageBuffer.OcxState"), System.Windows.Forms.AxHost.State)
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
+        Me.ImageBuffer.CanGrab = True
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
         '
@@ -94,6 +95,8 @@ Partial Class frmExample
         Me.Digitizer.Name = "Digitizer"
         Me.Digitizer.OcxState = CType(resources.GetObject("Digitizer.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Digitizer.Size = New System.Drawing.Size(32, 32)
+        Me.Digitizer.Image = Me.ImageBuffer
+        Me.Digitizer.GrabMode = CType(2, Matrox.ActiveMIL.DigGrabModeConstants)
         Me.Digitizer.TabIndex = 3
         Me.Digitizer.Visible = False
         '
@@ -104,6 +107,7 @@ Partial Class frmExample
         Me.Display.Name = "Display"
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 392)
+        Me.Display.Image = Me.ImageBuffer
         Me.Display.TabIndex = 5
         '
         'lblStep
@@ -137,6 +141,9 @@ Partial Class frmExample
         Me.GraphicContext2.Name = "GraphicContext2"
         Me.GraphicContext2.OcxState = CType(resources.GetObject("GraphicContext2.OcxState"), System.Windows.Forms.AxHost.State)
         Me.GraphicContext2.Size = New System.Drawing.Size(32, 32)
+        Me.GraphicContext2.Image = Me.ImageDoubleBuffering2
+        Me.GraphicContext2.DrawingRegion.StartX = 8
+        Me.GraphicContext2.DrawingRegion.StartY = 8
         Me.GraphicContext2.TabIndex = 4
         Me.GraphicContext2.Visible = False
         '
@@ -147,6 +154,7 @@ Partial Class frmExample
         Me.ImageProcessing.Name = "ImageProcessing"
         Me.ImageProcessing.OcxState = CType(resources.GetObject("ImageProcessing.OcxState"), System.Windows.Forms.AxHost.State)
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
+        Me.ImageProcessing.Destination1 = Me.ImageBuffer
         Me.ImageProcessing.TabIndex = 9
         Me.ImageProcessing.Visible = False
         '
@@ -157,6 +165,7 @@ Partial Class frmExample
         Me.ImageDoubleBuffering1.Name = "ImageDoubleBuffering1"
         Me.ImageDoubleBuffering1.OcxState = CType(resources.GetObject("ImageDoubleBuffering1.OcxState"), System.Windows.Forms.AxHost.State)
         Me.ImageDoubleBuffering1.Size = New System.Drawing.Size(32, 32)
+        Me.ImageDoubleBuffering1.CanGrab = True
         Me.ImageDoubleBuffering1.TabIndex = 10
         Me.ImageDoubleBuffering1.Visible = False
         '
@@ -167,6 +176,7 @@ Partial Class frmExample
         Me.ImageDoubleBuffering2.Name = "ImageDoubleBuffering2"
         Me.ImageDoubleBuffering2.OcxState = CType(resources.GetObject("ImageDoubleBuffering2.OcxState"), System.Windows.Forms.AxHost.State)
         Me.ImageDoubleBuffering2.Size = New System.Drawing.Size(32, 32)
+        Me.ImageDoubleBuffering2.CanGrab = True
         Me.ImageDoubleBuffering2.TabIndex = 11
         Me.ImageDoubleBuffering2.Visible = False
         '
@@ -177,6 +187,9 @@ Partial Class frmExample
         Me.GraphicContext1.Name = "GraphicContext1"
         Me.GraphicContext1.OcxState = CType(resources.GetObject("GraphicContext1.OcxState"), System.Windows.Forms.AxHost.State)
         Me.GraphicContext1.Size = New System.Drawing.Size(32, 32)
+        Me.GraphicContext1.Image = Me.ImageDoubleBuffering1
+        Me.GraphicContext1.DrawingRegion.StartX = 8
+        Me.GraphicContext1.DrawingRegion.StartY = 8
         Me.GraphicContext1.TabIndex = 12
         Me.GraphicContext1.Visible = False
         '

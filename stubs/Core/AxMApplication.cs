@@ -1,8 +1,11 @@
-// Stand-in for the imaging library's application control: where the example images are, and the
-// application timer.
+// Stand-in for the imaging library's application control: where the example images are, the
+// application timer, and the objects that programs create by name.
 using System;
 using System.Diagnostics;
 using System.IO;
+using System.Linq;
+using System.Runtime.InteropServices;
+using System.Threading;
 using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
@@ -13,7 +16,9 @@ namespace AxMatrox.ActiveMIL
         /// The folder of the example images, ending in a path separator: EXAMPLE_IMAGES_PATH where it
         /// is set, else the stubs/images folder found above the program.
         /// </summary>
-        public string ActiveMILImagesPath
+        public string ActiveMILImagesPath { get { return ImagesPath; } }
+
+        internal static string ImagesPath
         {
             get
             {
@@ -26,20 +31,46 @@ namespace AxMatrox.ActiveMIL
         }
 
         public ApplicationTimer Timer { get; } = new ApplicationTimer();
+
+        /// <summary>Creates the object whose class carries the name (for example "MIL.Image").</summary>
+        public object CreateObject(string ObjectName, bool Allocate)
+        {
+            var type = typeof(AxMApplication).Assembly.GetTypes()
+                .FirstOrDefault(t => t.GetCustomAttributes(typeof(ProgIdAttribute), false).Cast<ProgIdAttribute>().Any(p => p.Value == ObjectName));
+            if (type == null) throw new COMException("No object is named " + ObjectName + ".");
+            return Activator.CreateInstance(type);
+        }
     }
 }
 
 namespace Matrox.ActiveMIL
 {
-    /// <summary>The application timer: Read gives the seconds since the last Reset.</summary>
+    /// <summary>The application that programs create by name or with New.</summary>
+    [ProgId("MIL.Application")]
+    public class MApplication : AxMatrox.ActiveMIL.AxMApplication
+    {
+    }
+
+    /// <summary>
+    /// The application timer: Read gives the seconds since the last Reset. With UseGlobal it reads
+    /// the one timer that all applications of the process share.
+    /// </summary>
     public class ApplicationTimer
     {
-        private readonly Stopwatch clock = Stopwatch.StartNew();
+        private static readonly Stopwatch Global = Stopwatch.StartNew();
+        private readonly Stopwatch own = Stopwatch.StartNew();
+
+        public bool UseGlobal { get; set; }
 
         public AppTimerSynchronizationModeConstants SynchronizationMode { get; set; }
 
-        public void Reset() { clock.Restart(); }
+        private Stopwatch Clock { get { return UseGlobal ? Global : own; } }
 
-        public double Read() { return clock.Elapsed.TotalSeconds; }
+        public void Reset() { Clock.Restart(); }
+
+        public double Read() { return Clock.Elapsed.TotalSeconds; }
+
+        /// <summary>Waits the given number of seconds (nothing when it is not positive).</summary>
+        public void Wait(double Delay) { if (Delay > 0) Thread.Sleep(TimeSpan.FromSeconds(Delay)); }
     }
 }

@@ -11,6 +11,9 @@ namespace AxMatrox.ActiveMIL
         [Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public AxHost.State OcxState { get; set; }
 
+        /// <summary>The object behind the control: the control itself.</summary>
+        public object GetOcx() { return this; }
+
         public virtual void BeginInit() { }
 
         public virtual void EndInit() { }

@@ -43,7 +43,8 @@ namespace AxMatrox.ActiveMIL
         private void OnImageModified(object sender, EventArgs e)
         {
             FitOverlay();
-            if (InvokeRequired && IsHandleCreated) BeginInvoke(new MethodInvoker(Invalidate));
+            if (InvokeRequired && IsHandleCreated)
+                try { BeginInvoke(new MethodInvoker(Invalidate)); } catch (InvalidOperationException) { } // closed meanwhile
             else Invalidate();
             if (UpdateSynchronizationMode == DispSynchronizationModeConstants.dispSynchronizationModeAutomatic && !InvokeRequired) Update();
         }

@@ -7,7 +7,7 @@ using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
-    public class AxMImage : AxMControl
+    public class AxMImage : AxMControl, IImage
     {
         private double[] data;
         private int sizeX, sizeY, bands = 1, depth = 8;
@@ -20,6 +20,11 @@ namespace AxMatrox.ActiveMIL
 
         /// <summary>The largest value the pixels hold, where the caller knows it.</summary>
         public int MaximumPixelValue { get; set; }
+
+        /// <summary>What the buffer may be used for; every buffer here can do all of it.</summary>
+        public bool CanGrab { get; set; }
+        public bool CanDisplay { get; set; }
+        public bool CanProcess { get; set; }
 
         public object ParentImage { get { return parent; } set { parent = (AxMImage)value; } }
 
@@ -164,6 +169,12 @@ namespace AxMatrox.ActiveMIL
 
 namespace Matrox.ActiveMIL
 {
+    /// <summary>The image buffer that programs create by name.</summary>
+    [System.Runtime.InteropServices.ProgId("MIL.Image")]
+    public class MImage : AxMatrox.ActiveMIL.AxMImage
+    {
+    }
+
     /// <summary>The region of its parent that a child image shows.</summary>
     public class ChildRegion
     {

@@ -31,6 +31,7 @@ namespace Matrox.ActiveMIL
     {
         M_SYNCHRONOUS = 1,
         appTimerSynchronizationHost = M_SYNCHRONOUS,
+        Microsecond = M_SYNCHRONOUS,
     }
 
     public enum DispSynchronizationModeConstants
@@ -42,5 +43,28 @@ namespace Matrox.ActiveMIL
     {
         M_DEFAULT = 0x10000000,
         M_OVERLAY_CLEAR = 1,
+    }
+
+    /// <summary>Grab modes; the programs give the asynchronous ones as numbers (2, and 3 for queued grabs).</summary>
+    public enum DigGrabModeConstants
+    {
+        digSynchronous = 1,
+    }
+
+    public enum DigGrabWaitConstants
+    {
+        M_GRAB_END = 3,
+        End = M_GRAB_END,
+    }
+
+    public enum ThrStateConstants
+    {
+        M_SIGNALED = 16,
+        M_NOT_SIGNALED = 32,
+    }
+
+    public enum ThrWaitOptionConstants
+    {
+        M_EVENT_WAIT = 536870912,
     }
 }

@@ -12,3 +12,43 @@ namespace Matrox.ActiveMIL
     {
     }
 }
+
+namespace Matrox.ActiveMIL
+{
+    /// <summary>An image buffer as the programs reach it through its interface.</summary>
+    public interface IImage
+    {
+        int SizeX { get; set; }
+        int SizeY { get; set; }
+        int NumberOfBands { get; set; }
+        bool CanGrab { get; set; }
+        bool CanDisplay { get; set; }
+        bool CanProcess { get; set; }
+        void Allocate();
+        void Free();
+    }
+
+    public interface IGraphicContext
+    {
+        void Text(string String);
+    }
+
+    public interface IDigitizer
+    {
+        object Image { get; set; }
+        bool IsAllocated { get; }
+        int SizeX { get; }
+        int SizeY { get; }
+        int NumberOfBands { get; }
+        bool GrabInProgress { get; }
+        void Allocate();
+        void Grab();
+        void GrabContinuous();
+        void Halt();
+    }
+
+    public interface IThreadingEvent
+    {
+        void SetState(ThrStateConstants State);
+    }
+}

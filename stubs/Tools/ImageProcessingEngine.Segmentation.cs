@@ -151,5 +151,12 @@ namespace Tools
             AxMImage source = Image(Source1), other = Image(Source2);
             Write(Image(Destination1), source, (b, x, y) => (long)source[b, x, y] & (long)other[b, x, y]);
         }
+
+        /// <summary>Destination1 takes the bitwise Not of Source1: its largest value less the pixel.</summary>
+        public void Not()
+        {
+            var source = Image(Source1);
+            Write(Image(Destination1), source, (b, x, y) => source.MaxValue - source[b, x, y]);
+        }
     }
 }
