@@ -77,6 +77,9 @@ Partial Class frmExample
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 640
+        Me.ImageBuffer.SizeY = 480
+        Me.ImageBuffer.CanGrab = True
         '
         'Digitizer
         '
@@ -87,6 +90,7 @@ Partial Class frmExample
         Me.Digitizer.Size = New System.Drawing.Size(32, 32)
         Me.Digitizer.TabIndex = 3
         Me.Digitizer.Visible = False
+        Me.Digitizer.Image = Me.ImageBuffer
         '
         'GraphicContext
         '
@@ -97,6 +101,8 @@ Partial Class frmExample
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.DrawingRegion.StartX = 8
+        Me.GraphicContext.DrawingRegion.StartY = 8
         '
         'Display
         '
@@ -106,6 +112,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 392)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'lblStep
         '

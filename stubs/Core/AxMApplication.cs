@@ -1,17 +1,32 @@
 // Stand-in for the imaging library's application control: where the example images are, the
 // application timer, and the objects that programs create by name.
 using System;
+using System.Collections;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
+using System.Reflection;
+using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 using System.Threading;
 using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
-    public class AxMApplication : AxMControl
+    public class AxMApplication : AxMControl, IApplication
     {
+        /// <summary>
+        /// Makes New MApplication create an application control behind the COM wrapper. The runtime
+        /// keeps the factories of COM classes in ExtensibleClassFactory, filled from the static
+        /// constructor of a class derived from them; MApplication is the COM class itself, so its
+        /// factory goes in directly.
+        /// </summary>
+        static AxMApplication()
+        {
+            var factories = typeof(ExtensibleClassFactory).GetField("hashtable", BindingFlags.NonPublic | BindingFlags.Static)?.GetValue(null) as Hashtable;
+            if (factories != null) factories[typeof(MApplication)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMApplication()));
+        }
+
         /// <summary>
         /// The folder of the example images, ending in a path separator: EXAMPLE_IMAGES_PATH where it
         /// is set, else the stubs/images folder found above the program.
@@ -45,10 +60,22 @@ namespace AxMatrox.ActiveMIL
 
 namespace Matrox.ActiveMIL
 {
-    /// <summary>The application that programs create by name or with New.</summary>
-    [ProgId("MIL.Application")]
-    public class MApplication : AxMatrox.ActiveMIL.AxMApplication
+    /// <summary>The application's members that programs reach through MApplication.</summary>
+    [ComVisible(true), Guid("0D5A1C27-5E0B-4C8E-9B47-3A1F6E2D8C01"), InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
+    public interface IApplication
     {
+        ApplicationTimer Timer { get; }
+    }
+
+    /// <summary>
+    /// The application that programs create by name or with New. Programs release it as the COM
+    /// object it is (Marshal.ReleaseComObject), so it is one: the runtime's wrapper around the COM
+    /// face of an application control (see AxMApplication's static constructor).
+    /// </summary>
+    [ComImport, Guid("0D5A1C27-5E0B-4C8E-9B47-3A1F6E2D8C02"), ClassInterface(ClassInterfaceType.None), ProgId("MIL.Application")]
+    public class MApplication : IApplication
+    {
+        public virtual extern ApplicationTimer Timer { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }
     }
 
     /// <summary>
