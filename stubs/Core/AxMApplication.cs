@@ -47,7 +47,7 @@ namespace AxMatrox.ActiveMIL
 
         public ApplicationTimer Timer { get; } = new ApplicationTimer();
 
-        /// <summary>Creates the object whose class carries the name (for example "MIL.Image").</summary>
+        /// <summary>Creates the object whose class carries the name as its ProgId.</summary>
         public object CreateObject(string ObjectName, bool Allocate)
         {
             var type = typeof(AxMApplication).Assembly.GetTypes()

@@ -1,5 +1,5 @@
 // Stand-in for the imaging library's core object interfaces that the tool interop parts name as
-// property types.
+// property types and the programs reach objects through.
 [assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tools")]
 
 namespace Matrox.ActiveMIL
@@ -11,10 +11,7 @@ namespace Matrox.ActiveMIL
     public interface LUTs
     {
     }
-}
 
-namespace Matrox.ActiveMIL
-{
     /// <summary>An image buffer as the programs reach it through its interface.</summary>
     public interface IImage
     {
