@@ -12,7 +12,7 @@ using Matrox.ActiveMIL;
 
 namespace Matrox.MatroxImagingLibrary
 {
-    public static class MIL
+    public static partial class MIL
     {
         public static readonly MIL_ID M_NULL = new MIL_ID(0);
 
@@ -72,9 +72,12 @@ namespace Matrox.MatroxImagingLibrary
         public static void MappAllocDefault(long InitFlag, ref MIL_ID ApplicationId, ref MIL_ID SystemId, ref MIL_ID DisplayId, ref MIL_ID DigitizerId, ref MIL_ID ImageId)
         {
             ApplicationId = Add(new AxMApplication());
-            SystemId = Add(new AxMSystem());
-            var digitizer = new AxMDigitizer();
-            DigitizerId = Add(digitizer);
+            var system = new AxMSystem();
+            SystemId = Add(system);
+            // Grabs are queued: a grab returns at once, so hooks can queue the next grab.
+            var digitizer = new AxMDigitizer { GrabMode = (DigGrabModeConstants)3 };
+            if (system.NumberOfDigitizers > 0) { digitizer.Allocate(); DigitizerId = Add(digitizer); }
+            else Error("the system has no digitizer.");
             var image = new AxMImage { SizeX = digitizer.SizeX, SizeY = digitizer.SizeY };
             image.Allocate();
             ImageId = Add(image);
@@ -110,7 +113,7 @@ namespace Matrox.MatroxImagingLibrary
             {
                 case M_TIMER_READ: Time = timer.Read(); break;
                 case M_TIMER_RESET: timer.Reset(); Time = 0; break;
-                case M_TIMER_WAIT: if (Time > 0) Thread.Sleep(TimeSpan.FromSeconds(Time)); break;
+                case M_TIMER_WAIT: timer.Wait(Time); break;
             }
         }
 
