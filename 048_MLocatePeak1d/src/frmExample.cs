@@ -140,6 +140,7 @@ namespace MLocatePeak1d {
 			this.Display.Location = new System.Drawing.Point(8, 67);
 			this.Display.Name = "Display";
 			this.Display.OcxState = ((System.Windows.Forms.AxHost.State)(resources.GetObject("Display.OcxState")));
+			this.Display.Image = this.ImageSource;
 			this.Display.Size = new System.Drawing.Size(480, 384);
 			this.Display.TabIndex = 23;
 			// 
@@ -169,6 +170,7 @@ namespace MLocatePeak1d {
 			this.ImagePositions.Location = new System.Drawing.Point(494, 253);
 			this.ImagePositions.Name = "ImagePositions";
 			this.ImagePositions.OcxState = ((System.Windows.Forms.AxHost.State)(resources.GetObject("ImagePositions.OcxState")));
+			this.ImagePositions.DataDepth = 16;
 			this.ImagePositions.Size = new System.Drawing.Size(32, 32);
 			this.ImagePositions.TabIndex = 20;
 			this.ImagePositions.Visible = false;
@@ -209,6 +211,9 @@ namespace MLocatePeak1d {
 			this.ImageProcessing1.Location = new System.Drawing.Point(494, 291);
 			this.ImageProcessing1.Name = "ImageProcessing1";
 			this.ImageProcessing1.OcxState = ((System.Windows.Forms.AxHost.State)(resources.GetObject("ImageProcessing1.OcxState")));
+			this.ImageProcessing1.Source1 = this.ImageSource;
+			this.ImageProcessing1.Destination1 = this.ImagePositions;
+			this.ImageProcessing1.Destination2 = this.ImageIntensity;
 			this.ImageProcessing1.Size = new System.Drawing.Size(32, 32);
 			this.ImageProcessing1.TabIndex = 25;
 			this.ImageProcessing1.Visible = false;
@@ -219,6 +224,8 @@ namespace MLocatePeak1d {
 			this.ImageProcessing2.Location = new System.Drawing.Point(532, 291);
 			this.ImageProcessing2.Name = "ImageProcessing2";
 			this.ImageProcessing2.OcxState = ((System.Windows.Forms.AxHost.State)(resources.GetObject("ImageProcessing2.OcxState")));
+			this.ImageProcessing2.Source1 = this.ImagePositions;
+			this.ImageProcessing2.Destination1 = this.ImagePositions;
 			this.ImageProcessing2.Size = new System.Drawing.Size(32, 32);
 			this.ImageProcessing2.TabIndex = 26;
 			this.ImageProcessing2.Visible = false;
@@ -410,7 +417,7 @@ namespace MLocatePeak1d {
 						lblComment.Update();
 						// Calculate useful maxima
 						ImageProcessing2.CalculateStats((Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants)(Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants.M_POS_MIN_POINT|
-							Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants.M_POS_MAX_POINT), Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.M_GREATER, 65535.0, 0.0);
+							Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants.M_POS_MAX_POINT), Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impLessThan, 65535.0, 0.0);
 						ImageExtremeMinimum = Convert.ToInt32(ImageProcessing2.Results.Stats.Minimum);
 						ImageExtremeMaximum = Convert.ToInt32(ImageProcessing2.Results.Stats.Maximum);
 
@@ -425,7 +432,7 @@ namespace MLocatePeak1d {
 						// Adjust Display size before displaying
 						ExampleHelpers.AdjustFormFromImage(this, ImageDestination, "", 1.0, 1.0);
 						// Clip to nearest specified value
-						ImageProcessing2.Clip(Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.M_LESS, ImageExtremeMaximum, 0, ImageExtremeMaximum, 0);
+						ImageProcessing2.Clip(Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impGreaterThan, ImageExtremeMaximum, 0, ImageExtremeMaximum, 0);
 						// Subtract the image minimum
 						ImageProcessing2.Source2 = ImageExtremeMinimum;
 						// Subtracting the minimum and then dividing maps the range into 8 bits.

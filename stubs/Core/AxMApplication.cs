@@ -78,11 +78,19 @@ namespace Matrox.ActiveMIL
         public virtual extern ApplicationTimer Timer { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }
     }
 
+    public interface IApplicationTimer
+    {
+        AppTimerSynchronizationModeConstants SynchronizationMode { get; set; }
+        void Reset();
+        double Read();
+        void Wait(double Delay);
+    }
+
     /// <summary>
     /// The application timer: Read gives the seconds since the last Reset. With UseGlobal it reads
     /// the one timer that all applications of the process share.
     /// </summary>
-    public class ApplicationTimer
+    public class ApplicationTimer : IApplicationTimer
     {
         private static readonly Stopwatch Global = Stopwatch.StartNew();
         private readonly Stopwatch own = Stopwatch.StartNew();

@@ -159,11 +159,18 @@ namespace AxMatrox.ActiveMIL
                         yield return Tuple.Create(b, x, y);
         }
 
+        /// <summary>A file's size, or an AVI file's number of frames and frame rate.</summary>
         public int FileInquire(string FileName, ImParameterConstants Parameter)
         {
+            if (Parameter == ImParameterConstants.M_NUMBER_OF_IMAGES) return AviFile.Read(FileName).Frames.Count;
+            if (Parameter == ImParameterConstants.M_FRAME_RATE) return (int)Math.Round(AviFile.Read(FileName).FrameRate);
             var file = ImageFile.Read(FileName);
             return Parameter == ImParameterConstants.M_SIZE_X ? file.SizeX : file.SizeY;
         }
+
+        /// <summary>The buffer's identifier for code outside the controls; each buffer has its own.</summary>
+        public int MilID { get; } = System.Threading.Interlocked.Increment(ref lastId);
+        private static int lastId;
     }
 }
 

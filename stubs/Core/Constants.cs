@@ -13,6 +13,9 @@ namespace Matrox.ActiveMIL
         imSizeX = M_SIZE_X,
         M_SIZE_Y = 1537,
         imSizeY = M_SIZE_Y,
+        M_NUMBER_OF_IMAGES = 1538,
+        M_NUMBER_OF_IMAGE = M_NUMBER_OF_IMAGES,
+        M_FRAME_RATE = 1539,
     }
 
     public enum ImBandConstants
@@ -32,11 +35,14 @@ namespace Matrox.ActiveMIL
         M_SYNCHRONOUS = 1,
         appTimerSynchronizationHost = M_SYNCHRONOUS,
         Microsecond = M_SYNCHRONOUS,
+        M_NONE = 0x8000000,
+        M_DEFAULT = 0x10000000,
     }
 
     public enum DispSynchronizationModeConstants
     {
         dispSynchronizationModeAutomatic = 1,
+        M_REALTIME = dispSynchronizationModeAutomatic,
     }
 
     public enum DispClearOverlayConstants

@@ -112,6 +112,9 @@ namespace Tools
 
         public int Count { get { return values.Length; } }
 
+        /// <summary>The extremes that CalculateStats found.</summary>
+        public StatsResult Stats { get; internal set; } = new StatsResult();
+
         public object Item(int Index) { return values[Index]; }
 
         public System.Collections.IEnumerator GetEnumerator() { return values.GetEnumerator(); }
