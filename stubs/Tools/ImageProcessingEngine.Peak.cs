@@ -74,7 +74,7 @@ namespace Tools
         {
             var image = Image(source);
             if (image != null) return (b, x, y) => image[Math.Min(b, image.NumberOfBands - 1), x, y];
-            double value = Convert.ToDouble(source);
+            double value = System.Convert.ToDouble(source);
             return (b, x, y) => value;
         }
 
