@@ -96,6 +96,9 @@
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.TabStop = False
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 640
+        Me.ImageBuffer.SizeY = 480
+        Me.ImageBuffer.CanGrab = True
         '
         'Digitizer
         '
@@ -107,6 +110,9 @@
         Me.Digitizer.TabIndex = 3
         Me.Digitizer.TabStop = False
         Me.Digitizer.Visible = False
+        Me.Digitizer.Image = Me.ImageBuffer
+        Me.Digitizer.ScaleX = 0.5
+        Me.Digitizer.ScaleY = 0.5
         '
         'GraphicContext
         '
@@ -118,6 +124,8 @@
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.TabStop = False
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.DrawingRegion.StartX = 8
+        Me.GraphicContext.DrawingRegion.StartY = 8
         '
         'Display
         '
@@ -128,6 +136,7 @@
         Me.Display.Size = New System.Drawing.Size(480, 264)
         Me.Display.TabIndex = 5
         Me.Display.TabStop = False
+        Me.Display.Image = Me.ImageBuffer
         '
         'cmdNext
         '

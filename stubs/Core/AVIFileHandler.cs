@@ -46,15 +46,12 @@ namespace Matrox.ActiveMIL
             file.ReadOnly = Operation == AVIOpenOperationConstants.M_READ;
         }
 
-        /// <summary>Adds the image as the next frame; the first frame sets the size and the rate.</summary>
+        /// <summary>Adds the image as the next frame (the first sets the size); the file takes the last rate given.</summary>
         public void Write(object Image, double FrameRate)
         {
             var image = Resolve(Image);
-            if (file.Frames.Count == 0)
-            {
-                file.SizeX = image.SizeX; file.SizeY = image.SizeY; file.Bands = image.NumberOfBands == 3 ? 3 : 1;
-                file.FrameRate = FrameRate > 0 ? FrameRate : 30;
-            }
+            if (file.Frames.Count == 0) { file.SizeX = image.SizeX; file.SizeY = image.SizeY; file.Bands = image.NumberOfBands == 3 ? 3 : 1; }
+            if (FrameRate > 0) file.FrameRate = FrameRate;
             var frame = new byte[file.FrameBytes];
             for (int y = 0; y < Math.Min(file.SizeY, image.SizeY); y++)
                 for (int x = 0; x < Math.Min(file.SizeX, image.SizeX); x++)
@@ -99,7 +96,7 @@ namespace Matrox.ActiveMIL
     internal class AviFile
     {
         public int SizeX, SizeY, Bands = 1;
-        public double FrameRate;
+        public double FrameRate = 30;
         public bool ReadOnly;
         public readonly List<byte[]> Frames = new List<byte[]>();
 

@@ -48,7 +48,7 @@ namespace AxMatrox.ActiveMIL
         public ApplicationTimer Timer { get; } = new ApplicationTimer();
 
         /// <summary>Creates the object whose class carries the name as its ProgId.</summary>
-        public object CreateObject(string ObjectName, bool Allocate)
+        public object CreateObject(string ObjectName, bool Allocate = false)
         {
             var type = typeof(AxMApplication).Assembly.GetTypes()
                 .FirstOrDefault(t => t.GetCustomAttributes(typeof(ProgIdAttribute), false).Cast<ProgIdAttribute>().Any(p => p.Value == ObjectName));

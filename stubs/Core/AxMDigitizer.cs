@@ -14,9 +14,10 @@ using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
-    public class AxMDigitizer : AxMControl, IDigitizer
+    public partial class AxMDigitizer : AxMControl, IDigitizer
     {
-        private const double FramePeriod = 1.0 / 30, ActiveTime = FramePeriod * 0.75;
+        internal const double FramePeriod = 1.0 / 30;
+        private const double ActiveTime = FramePeriod * 0.75;
         private static readonly Stopwatch Time = Stopwatch.StartNew();
         private static ImageFile scene;
 

@@ -7,7 +7,7 @@ using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
-    public class AxMImage : AxMControl, IImage
+    public partial class AxMImage : AxMControl, IImage
     {
         private double[] data;
         private int sizeX, sizeY, bands = 1, depth = 8;
@@ -117,7 +117,7 @@ namespace AxMatrox.ActiveMIL
         public void Copy(object Source, ImBandConstants Band = ImBandConstants.M_ALL_BANDS)
         {
             var source = (AxMImage)Source;
-            Fill(source.SizeX, source.SizeY, source.NumberOfBands, (b, x, y) => source[b, x, y]);
+            Fill(source.SizeX, source.SizeY, source.NumberOfBands, (b, x, y) => Compressed(source[b, x, y]));
         }
 
         private void Fill(int sizeX, int sizeY, int bands, Func<int, int, int, double> value)

@@ -12,6 +12,12 @@ namespace AxMatrox.ActiveMIL
 
         public ThreadingEvents Events { get; } = new ThreadingEvents();
 
+        /// <summary>The settings of the library's threads, by number.</summary>
+        public ThreadList Threads { get; } = new ThreadList();
+
+        /// <summary>A software trigger: nothing here waits for one, so it returns at once.</summary>
+        public void Wait(ThrWaitOptionConstants Operation) { }
+
         /// <summary>Waits until the event of that number is signalled, or the timeout (ms; 0x10000000: none) passes.</summary>
         public void Wait(ThrWaitOptionConstants Operation, int EventIndex, int Timeout)
         {
@@ -44,6 +50,21 @@ namespace Matrox.ActiveMIL
         {
             lock (events) { if (Index == -1) events.Clear(); else events.Remove(Index); }
         }
+    }
+
+    public class ThreadList
+    {
+        private readonly Dictionary<int, ThreadSettings> threads = new Dictionary<int, ThreadSettings>();
+
+        public ThreadSettings this[int Index]
+        {
+            get { lock (threads) return threads.TryGetValue(Index, out var settings) ? settings : threads[Index] = new ThreadSettings(); }
+        }
+    }
+
+    public class ThreadSettings
+    {
+        public ThrBusMasterCopyModeConstants BusMasterCopyMode { get; set; }
     }
 
     public class ThreadingEvent : IThreadingEvent

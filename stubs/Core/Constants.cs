@@ -35,6 +35,7 @@ namespace Matrox.ActiveMIL
         M_SYNCHRONOUS = 1,
         appTimerSynchronizationHost = M_SYNCHRONOUS,
         Microsecond = M_SYNCHRONOUS,
+        M_ASYNCHRONOUS = 2,
         M_NONE = 0x8000000,
         M_DEFAULT = 0x10000000,
     }
@@ -72,5 +73,11 @@ namespace Matrox.ActiveMIL
     public enum ThrWaitOptionConstants
     {
         M_EVENT_WAIT = 536870912,
+        M_THREAD_SOFTWARE_TRIGGER = 4,
+    }
+
+    public enum ThrBusMasterCopyModeConstants
+    {
+        M_CONTIGUOUS = 1,
     }
 }

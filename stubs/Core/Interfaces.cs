@@ -23,6 +23,13 @@ namespace Matrox.ActiveMIL
         bool CanProcess { get; set; }
         void Allocate();
         void Free();
+        bool IsAllocated { get; }
+        ImCompressionTypeConstants CompressionType { get; set; }
+        ImLocationConstants Location { get; set; }
+        CompressionAlgorithm JPEGAlgorithm { get; }
+        object JPEG2000Algorithm { get; }
+        void Copy(object Source, ImBandConstants Band = ImBandConstants.M_ALL_BANDS);
+        int FileInquire(string FileName, ImParameterConstants Parameter);
     }
 
     public interface IGraphicContext
