@@ -89,6 +89,7 @@ Partial Class frmExample
         Me.Digitizer.Location = New System.Drawing.Point(496, 176)
         Me.Digitizer.Name = "Digitizer"
         Me.Digitizer.OcxState = CType(resources.GetObject("Digitizer.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Digitizer.Image = Me.ImageBuffer
         Me.Digitizer.Size = New System.Drawing.Size(32, 32)
         Me.Digitizer.TabIndex = 3
         Me.Digitizer.Visible = False
@@ -99,6 +100,10 @@ Partial Class frmExample
         Me.GraphicContextLeft.Location = New System.Drawing.Point(496, 208)
         Me.GraphicContextLeft.Name = "GraphicContextLeft"
         Me.GraphicContextLeft.OcxState = CType(resources.GetObject("GraphicContextLeft.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GraphicContextLeft.Image = Me.Display.OverlayImage
+        Me.GraphicContextLeft.ForegroundColor = System.Drawing.Color.Lime
+        Me.GraphicContextLeft.DrawingRegion.SizeX = 112
+        Me.GraphicContextLeft.DrawingRegion.SizeY = 18
         Me.GraphicContextLeft.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContextLeft.TabIndex = 4
         Me.GraphicContextLeft.Visible = False
@@ -109,6 +114,7 @@ Partial Class frmExample
         Me.Display.Location = New System.Drawing.Point(8, 80)
         Me.Display.Name = "Display"
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.Display.Image = Me.ImageBuffer
         Me.Display.Size = New System.Drawing.Size(480, 400)
         Me.Display.TabIndex = 5
         '
@@ -142,6 +148,10 @@ Partial Class frmExample
         Me.GraphicContextRight.Location = New System.Drawing.Point(496, 240)
         Me.GraphicContextRight.Name = "GraphicContextRight"
         Me.GraphicContextRight.OcxState = CType(resources.GetObject("GraphicContextRight.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GraphicContextRight.Image = Me.Display.OverlayImage
+        Me.GraphicContextRight.ForegroundColor = System.Drawing.Color.Cyan
+        Me.GraphicContextRight.DrawingRegion.SizeX = 112
+        Me.GraphicContextRight.DrawingRegion.SizeY = 18
         Me.GraphicContextRight.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContextRight.TabIndex = 9
         Me.GraphicContextRight.Visible = False

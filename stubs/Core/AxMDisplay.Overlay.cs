@@ -29,6 +29,10 @@ namespace AxMatrox.ActiveMIL
             }
         }
 
+        /// <summary>Whether the overlay is painted over the image.</summary>
+        public bool OverlayVisible { get { return overlayVisible; } set { overlayVisible = value; Invalidate(); } }
+        private bool overlayVisible = true;
+
         /// <summary>Erases the drawings: every overlay pixel takes the key colour.</summary>
         public void ClearOverlay(DispClearOverlayConstants Color = DispClearOverlayConstants.M_DEFAULT)
         {
@@ -49,7 +53,7 @@ namespace AxMatrox.ActiveMIL
 
         private void PaintOverlay(Graphics graphics)
         {
-            if (overlay == null || !overlay.IsAllocated) return;
+            if (overlay == null || !overlay.IsAllocated || !OverlayVisible) return;
             int key = ColorTranslator.ToOle(OverlayKeyColor);
             using (var bitmap = new Bitmap(overlay.SizeX, overlay.SizeY, PixelFormat.Format32bppArgb))
             {

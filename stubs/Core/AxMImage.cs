@@ -7,7 +7,7 @@ using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
-    public class AxMImage : AxMControl, IImage
+    public partial class AxMImage : AxMControl, IImage
     {
         private double[] data;
         private int sizeX, sizeY, bands = 1, depth = 8;

@@ -39,6 +39,16 @@ namespace Matrox.ActiveMIL
         dispSynchronizationModeAutomatic = 1,
     }
 
+    public enum ActiveMILDefaultConstants
+    {
+        M_DEFAULT = 0x10000000,
+    }
+
+    /// <summary>Buffer inquiries and controls; the programs give them as numbers (9000 to 9002: drawing through GDI).</summary>
+    public enum ImInquireAndControlConstants
+    {
+    }
+
     public enum DispClearOverlayConstants
     {
         M_DEFAULT = 0x10000000,

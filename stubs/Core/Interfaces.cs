@@ -23,6 +23,9 @@ namespace Matrox.ActiveMIL
         bool CanProcess { get; set; }
         void Allocate();
         void Free();
+        void Control(ImInquireAndControlConstants Item, ActiveMILDefaultConstants Value);
+        object Inquire(ImInquireAndControlConstants Item);
+        void Modified(int ModificationType, int OffsetX, int OffsetY, int SizeX, int SizeY);
     }
 
     public interface IGraphicContext
