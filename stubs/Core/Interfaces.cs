@@ -30,6 +30,9 @@ namespace Matrox.ActiveMIL
         object JPEG2000Algorithm { get; }
         void Copy(object Source, ImBandConstants Band = ImBandConstants.M_ALL_BANDS);
         int FileInquire(string FileName, ImParameterConstants Parameter);
+        void Control(ImInquireAndControlConstants Item, ActiveMILDefaultConstants Value);
+        object Inquire(ImInquireAndControlConstants Item);
+        void Modified(int ModificationType, int OffsetX, int OffsetY, int SizeX, int SizeY);
     }
 
     public interface IGraphicContext
