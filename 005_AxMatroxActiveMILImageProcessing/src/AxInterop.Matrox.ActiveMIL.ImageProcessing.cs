@@ -716,6 +716,19 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
             ocx.Deinterlace(sourceImagesArray, destinationImagesArray);
         }
 
+        /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.Deinterlace__2"]/*' />
+        public virtual void Deinterlace() {
+            if (ocx == null) { throw new AxHost.InvalidActiveXStateException("Deinterlace", AxHost.ActiveXInvokeKind.MethodInvoke); }
+            // Without arrays, the source is Source1 and the destination Destination1.
+            ocx.Deinterlace(ocx.Source1, ocx.Destination1);
+        }
+
+        /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.Deinterlace__3"]/*' />
+        public virtual void Deinterlace(object sourceImagesArray) {
+            if (ocx == null) { throw new AxHost.InvalidActiveXStateException("Deinterlace", AxHost.ActiveXInvokeKind.MethodInvoke); }
+            ocx.Deinterlace(sourceImagesArray, ocx.Destination1);
+        }
+
         // <summary>
         // Perform an area closing on an image.
         // </summary>
