@@ -95,6 +95,7 @@ Partial Public Class frmExample
         Me.Digitizer.Size = New System.Drawing.Size(32, 32)
         Me.Digitizer.TabIndex = 3
         Me.Digitizer.Visible = False
+        Me.Digitizer.Image = Me.DisplayImage
         '
         'Display
         '
@@ -104,6 +105,7 @@ Partial Public Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(408, 400)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.DisplayImage
         '
         'ImageProcessing
         '
@@ -114,6 +116,8 @@ Partial Public Class frmExample
         Me.ImageProcessing.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessing.TabIndex = 6
         Me.ImageProcessing.Visible = False
+        Me.ImageProcessing.Source1 = Me.SourceImage
+        Me.ImageProcessing.Destination1 = Me.DisplayImage
         '
         'cmdNext
         '
