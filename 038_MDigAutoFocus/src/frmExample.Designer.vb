@@ -93,6 +93,7 @@ Partial Public Class frmExample
         Me.Digitizer.Size = New System.Drawing.Size(32, 32)
         Me.Digitizer.TabIndex = 3
         Me.Digitizer.Visible = False
+        Me.Digitizer.Image = Me.ImageBuffer
         '
         'Display
         '
@@ -102,6 +103,7 @@ Partial Public Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 328)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'ImageSource
         '
@@ -122,6 +124,8 @@ Partial Public Class frmExample
         Me.ImageTemp.Size = New System.Drawing.Size(32, 32)
         Me.ImageTemp.TabIndex = 7
         Me.ImageTemp.Visible = False
+        Me.ImageTemp.SizeX = 512
+        Me.ImageTemp.SizeY = 512
         '
         'lblStep
         '
