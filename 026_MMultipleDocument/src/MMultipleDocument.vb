@@ -1402,7 +1402,7 @@ Handles menuViewViewModeBitShift8.Click
                 ' the buffer while it is processed in place.
                 HaltDigitizer()
                 Me.Cursor = Cursors.WaitCursor
-                Me.MainStatusBar.Panels(0).Text = "Please wait, Sharpen in progress on " & strFunction & "..."
+                Me.MainStatusBar.Panels(0).Text = "Please wait, " & strFunction & " in progress..."
                 ' The wait cursor and status text are set just before this call so they are
                 ' painted before the blocking operation. Pending messages, including user input,
                 ' are handled here too.

@@ -55,6 +55,7 @@ Partial Class frmImage
         'Display
         '
         Me.Display.Enabled = True
+        Me.Display.Image = Me.ImageBuffer
         Me.Display.Location = New System.Drawing.Point(0, 0)
         Me.Display.Name = "Display"
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)

@@ -77,11 +77,12 @@ namespace AxMatrox.ActiveMIL
         {
             base.OnPaint(e);
             if (image == null || !image.IsAllocated) return;
-            e.Graphics.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.NearestNeighbor;
+            e.Graphics.InterpolationMode = Interpolation();
             e.Graphics.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.Half;
-            using (var bitmap = Render(image, ShownLevel()))
-                e.Graphics.DrawImage(bitmap, new RectangleF((float)(-PanX * ZoomX), (float)(-PanY * ZoomY), (float)(image.SizeX * ZoomX), (float)(image.SizeY * ZoomY)));
+            using (var bitmap = Render(image, ShownLevel() ?? ViewLevel()))
+                e.Graphics.DrawImage(bitmap, Destination());
             PaintOverlay(e.Graphics);
+            PaintRegionOfInterest(e.Graphics);
         }
     }
 }

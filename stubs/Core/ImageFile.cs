@@ -1,8 +1,13 @@
 // Stand-in for the imaging library's file formats. Its own format (.mim) is kept here as binary
 // PGM/PPM: P5 for one band of 8 or 16 bits (maximum value above 255), P6 for three bands of 8 bits.
+// BMP and TIFF files are read and written through System.Drawing.
 using System;
+using System.Drawing;
+using System.Drawing.Imaging;
 using System.IO;
+using System.Runtime.InteropServices;
 using System.Text;
+using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
@@ -18,6 +23,8 @@ namespace AxMatrox.ActiveMIL
             if (!fileName.EndsWith(".mim", StringComparison.OrdinalIgnoreCase)) return ReadPicture(fileName);
             using (var stream = new BufferedStream(File.OpenRead(fileName)))
             {
+                if (stream.ReadByte() != 'P') return ReadBitmap(fileName);
+                stream.Position = 0;
                 string magic = Token(stream);
                 var file = new ImageFile { SizeX = int.Parse(Token(stream)), SizeY = int.Parse(Token(stream)) };
                 int maximum = int.Parse(Token(stream));
@@ -61,5 +68,78 @@ namespace AxMatrox.ActiveMIL
             return token.ToString();
         }
 
+        /// <summary>
+        /// Reads a BMP or TIFF file: one whose pixels are all grey gives one band, any other three.
+        /// </summary>
+        private static ImageFile ReadBitmap(string fileName)
+        {
+            using (var bitmap = new Bitmap(fileName))
+            {
+                var file = new ImageFile { SizeX = bitmap.Width, SizeY = bitmap.Height, Depth = 8 };
+                var bgr = new byte[bitmap.Width * 3 * bitmap.Height];
+                var bits = bitmap.LockBits(new Rectangle(0, 0, file.SizeX, file.SizeY), ImageLockMode.ReadOnly, PixelFormat.Format24bppRgb);
+                for (int y = 0; y < file.SizeY; y++) Marshal.Copy(bits.Scan0 + y * bits.Stride, bgr, y * file.SizeX * 3, file.SizeX * 3);
+                bitmap.UnlockBits(bits);
+                bool grey = true;
+                for (int i = 0; grey && i < bgr.Length; i += 3) grey = bgr[i] == bgr[i + 1] && bgr[i] == bgr[i + 2];
+                file.Bands = grey ? 1 : 3;
+                file.pixels = new double[file.SizeX * file.SizeY * file.Bands];
+                for (int i = 0; i < file.pixels.Length; i++)
+                    file.pixels[i] = grey ? bgr[i * 3] : bgr[i / 3 * 3 + 2 - i % 3];
+                return file;
+            }
+        }
+
+        /// <summary>Writes the image in the format given: the library's own (PGM/PPM), BMP or TIFF.</summary>
+        public static void Write(string fileName, AxMImage image, ImFileFormatConstants format)
+        {
+            int bands = image.NumberOfBands == 3 ? 3 : 1;
+            if (format == ImFileFormatConstants.M_BMP || format == ImFileFormatConstants.M_TIFF)
+            {
+                // Only BMP keeps a grey palette here; TIFF is written in colour and reads back grey.
+                var pixelFormat = bands == 1 && format == ImFileFormatConstants.M_BMP ? PixelFormat.Format8bppIndexed : PixelFormat.Format24bppRgb;
+                using (var bitmap = new Bitmap(image.SizeX, image.SizeY, pixelFormat))
+                {
+                    if (pixelFormat == PixelFormat.Format8bppIndexed)
+                    {
+                        var palette = bitmap.Palette;
+                        for (int i = 0; i < 256; i++) palette.Entries[i] = Color.FromArgb(i, i, i);
+                        bitmap.Palette = palette;
+                    }
+                    int channels = pixelFormat == PixelFormat.Format8bppIndexed ? 1 : 3;
+                    var bits = bitmap.LockBits(new Rectangle(0, 0, image.SizeX, image.SizeY), ImageLockMode.WriteOnly, pixelFormat);
+                    var row = new byte[bits.Stride];
+                    for (int y = 0; y < image.SizeY; y++)
+                    {
+                        for (int x = 0; x < image.SizeX; x++)
+                            for (int c = 0; c < channels; c++)
+                                row[x * channels + c] = Byte(image, channels == 1 || bands == 1 ? 0 : 2 - c, x, y);
+                        Marshal.Copy(row, 0, bits.Scan0 + y * bits.Stride, bits.Stride);
+                    }
+                    bitmap.UnlockBits(bits);
+                    bitmap.Save(fileName, format == ImFileFormatConstants.M_BMP ? ImageFormat.Bmp : ImageFormat.Tiff);
+                }
+                return;
+            }
+            bool wide = bands == 1 && image.DataDepth > 8;
+            using (var stream = new BufferedStream(File.Create(fileName)))
+            {
+                var header = Encoding.ASCII.GetBytes((bands == 3 ? "P6" : "P5") + "\n" + image.SizeX + " " + image.SizeY + "\n" + (wide ? 65535 : 255) + "\n");
+                stream.Write(header, 0, header.Length);
+                for (int y = 0; y < image.SizeY; y++)
+                    for (int x = 0; x < image.SizeX; x++)
+                        for (int b = 0; b < bands; b++)
+                        {
+                            int value = (int)Math.Max(0, Math.Min(wide ? 65535 : 255, image[b, x, y]));
+                            if (wide) stream.WriteByte((byte)(value >> 8));
+                            stream.WriteByte((byte)value);
+                        }
+            }
+        }
+
+        private static byte Byte(AxMImage image, int band, int x, int y)
+        {
+            return (byte)Math.Max(0, Math.Min(255, image[band, x, y]));
+        }
     }
 }
