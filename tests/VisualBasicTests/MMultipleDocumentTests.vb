@@ -1,0 +1,232 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Reflection
+
+Public Class MMultipleDocumentTests
+
+    Private Driver As FormDriver
+    Private Main As Form
+
+    ''' <summary>Runs on the main form's thread: the driver may hold a child, whose window can come and go.</summary>
+    Private Function Run(Of T)(ByVal Action As Func(Of T)) As T
+        Return CType(Main.Invoke(Action), T)
+    End Function
+
+    Private Function Item(ByVal ParamArray Path() As String) As MenuItem
+        Return Run(Function()
+                              Dim Items As Menu.MenuItemCollection = Main.Menu.MenuItems
+                              Dim Found As MenuItem = Nothing
+                              For Each Text As String In Path
+                                  Found = Items.Cast(Of MenuItem)().First(Function(M) M.Text.Replace("&", "") = Text)
+                                  Items = Found.MenuItems
+                              Next
+                              Return Found
+                          End Function)
+    End Function
+
+    ''' <summary>Chooses a menu item as the user does and returns when its work is done.</summary>
+    Private Sub Choose(ByVal ParamArray Path() As String)
+        Dim Chosen As MenuItem = Item(Path)
+        Run(Function()
+                       Chosen.PerformClick()
+                       Return True
+                   End Function)
+    End Sub
+
+    ''' <summary>Chooses a menu item that opens a dialog; the test answers it with Answer or FileDialog.</summary>
+    Private Sub Open(ByVal ParamArray Path() As String)
+        Dim Chosen As MenuItem = Item(Path)
+        Main.BeginInvoke(New MethodInvoker(AddressOf Chosen.PerformClick))
+    End Sub
+
+    Private Function Dialog(ByVal Found As Func(Of Form, Boolean)) As Form
+        Dim Deadline As DateTime = DateTime.Now.AddSeconds(20)
+        Do While DateTime.Now < Deadline
+            For Each Candidate As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                If Candidate.Visible AndAlso Found(Candidate) Then Return Candidate
+            Next
+            Threading.Thread.Sleep(50)
+        Loop
+        Throw New TimeoutException()
+    End Function
+
+    Private Shared Function Controls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control)().SelectMany(Function(C) {C}.Concat(Controls(C)))
+    End Function
+
+    ''' <summary>Clicks the button of that text in the dialog that shows it.</summary>
+    Private Sub Answer(ByVal ButtonText As String)
+        Dim Shown As Form = Dialog(Function(F) Controls(F).Any(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = ButtonText))
+        Shown.Invoke(New MethodInvoker(Sub() CType(Controls(Shown).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = ButtonText), Button).PerformClick()))
+    End Sub
+
+    ''' <summary>Types a path into the file dialog of that title, picks the type (from 0) and confirms.</summary>
+    Private Sub FileDialog(ByVal Title As String, ByVal FileName As String, Optional ByVal Type As Integer = 0)
+        Dim Shown As Form = Dialog(Function(F) F.Text = Title)
+        Shown.Invoke(New MethodInvoker(Sub()
+                                           Dim Boxes As ComboBox() = Controls(Shown).Where(Function(C) C.GetType() Is GetType(ComboBox)).Cast(Of ComboBox)().ToArray()
+                                           If Boxes(0).Items.Count > Type Then Boxes(0).SelectedIndex = Type
+                                           Boxes(1).Text = FileName
+                                           CType(Controls(Shown).First(Function(C) TypeOf C Is Button AndAlso C.Text = If(Title = "Open", "Open", "Save")), Button).PerformClick()
+                                       End Sub))
+    End Sub
+
+    ''' <summary>Whether the condition holds within a few seconds: dialogs and idle updates come in their own time.</summary>
+    Private Function Eventually(ByVal Condition As Func(Of Boolean)) As Boolean
+        Dim Deadline As DateTime = DateTime.Now.AddSeconds(20)
+        Do Until Run(Condition)
+            If DateTime.Now > Deadline Then Return False
+            Threading.Thread.Sleep(50)
+        Loop
+        Return True
+    End Function
+
+    Private Sub Titled(ByVal Title As String)
+        Assert.True(Eventually(Function() Child() IsNot Nothing AndAlso Child().Text = Title), Title)
+    End Sub
+
+    Private Function Child() As Form
+        Return Run(Function() Main.ActiveMdiChild)
+    End Function
+
+    Private Function Status(ByVal Pane As Integer) As String
+        Return Run(Function() CType(Child().Controls("ImageStatusBar"), StatusBar).Panels(Pane).Text)
+    End Function
+
+    ''' <summary>The grey levels the active child's display shows, row by row.</summary>
+    Private Function Shown(ByVal Width As Integer, ByVal Height As Integer) As Integer(,)
+        Return Run(Function()
+                              Dim Display As Control = Child().Controls("Display")
+                              Dim Picture As New Bitmap(Display.Width, Display.Height)
+                              Display.DrawToBitmap(Picture, New Rectangle(0, 0, Display.Width, Display.Height))
+                              Dim Grey(Height - 1, Width - 1) As Integer
+                              For Y As Integer = 0 To Height - 1
+                                  For X As Integer = 0 To Width - 1
+                                      Grey(Y, X) = Picture.GetPixel(X, Y).R
+                                  Next
+                              Next
+                              Return Grey
+                          End Function)
+    End Function
+
+    Private Sub Mouse(ByVal Name As String, ByVal X As Integer, ByVal Y As Integer)
+        Run(Function()
+                       Dim Display As Control = Child().Controls("Display")
+                       Display.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Display, {New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0)})
+                       Return True
+                   End Function)
+    End Sub
+
+    <Fact>
+    Public Sub EveryMenuWorksOnTheActiveImage()
+        ' The first child shows before its parent, so the driver may hold either.
+        Driver = New FormDriver(AddressOf MMultipleDocument.MMultipleDocument.Main)
+        Main = Driver.Run(Function() If(Driver.Form.MdiParent, Driver.Form))
+        Dim Started As DateTime = DateTime.Now
+        Do Until Run(Function() Child() IsNot Nothing AndAlso Child().Text <> "Image") OrElse DateTime.Now > Started.AddSeconds(20)
+            Threading.Thread.Sleep(50)
+        Loop
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "MMultipleDocument" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Assert.Equal("[Untitled#1]", Child().Text)
+        Assert.Equal("Size: 640 x 480", Status(0))
+
+        ' File New: a 512 x 512 colour image, black.
+        Open("File", "New")
+        Dim NewImage As Form = Dialog(Function(F) F.Text = "New Image")
+        NewImage.Invoke(New MethodInvoker(Sub()
+                                              CType(NewImage.Controls.Find("radio512x512", True)(0), RadioButton).PerformClick()
+                                              CType(NewImage.Controls("cbNumberOfBands"), ComboBox).SelectedIndex = 1
+                                              CType(NewImage.Controls("cmdOK"), Button).PerformClick()
+                                          End Sub))
+        Titled("[Untitled#2]")
+        Dim Colour As Form = Child()
+        Assert.Equal("Size: 512 x 512", Status(0))
+        Assert.Equal(0, Shown(1, 1)(0, 0))
+
+        ' File Open shows the file, titled with its path.
+        Dim Baboon As String = New AxMatrox.ActiveMIL.AxMApplication().ActiveMILImagesPath & "BaboonMono.mim"
+        Dim Source As Integer(,) = ReadMim(Baboon)
+        Open("File", "Open...")
+        FileDialog("Open", Baboon)
+        Titled(Baboon)
+        Assert.Equal(Source(100, 200), Shown(300, 300)(100, 200))
+
+        ' Processing Not inverts it; Equalize stays disabled without the licence, and the test's own call
+        ' spreads the values: each pixel takes the share of pixels not brighter than it.
+        Choose("Processing", "Not")
+        Dim Inverted As Integer(,) = Shown(300, 300)
+        Assert.Equal(255 - Source(100, 200), Inverted(100, 200))
+        Assert.Equal("Ready", Run(Function() CType(Main.Controls("MainStatusBar"), StatusBar).Panels(0).Text))
+        Dim Equalize As MenuItem = Item("Processing", "Equalize")
+        Assert.False(Equalize.Enabled)
+        Run(Function()
+                       Equalize.Enabled = True
+                       Equalize.PerformClick()
+                       Return True
+                   End Function)
+        Dim Equalized As Integer(,) = Shown(300, 300)
+        Dim Count As Integer = 0
+        For Each Value As Integer In Source
+            If 255 - Value <= Inverted(100, 200) Then Count += 1
+        Next
+        Assert.Equal(CInt(Math.Round(255.0 * Count / Source.Length)), Equalized(100, 200))
+
+        ' Save As in each format, then opened again: the same pixels.
+        For Each Format As String In {"mim", "bmp", "tif"}
+            Dim FileName As String = Path.Combine(Folder, "Saved." & Format)
+            Open("File", "Save As...")
+            FileDialog("Save As", FileName, Array.IndexOf({"mim", "bmp", "tif"}, Format))
+            Titled(FileName)
+            Open("File", "Open...")
+            FileDialog("Open", FileName)
+            Titled(FileName)
+            Assert.Equal(Equalized, Shown(300, 300))
+        Next
+        Assert.Equal(Equalized(100, 200), ReadMim(Path.Combine(Folder, "Saved.mim"))(100, 200))
+
+        ' Zoom: each image pixel shows as 2 x 2, then as half, then as one.
+        Choose("View", "Zoom", "Zoom +")
+        Assert.Equal("Zoom X : 2 Zoom Y : 2", Status(1))
+        Assert.Equal(Equalized(50, 70), Shown(300, 300)(101, 141))
+        Choose("View", "Zoom", "Zoom -")
+        Choose("View", "Zoom", "Zoom -")
+        Assert.Equal("Zoom X : 0.5 Zoom Y : 0.5", Status(1))
+        Choose("View", "Zoom", "Zoom 1")
+        Assert.Equal(Equalized, Shown(300, 300))
+
+        ' A region dragged with the mouse, saved alone.
+        Choose("View", "ROI-Define Mode")
+        Mouse("OnMouseDown", 10, 20)
+        Mouse("OnMouseMove", 60, 50)
+        Mouse("OnMouseUp", 60, 50)
+        Assert.Equal("ROI: (10,20)->(50,30)", Status(2))
+        Assert.True(Eventually(Function() Item("File", "Save ROI As...").Enabled))
+        Open("File", "Save ROI As...")
+        FileDialog("Save As", Path.Combine(Folder, "Region.mim"))
+        Titled(Path.Combine(Folder, "Region.mim"))
+        Dim Region As Integer(,) = ReadMim(Path.Combine(Folder, "Region.mim"))
+        Assert.Equal({30, 50}, {Region.GetLength(0), Region.GetLength(1)})
+        Assert.Equal(Equalized(20 + 29, 10 + 49), Region(29, 49))
+
+        ' Copy here, paste into the colour image.
+        Choose("Edit", "Copy")
+        Run(Function()
+                       Colour.Activate()
+                       Return True
+                   End Function)
+        Choose("Edit", "Paste")
+        Titled("[Untitled#2]")
+        Assert.Equal(Equalized(100, 200), Shown(300, 300)(100, 200))
+
+        ' Close asks whether to save the changed image; No closes it.
+        Open("File", "Close")
+        Answer("No")
+        Assert.True(Eventually(Function() Not Main.MdiChildren.Any(Function(F) F.Text = "[Untitled#2]")))
+
+        Open("Help", "About")
+        Answer("OK")
+        Directory.Delete(Folder, True)
+    End Sub
+
+End Class
