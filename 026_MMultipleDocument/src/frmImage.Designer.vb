@@ -65,6 +65,10 @@ Partial Class frmImage
         'GraphicContextLeft
         '
         Me.GraphicContextLeft.Enabled = True
+        Me.GraphicContextLeft.Image = Me.Display.OverlayImage
+        Me.GraphicContextLeft.ForegroundColor = System.Drawing.Color.Lime
+        Me.GraphicContextLeft.DrawingRegion.SizeX = 120
+        Me.GraphicContextLeft.DrawingRegion.SizeY = 20
         Me.GraphicContextLeft.Location = New System.Drawing.Point(152, 368)
         Me.GraphicContextLeft.Name = "GraphicContextLeft"
         Me.GraphicContextLeft.OcxState = CType(resources.GetObject("GraphicContextLeft.OcxState"), System.Windows.Forms.AxHost.State)
@@ -75,6 +79,10 @@ Partial Class frmImage
         'GraphicContextRight
         '
         Me.GraphicContextRight.Enabled = True
+        Me.GraphicContextRight.Image = Me.Display.OverlayImage
+        Me.GraphicContextRight.ForegroundColor = System.Drawing.Color.Cyan
+        Me.GraphicContextRight.DrawingRegion.SizeX = 120
+        Me.GraphicContextRight.DrawingRegion.SizeY = 20
         Me.GraphicContextRight.Location = New System.Drawing.Point(192, 368)
         Me.GraphicContextRight.Name = "GraphicContextRight"
         Me.GraphicContextRight.OcxState = CType(resources.GetObject("GraphicContextRight.OcxState"), System.Windows.Forms.AxHost.State)

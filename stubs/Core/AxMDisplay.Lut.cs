@@ -47,7 +47,7 @@ namespace Matrox.ActiveMIL
     }
 
     /// <summary>A table of Size entries, from input level to output level.</summary>
-    public class DisplayLUT
+    public partial class DisplayLUT
     {
         private readonly Action changed;
 

@@ -1,10 +1,9 @@
 // Stand-in for the imaging library's display control, the members a document program calls:
-// allocation, zoom, fill, pan through scroll events, view and interpolation modes, a lookup table,
-// a region of interest defined with the mouse, and its property pages.
+// zoom, fill, pan through scroll events, view and interpolation modes, a region of interest defined
+// with the mouse, and its property pages.
 using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;
-using System.Drawing.Imaging;
 using System.Windows.Forms;
 using Matrox.ActiveMIL;
 
@@ -45,9 +44,8 @@ namespace AxMatrox.ActiveMIL
 
         public object OwnerSystem { get; set; }
 
-        public bool IsAllocated { get; private set; }
-        public void Allocate() { IsAllocated = true; Invalidate(); }
-        public void Free() { IsAllocated = false; }
+        /// <summary>Allocated between Allocate and Free (which allocate and free its lookup table).</summary>
+        public bool IsAllocated { get { return lut?.Entries != null; } }
 
         /// <summary>Stretches the image over the whole display; the zoom factors stay as set.</summary>
         public bool FillDisplay { get { return fill; } set { fill = value; Invalidate(); } }
@@ -59,10 +57,6 @@ namespace AxMatrox.ActiveMIL
         public DispViewModeConstants ViewMode { get { return viewMode; } set { viewMode = value; Invalidate(); } }
         private DispViewModeConstants viewMode = DispViewModeConstants.M_DEFAULT;
         public int ViewBitShift { get; set; }
-
-        public DisplayLut LUT { get; } = new DisplayLut();
-        public bool LUTEnabled { get { return lutEnabled; } set { lutEnabled = value; Invalidate(); } }
-        private bool lutEnabled;
 
         public bool OverlayWriting { get; set; }
         public DispDisplayTypeConstants DisplayType { get; set; }
@@ -115,35 +109,16 @@ namespace AxMatrox.ActiveMIL
         }
 
         /// <summary>
-        /// The image as the view mode shows it: auto-scale stretches its range of values to 0-255, bit
-        /// shift divides its values by 2^ViewBitShift; an enabled lookup table colours one band.
+        /// The grey level of each pixel value in the view mode, else null: auto-scale stretches the
+        /// image's range of values to 0-255, bit shift divides the values by 2^ViewBitShift.
         /// </summary>
-        private Bitmap Shown()
+        private Func<double, double> ViewLevel()
         {
-            bool scaled = viewMode == DispViewModeConstants.M_AUTO_SCALE || viewMode == DispViewModeConstants.M_BIT_SHIFT;
-            bool coloured = lutEnabled && image.NumberOfBands == 1;
-            if (!scaled && !coloured) return Render(image);
+            if (viewMode == DispViewModeConstants.M_BIT_SHIFT) return v => (long)v >> ViewBitShift;
+            if (viewMode != DispViewModeConstants.M_AUTO_SCALE) return null;
             double low = double.MaxValue, high = double.MinValue;
             image.ForEach((b, x, y) => { low = Math.Min(low, image[b, x, y]); high = Math.Max(high, image[b, x, y]); });
-            Func<double, int> shown = v => (int)Math.Max(0, Math.Min(255,
-                viewMode == DispViewModeConstants.M_AUTO_SCALE ? (high > low ? (v - low) * 255 / (high - low) : 0)
-                : viewMode == DispViewModeConstants.M_BIT_SHIFT ? (long)v >> ViewBitShift
-                : image.DataDepth > 8 && image.DataDepth < 32 ? v * 255 / image.MaxValue : v));
-            var bitmap = new Bitmap(image.SizeX, image.SizeY, PixelFormat.Format24bppRgb);
-            var bits = bitmap.LockBits(new Rectangle(0, 0, image.SizeX, image.SizeY), ImageLockMode.WriteOnly, bitmap.PixelFormat);
-            var row = new byte[bits.Stride];
-            for (int y = 0; y < image.SizeY; y++)
-            {
-                for (int x = 0; x < image.SizeX; x++)
-                    for (int c = 0; c < 3; c++)
-                    {
-                        int value = shown(image[image.NumberOfBands == 3 ? 2 - c : 0, x, y]);
-                        row[x * 3 + c] = coloured ? (c == 0 ? LUT[value].B : c == 1 ? LUT[value].G : LUT[value].R) : (byte)value;
-                    }
-                System.Runtime.InteropServices.Marshal.Copy(row, 0, bits.Scan0 + y * bits.Stride, bits.Stride);
-            }
-            bitmap.UnlockBits(bits);
-            return bitmap;
+            return v => high > low ? (v - low) * 255 / (high - low) : 0;
         }
 
         private PointF ToImage(Point point)
@@ -231,31 +206,19 @@ namespace Matrox.ActiveMIL
             ImageOffsetX = offsetX; ImageOffsetY = offsetY; ImageSizeX = sizeX; ImageSizeY = sizeY;
         }
     }
+}
 
-    /// <summary>The display's lookup table: the colour each of the 256 grey levels shows as.</summary>
-    public class DisplayLut
+namespace Matrox.ActiveMIL
+{
+    public partial class DisplayLUT
     {
-        private readonly System.Drawing.Color[] colors = new System.Drawing.Color[256];
-
-        public DisplayLut() { GenerateRamp(0, 0, 255, 255); }
-
-        internal System.Drawing.Color this[int index] { get { return colors[index]; } }
-
-        /// <summary>Entries StartIndex to EndIndex go in a straight line from grey StartValue to grey EndValue.</summary>
-        public void GenerateRamp(int StartIndex, int StartValue, int EndIndex, int EndValue)
-        {
-            for (int i = StartIndex; i <= EndIndex; i++)
-            {
-                int grey = EndIndex == StartIndex ? StartValue : StartValue + (EndValue - StartValue) * (i - StartIndex) / (EndIndex - StartIndex);
-                colors[i] = System.Drawing.Color.FromArgb(grey, grey, grey);
-            }
-        }
-
-        /// <summary>Entries StartIndex to EndIndex take the colour given as red in the low byte, then green and blue.</summary>
+        /// <summary>Entries StartIndex to EndIndex take the grey level of the colour given (red in the low byte): its brightest component.</summary>
         public void GenerateColor(int StartIndex, int EndIndex, uint Color)
         {
-            for (int i = StartIndex; i <= EndIndex; i++)
-                colors[i] = System.Drawing.ColorTranslator.FromOle((int)Color);
+            var color = System.Drawing.ColorTranslator.FromOle((int)Color);
+            for (int i = Math.Max(0, StartIndex); i <= EndIndex && i < Entries.Length; i++)
+                Entries[i] = Math.Max(color.R, Math.Max(color.G, color.B));
+            changed();
         }
     }
 }

@@ -1,6 +1,6 @@
 // Stand-in for the imaging library's image buffer control, the members a document program calls:
-// its owner, what it may be used for, file save in a chosen format, child images of a region,
-// clearing and the clipboard.
+// its owner, what it may be used for, file save in a chosen format, child images of a region and
+// the clipboard.
 using System;
 using System.Drawing;
 using System.Windows.Forms;
@@ -33,13 +33,6 @@ namespace AxMatrox.ActiveMIL
             child.ChildRegion.OffsetX = OffsetX; child.ChildRegion.OffsetY = OffsetY;
             child.ChildRegion.SizeX = SizeX; child.ChildRegion.SizeY = SizeY;
             return Dispatch.Wrap(child, typeof(object));
-        }
-
-        /// <summary>Sets every pixel of every band to the value given.</summary>
-        public void Clear(double Color)
-        {
-            ForEach((b, x, y) => this[b, x, y] = Color);
-            Changed();
         }
 
         private const string ClipboardFormat = "ImageBuffer";
