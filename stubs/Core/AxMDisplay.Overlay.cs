@@ -63,7 +63,7 @@ namespace AxMatrox.ActiveMIL
                         int red = (int)overlay[0, x, y], green = (int)overlay[1, x, y], blue = (int)overlay[2, x, y];
                         if (red + 256 * green + 65536 * blue != key) bitmap.SetPixel(x, y, Color.FromArgb(red, green, blue));
                     }
-                graphics.DrawImage(bitmap, new RectangleF((float)(-PanX * ZoomX), (float)(-PanY * ZoomY), (float)(overlay.SizeX * ZoomX), (float)(overlay.SizeY * ZoomY)));
+                graphics.DrawImage(bitmap, Destination());
             }
         }
     }

@@ -93,20 +93,30 @@ Public Class MMultipleDocumentTests
         Return Run(Function() CType(Child().Controls("ImageStatusBar"), StatusBar).Panels(Pane).Text)
     End Function
 
+    ''' <summary>What the active child's display shows.</summary>
+    Private Function Picture() As Bitmap
+        Return Run(Function()
+                       Dim Display As Control = Child().Controls("Display")
+                       Dim Shot As New Bitmap(Display.Width, Display.Height)
+                       Display.DrawToBitmap(Shot, New Rectangle(0, 0, Display.Width, Display.Height))
+                       Return Shot
+                   End Function)
+    End Function
+
     ''' <summary>The grey levels the active child's display shows, row by row.</summary>
     Private Function Shown(ByVal Width As Integer, ByVal Height As Integer) As Integer(,)
-        Return Run(Function()
-                              Dim Display As Control = Child().Controls("Display")
-                              Dim Picture As New Bitmap(Display.Width, Display.Height)
-                              Display.DrawToBitmap(Picture, New Rectangle(0, 0, Display.Width, Display.Height))
-                              Dim Grey(Height - 1, Width - 1) As Integer
-                              For Y As Integer = 0 To Height - 1
-                                  For X As Integer = 0 To Width - 1
-                                      Grey(Y, X) = Picture.GetPixel(X, Y).R
-                                  Next
-                              Next
-                              Return Grey
-                          End Function)
+        Dim Shot As Bitmap = Picture()
+        Dim Grey(Height - 1, Width - 1) As Integer
+        For Y As Integer = 0 To Height - 1
+            For X As Integer = 0 To Width - 1
+                Grey(Y, X) = Shot.GetPixel(X, Y).R
+            Next
+        Next
+        Return Grey
+    End Function
+
+    Private Shared Function Count(ByVal Shot As Bitmap, ByVal Area As Rectangle, ByVal Colour As Color) As Integer
+        Return Enumerable.Range(Area.Top, Area.Height).Sum(Function(Y) Enumerable.Range(Area.Left, Area.Width).Count(Function(X) Shot.GetPixel(X, Y).ToArgb() = Colour.ToArgb()))
     End Function
 
     Private Sub Mouse(ByVal Name As String, ByVal X As Integer, ByVal Y As Integer)
@@ -166,11 +176,11 @@ Public Class MMultipleDocumentTests
                        Return True
                    End Function)
         Dim Equalized As Integer(,) = Shown(300, 300)
-        Dim Count As Integer = 0
+        Dim NotBrighter As Integer = 0
         For Each Value As Integer In Source
-            If 255 - Value <= Inverted(100, 200) Then Count += 1
+            If 255 - Value <= Inverted(100, 200) Then NotBrighter += 1
         Next
-        Assert.Equal(CInt(Math.Round(255.0 * Count / Source.Length)), Equalized(100, 200))
+        Assert.Equal(CInt(Math.Round(255.0 * NotBrighter / Source.Length)), Equalized(100, 200))
 
         ' Save As in each format, then opened again: the same pixels.
         For Each Format As String In {"mim", "bmp", "tif"}
@@ -194,6 +204,13 @@ Public Class MMultipleDocumentTests
         Assert.Equal("Zoom X : 0.5 Zoom Y : 0.5", Status(1))
         Choose("View", "Zoom", "Zoom 1")
         Assert.Equal(Equalized, Shown(300, 300))
+
+        ' Overlay: a framed text in each graphic context's colour at the upper quarter points; again hides it.
+        Choose("View", "Overlay")
+        Assert.InRange(Count(Picture(), New Rectangle(60, 110, 140, 40), Color.Lime), 200, 2000)
+        Assert.InRange(Count(Picture(), New Rectangle(316, 110, 140, 40), Color.Cyan), 200, 2000)
+        Choose("View", "Overlay")
+        Assert.Equal(0, Count(Picture(), New Rectangle(60, 110, 140, 40), Color.Lime))
 
         ' A region dragged with the mouse, saved alone.
         Choose("View", "ROI-Define Mode")
