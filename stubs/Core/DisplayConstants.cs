@@ -51,9 +51,4 @@ namespace Matrox.ActiveMIL
     public enum SysInquireAndControlConstants
     {
     }
-
-    /// <summary>Display types; programs give them as numbers.</summary>
-    public enum DispDisplayTypeConstants
-    {
-    }
 }
