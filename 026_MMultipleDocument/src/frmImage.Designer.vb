@@ -93,6 +93,9 @@ Partial Class frmImage
         'ImageBuffer
         '
         Me.ImageBuffer.Enabled = True
+        Me.ImageBuffer.CanDisplay = True
+        Me.ImageBuffer.CanProcess = True
+        Me.ImageBuffer.CanGrab = True
         Me.ImageBuffer.Location = New System.Drawing.Point(232, 368)
         Me.ImageBuffer.Name = "ImageBuffer"
         Me.ImageBuffer.OcxState = CType(resources.GetObject("ImageBuffer.OcxState"), System.Windows.Forms.AxHost.State)

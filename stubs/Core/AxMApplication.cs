@@ -13,6 +13,11 @@ using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
+    /// <summary>
+    /// Also what CreateObject("MIL.Application") makes: the runtime's CreateObject passes over COM
+    /// classes such as MApplication.
+    /// </summary>
+    [ProgId("MIL.Application")]
     public class AxMApplication : AxMControl, IApplication
     {
         /// <summary>
@@ -47,13 +52,19 @@ namespace AxMatrox.ActiveMIL
 
         public ApplicationTimer Timer { get; } = new ApplicationTimer();
 
-        /// <summary>Creates the object whose class carries the name as its ProgId.</summary>
+        /// <summary>
+        /// Creates the object whose class carries the name as its ProgId; a tool engine (from the Tools
+        /// stand-in) is handed out through the late-bound dispatch, as the tool controls hand theirs.
+        /// </summary>
         public object CreateObject(string ObjectName, bool Allocate = false)
         {
-            var type = typeof(AxMApplication).Assembly.GetTypes()
+            Func<Assembly, Type> named = assembly => assembly.GetTypes()
                 .FirstOrDefault(t => t.GetCustomAttributes(typeof(ProgIdAttribute), false).Cast<ProgIdAttribute>().Any(p => p.Value == ObjectName));
+            var type = named(typeof(AxMApplication).Assembly);
+            if (type != null) return Activator.CreateInstance(type);
+            type = named(Assembly.Load("Tools"));
             if (type == null) throw new COMException("No object is named " + ObjectName + ".");
-            return Activator.CreateInstance(type);
+            return Dispatch.Wrap(Activator.CreateInstance(type), typeof(object));
         }
     }
 }
@@ -65,6 +76,8 @@ namespace Matrox.ActiveMIL
     public interface IApplication
     {
         ApplicationTimer Timer { get; }
+        string ActiveMILImagesPath { get; }
+        object CreateObject(string ObjectName, bool Allocate);
     }
 
     /// <summary>
@@ -76,6 +89,9 @@ namespace Matrox.ActiveMIL
     public class MApplication : IApplication
     {
         public virtual extern ApplicationTimer Timer { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }
+        public virtual extern string ActiveMILImagesPath { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern object CreateObject(string ObjectName, bool Allocate);
     }
 
     public interface IApplicationTimer

@@ -97,8 +97,8 @@ namespace Matrox.ActiveMIL
             ended = 0;
             nowhere = new AxMImage { SizeX = 1, SizeY = 1 };
             nowhere.Allocate();
-            nowhere.Modified += OnFilled;
-            foreach (var buffer in buffers) buffer.Modified += OnFilled;
+            nowhere.PixelsChanged += OnFilled;
+            foreach (var buffer in buffers) buffer.PixelsChanged += OnFilled;
             processor = new Thread(Processing) { IsBackground = true, Name = "Multiple buffering processing" };
             processor.Start();
             clock.Restart();
@@ -146,8 +146,8 @@ namespace Matrox.ActiveMIL
         {
             digitizer.Halt();
             digitizer.Image = target;
-            nowhere.Modified -= OnFilled;
-            foreach (var buffer in buffers) buffer.Modified -= OnFilled;
+            nowhere.PixelsChanged -= OnFilled;
+            foreach (var buffer in buffers) buffer.PixelsChanged -= OnFilled;
             filled.CompleteAdding();
         }
 

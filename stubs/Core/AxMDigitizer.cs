@@ -188,7 +188,7 @@ namespace Matrox.ActiveMIL
 {
     /// <summary>The digitizer that programs create by name.</summary>
     [System.Runtime.InteropServices.ProgId("MIL.Digitizer")]
-    public class MDigitizer : AxMatrox.ActiveMIL.AxMDigitizer
+    public partial class MDigitizer : AxMatrox.ActiveMIL.AxMDigitizer
     {
     }
 }

@@ -22,7 +22,7 @@ namespace AxMatrox.ActiveMIL
                 if (overlay == null)
                 {
                     overlay = new AxMImage { NumberOfBands = 3 };
-                    overlay.Modified += OnImageModified;
+                    overlay.PixelsChanged += OnImageModified;
                     FitOverlay();
                 }
                 return overlay;

@@ -23,9 +23,9 @@ namespace AxMatrox.ActiveMIL
             get { return image; }
             set
             {
-                if (image != null) image.Modified -= OnImageModified;
+                if (image != null) image.PixelsChanged -= OnImageModified;
                 image = (AxMImage)value;
-                if (image != null) image.Modified += OnImageModified;
+                if (image != null) image.PixelsChanged += OnImageModified;
                 Invalidate();
             }
         }

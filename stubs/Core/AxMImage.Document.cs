@@ -1,5 +1,5 @@
 // Stand-in for the imaging library's image buffer control, the members a document program calls:
-// its owner, what it may be used for, file save in a chosen format, child images of a region and
+// its owner, file save in a chosen format, child images of a region and
 // the clipboard.
 using System;
 using System.Drawing;
@@ -10,16 +10,10 @@ namespace AxMatrox.ActiveMIL
 {
     public partial class AxMImage
     {
-        private static int lastId;
-
-        /// <summary>The buffer's identifier, one for each buffer.</summary>
-        public int MilID { get; } = ++lastId;
-
         public object OwnerSystem { get; set; }
 
-        public bool CanGrab { get; set; } = true;
-        public bool CanDisplay { get; set; } = true;
-        public bool CanProcess { get; set; } = true;
+        /// <summary>Whether the program allocates the buffer itself; here every buffer waits for Allocate.</summary>
+        public bool AutomaticAllocation { get; set; }
 
         /// <summary>The format Save writes.</summary>
         public ImFileFormatConstants FileFormat { get; set; } = ImFileFormatConstants.M_MIL;
@@ -32,7 +26,7 @@ namespace AxMatrox.ActiveMIL
             var child = new AxMImage { ParentImage = this, FileFormat = FileFormat };
             child.ChildRegion.OffsetX = OffsetX; child.ChildRegion.OffsetY = OffsetY;
             child.ChildRegion.SizeX = SizeX; child.ChildRegion.SizeY = SizeY;
-            return Dispatch.Wrap(child, typeof(object));
+            return child;
         }
 
         private const string ClipboardFormat = "ImageBuffer";

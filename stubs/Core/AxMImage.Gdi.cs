@@ -42,7 +42,7 @@ namespace AxMatrox.ActiveMIL
         }
 
         /// <summary>The pixels have changed: displays showing them repaint.</summary>
-        void IImage.Modified(int ModificationType, int OffsetX, int OffsetY, int SizeX, int SizeY) { Changed(); }
+        public void Modified(int ModificationType, int OffsetX, int OffsetY, int SizeX, int SizeY) { Changed(); }
 
         private void ReleaseGdi()
         {

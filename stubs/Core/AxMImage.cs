@@ -31,7 +31,7 @@ namespace AxMatrox.ActiveMIL
         public ChildRegion ChildRegion { get; } = new ChildRegion();
 
         /// <summary>Raised when the pixels change, so that a display showing them repaints.</summary>
-        internal event EventHandler Modified;
+        internal event EventHandler PixelsChanged;
 
         public bool IsAllocated { get { return parent != null ? parent.IsAllocated : data != null; } }
 
@@ -96,7 +96,7 @@ namespace AxMatrox.ActiveMIL
 
         internal void Changed()
         {
-            Modified?.Invoke(this, EventArgs.Empty);
+            PixelsChanged?.Invoke(this, EventArgs.Empty);
             parent?.Changed();
         }
 

@@ -5,7 +5,7 @@ using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
-    public class AxMSystem : AxMControl
+    public partial class AxMSystem : AxMControl
     {
         internal static int Cameras
         {

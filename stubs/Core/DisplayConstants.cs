@@ -46,9 +46,4 @@ namespace Matrox.ActiveMIL
         M_BMP = 2,
         M_TIFF = 3,
     }
-
-    /// <summary>System inquiries; programs give them as numbers (17002: the installed modules, as bits).</summary>
-    public enum SysInquireAndControlConstants
-    {
-    }
 }

@@ -23,8 +23,6 @@ namespace AxMatrox.ActiveMIL
             if (!fileName.EndsWith(".mim", StringComparison.OrdinalIgnoreCase)) return ReadPicture(fileName);
             using (var stream = new BufferedStream(File.OpenRead(fileName)))
             {
-                if (stream.ReadByte() != 'P') return ReadBitmap(fileName);
-                stream.Position = 0;
                 string magic = Token(stream);
                 var file = new ImageFile { SizeX = int.Parse(Token(stream)), SizeY = int.Parse(Token(stream)) };
                 int maximum = int.Parse(Token(stream));
@@ -66,28 +64,6 @@ namespace AxMatrox.ActiveMIL
                 else token.Append((char)c);
             }
             return token.ToString();
-        }
-
-        /// <summary>
-        /// Reads a BMP or TIFF file: one whose pixels are all grey gives one band, any other three.
-        /// </summary>
-        private static ImageFile ReadBitmap(string fileName)
-        {
-            using (var bitmap = new Bitmap(fileName))
-            {
-                var file = new ImageFile { SizeX = bitmap.Width, SizeY = bitmap.Height, Depth = 8 };
-                var bgr = new byte[bitmap.Width * 3 * bitmap.Height];
-                var bits = bitmap.LockBits(new Rectangle(0, 0, file.SizeX, file.SizeY), ImageLockMode.ReadOnly, PixelFormat.Format24bppRgb);
-                for (int y = 0; y < file.SizeY; y++) Marshal.Copy(bits.Scan0 + y * bits.Stride, bgr, y * file.SizeX * 3, file.SizeX * 3);
-                bitmap.UnlockBits(bits);
-                bool grey = true;
-                for (int i = 0; grey && i < bgr.Length; i += 3) grey = bgr[i] == bgr[i + 1] && bgr[i] == bgr[i + 2];
-                file.Bands = grey ? 1 : 3;
-                file.pixels = new double[file.SizeX * file.SizeY * file.Bands];
-                for (int i = 0; i < file.pixels.Length; i++)
-                    file.pixels[i] = grey ? bgr[i * 3] : bgr[i / 3 * 3 + 2 - i % 3];
-                return file;
-            }
         }
 
         /// <summary>Writes the image in the format given: the library's own (PGM/PPM), BMP or TIFF.</summary>

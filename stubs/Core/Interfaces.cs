@@ -21,6 +21,7 @@ namespace Matrox.ActiveMIL
         bool CanGrab { get; set; }
         bool CanDisplay { get; set; }
         bool CanProcess { get; set; }
+        int MilID { get; }
         void Allocate();
         void Free();
         bool IsAllocated { get; }
@@ -33,6 +34,7 @@ namespace Matrox.ActiveMIL
         void Control(ImInquireAndControlConstants Item, ActiveMILDefaultConstants Value);
         object Inquire(ImInquireAndControlConstants Item);
         void Modified(int ModificationType, int OffsetX, int OffsetY, int SizeX, int SizeY);
+        void Save(string FileName);
     }
 
     public interface IGraphicContext
@@ -52,6 +54,7 @@ namespace Matrox.ActiveMIL
         void Grab();
         void GrabContinuous();
         void Halt();
+        void ShowPropertyPages(DigPropertyPagesConstants Pages, string Caption, int hWndParent, bool Reserved);
     }
 
     public interface IThreadingEvent

@@ -46,9 +46,9 @@ namespace Matrox.ActiveMIL
             get { return image; }
             set
             {
-                if (image != null) image.Modified -= Repaint;
+                if (image != null) image.PixelsChanged -= Repaint;
                 image = value as AxMImage;
-                if (image != null) image.Modified += Repaint;
+                if (image != null) image.PixelsChanged += Repaint;
                 Repaint(this, EventArgs.Empty);
             }
         }

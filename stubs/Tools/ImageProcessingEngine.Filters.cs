@@ -1,5 +1,5 @@
 // Stand-in for the filters of the image processing engine that a document program applies in place:
-// complement, sharpen, smooth, edge detection and histogram equalization; and for the engine as an
+// sharpen, smooth, edge detection and histogram equalization; and for the engine as an
 // object made by name, with its property pages.
 using System;
 using System.Runtime.InteropServices;
@@ -12,13 +12,6 @@ namespace Tools
     public partial class ImageProcessingEngine
     {
         public bool AutomaticAllocation { get; set; }
-
-        /// <summary>Destination1 takes the complement of Source1: the largest value less the pixel.</summary>
-        public void Not()
-        {
-            AxMImage source = Image(Source1), destination = Image(Destination1);
-            Write(destination, source, (b, x, y) => source.MaxValue - source[b, x, y]);
-        }
 
         /// <summary>Adds to each pixel its difference from its four neighbours.</summary>
         public void Sharpen1(ImpOverscanModeConstants OverscanMode = ImpOverscanModeConstants.impOverscanEnable)

@@ -39,8 +39,8 @@ Public Class MMultipleDocumentTests
         Main.BeginInvoke(New MethodInvoker(AddressOf Chosen.PerformClick))
     End Sub
 
-    Private Function Dialog(ByVal Found As Func(Of Form, Boolean)) As Form
-        Dim Deadline As DateTime = DateTime.Now.AddSeconds(20)
+    Private Function Dialog(ByVal Found As Func(Of Form, Boolean), Optional ByVal Seconds As Integer = 20) As Form
+        Dim Deadline As DateTime = DateTime.Now.AddSeconds(Seconds)
         Do While DateTime.Now < Deadline
             For Each Candidate As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                 If Candidate.Visible AndAlso Found(Candidate) Then Return Candidate
@@ -140,6 +140,14 @@ Public Class MMultipleDocumentTests
         Directory.CreateDirectory(Folder)
         Assert.Equal("[Untitled#1]", Child().Text)
         Assert.Equal("Size: 640 x 480", Status(0))
+
+        ' Digitizer: Grab fills the active image with a camera frame; Grab Continuous runs (checked) until Halt.
+        Choose("Digitizer", "Grab")
+        Assert.True(Eventually(Function() Shown(64, 64).Cast(Of Integer)().Max() > 0))
+        Choose("Digitizer", "Grab Continuous")
+        Assert.True(Eventually(Function() Item("Digitizer", "Grab Continuous").Checked))
+        Choose("Digitizer", "Halt")
+        Assert.True(Eventually(Function() Not Item("Digitizer", "Grab Continuous").Checked))
 
         ' File New: a 512 x 512 colour image, black.
         Open("File", "New")
@@ -243,6 +251,17 @@ Public Class MMultipleDocumentTests
 
         Open("Help", "About")
         Answer("OK")
+
+        ' Exit closes every window, asking about each changed image.
+        Open("File", "Exit")
+        Do Until Driver.Ended(1)
+            Dim Asking As Form = Nothing
+            Try
+                Asking = Dialog(Function(F) Controls(F).Any(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = "No"), 2)
+            Catch Timeout As TimeoutException
+            End Try
+            If Asking IsNot Nothing Then Asking.Invoke(New MethodInvoker(Sub() CType(Controls(Asking).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = "No"), Button).PerformClick()))
+        Loop
         Directory.Delete(Folder, True)
     End Sub
 
