@@ -217,6 +217,11 @@ Public Class MMultipleDocumentTests
         Choose("View", "Overlay")
         Assert.InRange(Count(Picture(), New Rectangle(60, 110, 140, 40), Color.Lime), 200, 2000)
         Assert.InRange(Count(Picture(), New Rectangle(316, 110, 140, 40), Color.Cyan), 200, 2000)
+        ' GDI adds a blue cross through the centre and the red and yellow text at the lower quarter points.
+        Assert.Equal(Color.Blue.ToArgb(), Picture().GetPixel(100, 256).ToArgb())
+        Assert.Equal(Color.Blue.ToArgb(), Picture().GetPixel(256, 100).ToArgb())
+        Assert.InRange(Count(Picture(), New Rectangle(58, 364, 140, 40), Color.Red), 50, 2000)
+        Assert.InRange(Count(Picture(), New Rectangle(314, 364, 140, 40), Color.Yellow), 50, 2000)
         Choose("View", "Overlay")
         Assert.Equal(0, Count(Picture(), New Rectangle(60, 110, 140, 40), Color.Lime))
 
