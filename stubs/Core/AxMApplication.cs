@@ -15,21 +15,21 @@ namespace AxMatrox.ActiveMIL
 {
     /// <summary>
     /// Also what CreateObject("MIL.Application") makes: the runtime's CreateObject passes over COM
-    /// classes such as MApplication.
+    /// classes such as MApplicationClass.
     /// </summary>
     [ProgId("MIL.Application")]
-    public class AxMApplication : AxMControl, IApplication
+    public class AxMApplication : AxMControl, MApplication
     {
         /// <summary>
         /// Makes New MApplication create an application control behind the COM wrapper. The runtime
         /// keeps the factories of COM classes in ExtensibleClassFactory, filled from the static
-        /// constructor of a class derived from them; MApplication is the COM class itself, so its
+        /// constructor of a class derived from them; MApplicationClass is the COM class itself, so its
         /// factory goes in directly.
         /// </summary>
         static AxMApplication()
         {
             var factories = typeof(ExtensibleClassFactory).GetField("hashtable", BindingFlags.NonPublic | BindingFlags.Static)?.GetValue(null) as Hashtable;
-            if (factories != null) factories[typeof(MApplication)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMApplication()));
+            if (factories != null) factories[typeof(MApplicationClass)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMApplication()));
         }
 
         /// <summary>
@@ -81,12 +81,20 @@ namespace Matrox.ActiveMIL
     }
 
     /// <summary>
-    /// The application that programs create by name or with New. Programs release it as the COM
-    /// object it is (Marshal.ReleaseComObject), so it is one: the runtime's wrapper around the COM
-    /// face of an application control (see AxMApplication's static constructor).
+    /// The application that programs create by name or with New (which makes an MApplicationClass).
     /// </summary>
-    [ComImport, Guid("0D5A1C27-5E0B-4C8E-9B47-3A1F6E2D8C02"), ClassInterface(ClassInterfaceType.None), ProgId("MIL.Application")]
-    public class MApplication : IApplication
+    [ComImport, Guid("0D5A1C27-5E0B-4C8E-9B47-3A1F6E2D8C03"), CoClass(typeof(MApplicationClass))]
+    public interface MApplication : IApplication
+    {
+    }
+
+    /// <summary>
+    /// Programs release the application they make with New as the COM object it is
+    /// (Marshal.ReleaseComObject), so it is one: the runtime's wrapper around the COM face of an
+    /// application control (see AxMApplication's static constructor).
+    /// </summary>
+    [ComImport, Guid("0D5A1C27-5E0B-4C8E-9B47-3A1F6E2D8C02"), ClassInterface(ClassInterfaceType.None)]
+    public class MApplicationClass : MApplication
     {
         public virtual extern ApplicationTimer Timer { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }
         public virtual extern string ActiveMILImagesPath { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }

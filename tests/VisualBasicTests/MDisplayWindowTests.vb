@@ -2,7 +2,7 @@ Imports System.Drawing
 
 Public Class MDisplayWindowTests
 
-    <Fact(Skip:="CreateObject(""MIL.Application"") cannot give an MApplication while MApplication is a COM class: the VB runtime on Mono passes over COM classes")>
+    <Fact>
     Public Sub StartDrawsTheFramesAndTheWelcomeIntoTheWindow()
         Dim Driver As New FormDriver(AddressOf MDisplayWindow.MDisplayWindow.Main)
         Dim Window As Form = Driver.Form
