@@ -93,6 +93,9 @@ Partial Public Class frmExample
         Me.ImageOriginal.Size = New System.Drawing.Size(32, 32)
         Me.ImageOriginal.TabIndex = 23
         Me.ImageOriginal.Visible = False
+        Me.ImageOriginal.SizeX = 256
+        Me.ImageOriginal.SizeY = 192
+        Me.ImageOriginal.NumberOfBands = 3
         '
         'ActiveMILThreading
         '
@@ -113,6 +116,8 @@ Partial Public Class frmExample
         Me.ImageProcessingBottomRight.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessingBottomRight.TabIndex = 21
         Me.ImageProcessingBottomRight.Visible = False
+        Me.ImageProcessingBottomRight.Source1 = Me.ImageTopRight
+        Me.ImageProcessingBottomRight.Destination1 = Me.ImageBottomRight
         '
         'ImageProcessingBottomLeft
         '
@@ -123,6 +128,8 @@ Partial Public Class frmExample
         Me.ImageProcessingBottomLeft.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessingBottomLeft.TabIndex = 20
         Me.ImageProcessingBottomLeft.Visible = False
+        Me.ImageProcessingBottomLeft.Source1 = Me.ImageTopLeft
+        Me.ImageProcessingBottomLeft.Destination1 = Me.ImageBottomLeft
         '
         'ImageProcessingTopRight
         '
@@ -133,6 +140,9 @@ Partial Public Class frmExample
         Me.ImageProcessingTopRight.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessingTopRight.TabIndex = 19
         Me.ImageProcessingTopRight.Visible = False
+        Me.ImageProcessingTopRight.Source1 = Me.ImageTopRight
+        Me.ImageProcessingTopRight.Source2 = 1
+        Me.ImageProcessingTopRight.Destination1 = Me.ImageTopRight
         '
         'ImageProcessingTopLeft
         '
@@ -143,6 +153,9 @@ Partial Public Class frmExample
         Me.ImageProcessingTopLeft.Size = New System.Drawing.Size(32, 32)
         Me.ImageProcessingTopLeft.TabIndex = 18
         Me.ImageProcessingTopLeft.Visible = False
+        Me.ImageProcessingTopLeft.Source1 = Me.ImageTopLeft
+        Me.ImageProcessingTopLeft.Source2 = 1
+        Me.ImageProcessingTopLeft.Destination1 = Me.ImageTopLeft
         '
         'GCBottomRight
         '
@@ -153,6 +166,10 @@ Partial Public Class frmExample
         Me.GCBottomRight.Size = New System.Drawing.Size(32, 32)
         Me.GCBottomRight.TabIndex = 17
         Me.GCBottomRight.Visible = False
+        Me.GCBottomRight.Image = Me.ImageBottomRight
+        Me.GCBottomRight.DrawingRegion.StartX = 4
+        Me.GCBottomRight.DrawingRegion.StartY = 4
+        Me.GCBottomRight.BackgroundMode = Matrox.ActiveMIL.GraBackgroundModeConstants.M_OPAQUE
         '
         'GCBottomLeft
         '
@@ -163,6 +180,10 @@ Partial Public Class frmExample
         Me.GCBottomLeft.Size = New System.Drawing.Size(32, 32)
         Me.GCBottomLeft.TabIndex = 16
         Me.GCBottomLeft.Visible = False
+        Me.GCBottomLeft.Image = Me.ImageBottomLeft
+        Me.GCBottomLeft.DrawingRegion.StartX = 4
+        Me.GCBottomLeft.DrawingRegion.StartY = 4
+        Me.GCBottomLeft.BackgroundMode = Matrox.ActiveMIL.GraBackgroundModeConstants.M_OPAQUE
         '
         'GCTopRight
         '
@@ -173,6 +194,10 @@ Partial Public Class frmExample
         Me.GCTopRight.Size = New System.Drawing.Size(32, 32)
         Me.GCTopRight.TabIndex = 15
         Me.GCTopRight.Visible = False
+        Me.GCTopRight.Image = Me.ImageTopRight
+        Me.GCTopRight.DrawingRegion.StartX = 4
+        Me.GCTopRight.DrawingRegion.StartY = 4
+        Me.GCTopRight.BackgroundMode = Matrox.ActiveMIL.GraBackgroundModeConstants.M_OPAQUE
         '
         'GCTopLeft
         '
@@ -183,6 +208,10 @@ Partial Public Class frmExample
         Me.GCTopLeft.Size = New System.Drawing.Size(32, 32)
         Me.GCTopLeft.TabIndex = 14
         Me.GCTopLeft.Visible = False
+        Me.GCTopLeft.Image = Me.ImageTopLeft
+        Me.GCTopLeft.DrawingRegion.StartX = 4
+        Me.GCTopLeft.DrawingRegion.StartY = 4
+        Me.GCTopLeft.BackgroundMode = Matrox.ActiveMIL.GraBackgroundModeConstants.M_OPAQUE
         '
         'ImageBottomLeft
         '
@@ -193,6 +222,10 @@ Partial Public Class frmExample
         Me.ImageBottomLeft.Size = New System.Drawing.Size(32, 32)
         Me.ImageBottomLeft.TabIndex = 13
         Me.ImageBottomLeft.Visible = False
+        Me.ImageBottomLeft.ParentImage = Me.ImageBuffer
+        Me.ImageBottomLeft.ChildRegion.OffsetY = 192
+        Me.ImageBottomLeft.ChildRegion.SizeX = 256
+        Me.ImageBottomLeft.ChildRegion.SizeY = 192
         '
         'ImageBottomRight
         '
@@ -203,6 +236,11 @@ Partial Public Class frmExample
         Me.ImageBottomRight.Size = New System.Drawing.Size(32, 32)
         Me.ImageBottomRight.TabIndex = 12
         Me.ImageBottomRight.Visible = False
+        Me.ImageBottomRight.ParentImage = Me.ImageBuffer
+        Me.ImageBottomRight.ChildRegion.OffsetX = 256
+        Me.ImageBottomRight.ChildRegion.OffsetY = 192
+        Me.ImageBottomRight.ChildRegion.SizeX = 256
+        Me.ImageBottomRight.ChildRegion.SizeY = 192
         '
         'ImageTopRight
         '
@@ -213,6 +251,10 @@ Partial Public Class frmExample
         Me.ImageTopRight.Size = New System.Drawing.Size(32, 32)
         Me.ImageTopRight.TabIndex = 11
         Me.ImageTopRight.Visible = False
+        Me.ImageTopRight.ParentImage = Me.ImageBuffer
+        Me.ImageTopRight.ChildRegion.OffsetX = 256
+        Me.ImageTopRight.ChildRegion.SizeX = 256
+        Me.ImageTopRight.ChildRegion.SizeY = 192
         '
         'ImageTopLeft
         '
@@ -223,6 +265,9 @@ Partial Public Class frmExample
         Me.ImageTopLeft.Size = New System.Drawing.Size(32, 32)
         Me.ImageTopLeft.TabIndex = 10
         Me.ImageTopLeft.Visible = False
+        Me.ImageTopLeft.ParentImage = Me.ImageBuffer
+        Me.ImageTopLeft.ChildRegion.SizeX = 256
+        Me.ImageTopLeft.ChildRegion.SizeY = 192
         '
         'Display
         '
@@ -232,6 +277,7 @@ Partial Public Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 320)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'ImageBuffer
         '
@@ -242,6 +288,9 @@ Partial Public Class frmExample
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 512
+        Me.ImageBuffer.SizeY = 384
+        Me.ImageBuffer.NumberOfBands = 3
         '
         'OwnerSystem
         '

@@ -21,7 +21,8 @@ namespace AxMatrox.ActiveMIL
     public class AxMApplication : AxMControl, IApplication
     {
         /// <summary>
-        /// Makes New MApplication create an application control behind the COM wrapper. The runtime
+        /// Makes New MApplication create an application control behind the COM wrapper (and an
+        /// MGraphicContext a graphic context control). The runtime
         /// keeps the factories of COM classes in ExtensibleClassFactory, filled from the static
         /// constructor of a class derived from them; MApplication is the COM class itself, so its
         /// factory goes in directly.
@@ -29,7 +30,9 @@ namespace AxMatrox.ActiveMIL
         static AxMApplication()
         {
             var factories = typeof(ExtensibleClassFactory).GetField("hashtable", BindingFlags.NonPublic | BindingFlags.Static)?.GetValue(null) as Hashtable;
-            if (factories != null) factories[typeof(MApplication)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMApplication()));
+            if (factories == null) return;
+            factories[typeof(MApplication)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMApplication()));
+            factories[typeof(MGraphicContext)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMGraphicContext()));
         }
 
         /// <summary>

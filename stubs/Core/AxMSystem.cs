@@ -20,7 +20,7 @@ namespace AxMatrox.ActiveMIL
         /// <summary>The system is local.</summary>
         public SystemRemote Remote { get; } = new SystemRemote();
 
-        /// <summary>Inquiries of installed options and licences: none is loaded.</summary>
+        /// <summary>Inquiries of installed options, licences and editions: none is loaded.</summary>
         public object Inquire(SysInquireAndControlConstants InquireType) { return 0; }
     }
 }
@@ -41,5 +41,6 @@ namespace Matrox.ActiveMIL
     public enum SysInquireAndControlConstants
     {
         M_DCF_LOADED = 1,
+        M_SYSTEM_INQUIRE_AND_CONTROL = 2,
     }
 }

@@ -74,6 +74,13 @@ namespace Matrox.ActiveMIL
         End = M_GRAB_END,
     }
 
+    /// <summary>Whether text is written on a box of the background colour.</summary>
+    public enum GraBackgroundModeConstants
+    {
+        M_TRANSPARENT = 1,
+        M_OPAQUE = 2,
+    }
+
     public enum ThrStateConstants
     {
         M_SIGNALED = 16,

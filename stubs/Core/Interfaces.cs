@@ -1,6 +1,9 @@
 // Stand-in for the imaging library's core object interfaces that the tool interop parts name as
 // property types and the programs reach objects through.
-[assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tools")]
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+[assembly: InternalsVisibleTo("Tools")]
 
 namespace Matrox.ActiveMIL
 {
@@ -37,9 +40,33 @@ namespace Matrox.ActiveMIL
         void Save(string FileName);
     }
 
+    /// <summary>A graphic context as programs reach it, also through MGraphicContext (a COM object).</summary>
+    [ComVisible(true), Guid("0D5A1C27-5E0B-4C8E-9B47-3A1F6E2D8C03"), InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
     public interface IGraphicContext
     {
+        object Image { get; [param: MarshalAs(UnmanagedType.IUnknown)] set; }
+        RegionOfInterestDouble DrawingRegion { get; }
+        uint ForegroundColor { set; }
         void Text(string String);
+        void Rectangle(bool Filled, double Angle);
+        void Arc(double StartAngle, double EndAngle, bool Filled);
+        void Free();
+    }
+
+    /// <summary>
+    /// The graphic context that programs create by name and release as the COM object it is: the
+    /// runtime's wrapper around the COM face of a graphic context control (see AxMApplication).
+    /// </summary>
+    [ComImport, Guid("0D5A1C27-5E0B-4C8E-9B47-3A1F6E2D8C04"), ClassInterface(ClassInterfaceType.None), ProgId("MIL.GraphicContext")]
+    public class MGraphicContext : IGraphicContext
+    {
+        public virtual extern object Image { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] [param: MarshalAs(UnmanagedType.IUnknown)] set; }
+        public virtual extern RegionOfInterestDouble DrawingRegion { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }
+        public virtual extern uint ForegroundColor { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] set; }
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] public virtual extern void Text(string String);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] public virtual extern void Rectangle(bool Filled, double Angle);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] public virtual extern void Arc(double StartAngle, double EndAngle, bool Filled);
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] public virtual extern void Free();
     }
 
     public interface IDigitizer

@@ -2,7 +2,15 @@
 // GraphicContext.DrawingRegion take effect.
 namespace Matrox.ActiveMIL
 {
-    public class RegionOfInterestDouble
+    public interface IRegionOfInterestDouble
+    {
+        double CenterX { get; set; }
+        double CenterY { get; set; }
+        double SizeX { get; set; }
+        double SizeY { get; set; }
+    }
+
+    public class RegionOfInterestDouble : IRegionOfInterestDouble
     {
         public RoiModeConstants Mode { get; set; } = RoiModeConstants.M_RECTANGLE;
         public double StartX { get; set; }
