@@ -100,6 +100,8 @@ Partial Class frmExample
         Me.ImageBuffer.Size = New System.Drawing.Size(32, 32)
         Me.ImageBuffer.TabIndex = 2
         Me.ImageBuffer.Visible = False
+        Me.ImageBuffer.SizeX = 640
+        Me.ImageBuffer.SizeY = 480
         '
         'Digitizer
         '
@@ -110,6 +112,7 @@ Partial Class frmExample
         Me.Digitizer.Size = New System.Drawing.Size(32, 32)
         Me.Digitizer.TabIndex = 3
         Me.Digitizer.Visible = False
+        Me.Digitizer.Image = Me.ImageBuffer
         '
         'GraphicContext
         '
@@ -120,6 +123,7 @@ Partial Class frmExample
         Me.GraphicContext.Size = New System.Drawing.Size(32, 32)
         Me.GraphicContext.TabIndex = 4
         Me.GraphicContext.Visible = False
+        Me.GraphicContext.Image = Me.Display.OverlayImage
         '
         'Display
         '
@@ -129,6 +133,7 @@ Partial Class frmExample
         Me.Display.OcxState = CType(resources.GetObject("Display.OcxState"), System.Windows.Forms.AxHost.State)
         Me.Display.Size = New System.Drawing.Size(480, 352)
         Me.Display.TabIndex = 5
+        Me.Display.Image = Me.ImageBuffer
         '
         'ImageModel
         '

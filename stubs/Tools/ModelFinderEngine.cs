@@ -50,6 +50,9 @@ namespace Tools
 
         public int Count { get { return All.Count; } }
 
+        /// <summary>The search speed asked for (kept: the search is the same at every speed).</summary>
+        public ModMediumHighConstants Speed { get; set; }
+
         [IndexerName("Item")]
         public GeometricModelEngine this[int Index] { get { return All[Index - 1]; } }
 
@@ -80,6 +83,11 @@ namespace Tools
             int every = Math.Max(1, Points.Count / 240);
             Samples = Points.Where((p, i) => i % every == 0).ToList();
         }
+
+        /// <summary>How the model was defined from its image: its reference point there is the region's centre.</summary>
+        public GeometricModelEngine ImageDefinition { get { return this; } }
+        public double OriginalReferenceX { get { return OriginalX; } }
+        public double OriginalReferenceY { get { return OriginalY; } }
 
         /// <summary>The calibration the model is given in (kept: the search works in pixels).</summary>
         public string CalibrationName { get; set; } = "";

@@ -1,0 +1,59 @@
+Imports System.Threading
+
+Public Class MModelTrackingTests
+
+    ''' <summary>
+    ''' The positions the results row shows over one turn of the camera (4 s), each found with at
+    ''' least the minimum score.
+    ''' </summary>
+    Private Shared Function Track(ByVal Driver As FormDriver) As List(Of Double())
+        Dim Found As New List(Of Double())()
+        Dim Until As DateTime = DateTime.Now.AddSeconds(4.5)
+        Do While DateTime.Now < Until
+            Dim Row As String() = Driver.Run(Function() CType(Driver.Form.Controls("listResults"), ListView).Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(S) S.Text).ToArray())
+            If Row(0).StartsWith("X =") Then
+                Assert.True(Double.Parse(Row(2).TrimEnd("%"c), Globalization.CultureInfo.InvariantCulture) >= 50, Row(2))
+                Found.Add({Double.Parse(Row(0).Substring(3), Globalization.CultureInfo.InvariantCulture), Double.Parse(Row(1).Substring(3), Globalization.CultureInfo.InvariantCulture)})
+            Else
+                Assert.Equal("", Row(0))
+            End If
+            Thread.Sleep(100)
+        Loop
+        Return Found
+    End Function
+
+    ''' <summary>
+    ''' The camera goes round an ellipse of 10 by 6 scene pixels, seen 640 / 298 times larger: the
+    ''' object moves 43 pixels across and 26 down and up, and so do the positions found (the slower
+    ''' search may see fewer of them).
+    ''' </summary>
+    Private Shared Sub FollowsTheScene(ByVal Found As List(Of Double()))
+        Assert.True(Found.Count >= 10, Found.Count.ToString())
+        Assert.InRange(Found.Max(Function(P) P(0)) - Found.Min(Function(P) P(0)), 25, 46)
+        Assert.InRange(Found.Max(Function(P) P(1)) - Found.Min(Function(P) P(1)), 14, 28)
+        For Each P As Double() In Found
+            Assert.InRange(P(0), 319.5 - 44, 319.5 + 44)
+            Assert.InRange(P(1), 239.5 - 27, 239.5 + 27)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BothModelsFollowTheObjectAsTheCameraMoves()
+        Dim Driver As New FormDriver(AddressOf MModelTracking.frmExample.Main)
+        Assert.StartsWith("Place a unique model", Driver.Text("lblComment"))
+        Driver.Click("cmdNext")
+        Assert.StartsWith("A Grayscale Model was defined. Model dimensions: 128 x 128." & vbCrLf & "Model Center: 319.5, 239.5.", Driver.Text("lblComment"))
+        Driver.Click("cmdNext")
+        FollowsTheScene(Track(Driver))
+
+        Driver.Click("cmdNext")
+        Assert.StartsWith("The Geometric target model was defined. Model dimensions:128 x 128." & vbCrLf & "Model Center: 319.5, 239.5.", Driver.Text("lblComment"))
+        Driver.Click("cmdNext")
+        Assert.StartsWith("Continuously finding the Geometric model.", Driver.Text("lblComment"))
+        FollowsTheScene(Track(Driver))
+
+        Driver.Click("cmdNext")
+        Assert.True(Driver.Ended())
+    End Sub
+
+End Class
