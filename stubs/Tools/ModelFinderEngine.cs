@@ -159,7 +159,8 @@ namespace Tools
             var places = new List<Occurrence>();
             foreach (var peak in peaks.OrderByDescending(p => p.Score))
             {
-                if (places.All(p => Math.Abs(p.X - peak.X) + Math.Abs(p.Y - peak.Y) > Radius / 2)) places.Add(peak);
+                // A near place at another angle is another pose: a model that looks alike turned keeps both, and the better fit wins.
+                if (places.All(p => Math.Abs(p.X - peak.X) + Math.Abs(p.Y - peak.Y) > Radius / 2 || Math.Abs(((p.Angle - peak.Angle) % 360 + 540) % 360 - 180) > 2 * AngleStep)) places.Add(peak);
                 if (places.Count == NumberOfOccurrences + 5) break;
             }
             return places.Select(p => Refine(target, p)).Where(p => p.Score >= Acceptance).OrderByDescending(p => p.Score).Take(NumberOfOccurrences).ToList();

@@ -15,7 +15,7 @@ Public Class MModelTrackingTests
                 Assert.True(Double.Parse(Row(2).TrimEnd("%"c), Globalization.CultureInfo.InvariantCulture) >= 50, Row(2))
                 Found.Add({Double.Parse(Row(0).Substring(3), Globalization.CultureInfo.InvariantCulture), Double.Parse(Row(1).Substring(3), Globalization.CultureInfo.InvariantCulture)})
             Else
-                Assert.Equal("", Row(0))
+                Assert.True(Row(0) = "", String.Join("|", Row))
             End If
             Thread.Sleep(100)
         Loop
@@ -28,19 +28,19 @@ Public Class MModelTrackingTests
     ''' search may see fewer of them).
     ''' </summary>
     Private Shared Sub FollowsTheScene(ByVal Found As List(Of Double()))
-        Assert.True(Found.Count >= 10, Found.Count.ToString())
-        Assert.InRange(Found.Max(Function(P) P(0)) - Found.Min(Function(P) P(0)), 25, 46)
-        Assert.InRange(Found.Max(Function(P) P(1)) - Found.Min(Function(P) P(1)), 14, 28)
-        For Each P As Double() In Found
-            Assert.InRange(P(0), 319.5 - 44, 319.5 + 44)
-            Assert.InRange(P(1), 239.5 - 27, 239.5 + 27)
-        Next
+        Dim Seen As String = String.Join(" ", Found.Select(Function(P) P(0) & "," & P(1)))
+        Assert.True(Found.Count >= 10, Seen)
+        Dim SpanX As Double = Found.Max(Function(P) P(0)) - Found.Min(Function(P) P(0)), SpanY As Double = Found.Max(Function(P) P(1)) - Found.Min(Function(P) P(1))
+        Assert.True(SpanX >= 25 AndAlso SpanX <= 46 AndAlso SpanY >= 14 AndAlso SpanY <= 28, Seen)
+        Assert.True(Found.All(Function(P) Math.Abs(P(0) - 319.5) <= 44 AndAlso Math.Abs(P(1) - 239.5) <= 27), Seen)
     End Sub
 
     <Fact>
     Public Sub BothModelsFollowTheObjectAsTheCameraMoves()
         Dim Driver As New FormDriver(AddressOf MModelTracking.frmExample.Main)
         Assert.StartsWith("Place a unique model", Driver.Text("lblComment"))
+        ' The live video shows the scene from its first frame on.
+        Thread.Sleep(500)
         Driver.Click("cmdNext")
         Assert.StartsWith("A Grayscale Model was defined. Model dimensions: 128 x 128." & vbCrLf & "Model Center: 319.5, 239.5.", Driver.Text("lblComment"))
         Driver.Click("cmdNext")
