@@ -51,6 +51,9 @@ namespace Matrox.ActiveMIL
         void Rectangle(bool Filled, double Angle);
         void Arc(double StartAngle, double EndAngle, bool Filled);
         void Free();
+        bool IsAllocated { get; }
+        bool AutomaticAllocation { get; set; }
+        GraFontConstants Font { get; set; }
     }
 
     /// <summary>
@@ -67,6 +70,9 @@ namespace Matrox.ActiveMIL
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] public virtual extern void Rectangle(bool Filled, double Angle);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] public virtual extern void Arc(double StartAngle, double EndAngle, bool Filled);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] public virtual extern void Free();
+        public virtual extern bool IsAllocated { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; }
+        public virtual extern bool AutomaticAllocation { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] set; }
+        public virtual extern GraFontConstants Font { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] set; }
     }
 
     public interface IDigitizer

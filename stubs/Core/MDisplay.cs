@@ -1,11 +1,13 @@
 // Stand-in for the imaging library's display and graphic context objects that programs make by
 // name (Application.CreateObject): a display that paints its image into the window given by its
-// handle, and a graphic context with a choice of font.
+// handle, and a graphic context with a choice of font (the COM class MGraphicContext is in
+// Interfaces.cs).
 using System;
 using System.Drawing;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using AxMatrox.ActiveMIL;
+using Matrox.ActiveMIL;
 
 namespace AxMatrox.ActiveMIL
 {
@@ -13,6 +15,12 @@ namespace AxMatrox.ActiveMIL
     {
         /// <summary>The height in pixels of the text Text writes.</summary>
         internal float FontHeight = 12;
+
+        public bool AutomaticAllocation { get; set; }
+
+        /// <summary>The font of a graphic context made by name (MGraphicContext, see Interfaces.cs).</summary>
+        GraFontConstants IGraphicContext.Font { get { return font; } set { font = value; FontHeight = 8 * (int)value; } }
+        private GraFontConstants font = (GraFontConstants)1;
     }
 }
 
@@ -88,12 +96,4 @@ namespace Matrox.ActiveMIL
         }
     }
 
-    [ProgId("MIL.GraphicContext")]
-    public class MGraphicContext : AxMGraphicContext
-    {
-        public bool AutomaticAllocation { get; set; }
-
-        public GraFontConstants Font { get { return font; } set { font = value; FontHeight = 8 * (int)value; } }
-        private GraFontConstants font = (GraFontConstants)1;
-    }
 }
