@@ -21,15 +21,17 @@ namespace AxMatrox.ActiveMIL
     public class AxMApplication : AxMControl, MApplication
     {
         /// <summary>
-        /// Makes New MApplication create an application control behind the COM wrapper. The runtime
-        /// keeps the factories of COM classes in ExtensibleClassFactory, filled from the static
+        /// Makes New MApplication create an application control behind the COM wrapper (and an
+        /// MGraphicContext a graphic context control). The runtime keeps the factories of COM classes in ExtensibleClassFactory, filled from the static
         /// constructor of a class derived from them; MApplicationClass is the COM class itself, so its
         /// factory goes in directly.
         /// </summary>
         static AxMApplication()
         {
             var factories = typeof(ExtensibleClassFactory).GetField("hashtable", BindingFlags.NonPublic | BindingFlags.Static)?.GetValue(null) as Hashtable;
-            if (factories != null) factories[typeof(MApplicationClass)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMApplication()));
+            if (factories == null) return;
+            factories[typeof(MApplicationClass)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMApplication()));
+            factories[typeof(MGraphicContext)] = new ObjectCreationDelegate(outer => Marshal.GetIUnknownForObject(new AxMGraphicContext()));
         }
 
         /// <summary>

@@ -50,6 +50,9 @@ namespace Tools
 
         public int Count { get { return All.Count; } }
 
+        /// <summary>The search speed asked for (kept: the search is the same at every speed).</summary>
+        public ModMediumHighConstants Speed { get; set; }
+
         [IndexerName("Item")]
         public GeometricModelEngine this[int Index] { get { return All[Index - 1]; } }
 
@@ -80,6 +83,11 @@ namespace Tools
             int every = Math.Max(1, Points.Count / 240);
             Samples = Points.Where((p, i) => i % every == 0).ToList();
         }
+
+        /// <summary>How the model was defined from its image: its reference point there is the region's centre.</summary>
+        public GeometricModelEngine ImageDefinition { get { return this; } }
+        public double OriginalReferenceX { get { return OriginalX; } }
+        public double OriginalReferenceY { get { return OriginalY; } }
 
         /// <summary>The calibration the model is given in (kept: the search works in pixels).</summary>
         public string CalibrationName { get; set; } = "";
@@ -151,7 +159,8 @@ namespace Tools
             var places = new List<Occurrence>();
             foreach (var peak in peaks.OrderByDescending(p => p.Score))
             {
-                if (places.All(p => Math.Abs(p.X - peak.X) + Math.Abs(p.Y - peak.Y) > Radius / 2)) places.Add(peak);
+                // A near place at another angle is another pose: a model that looks alike turned keeps both, and the better fit wins.
+                if (places.All(p => Math.Abs(p.X - peak.X) + Math.Abs(p.Y - peak.Y) > Radius / 2 || Math.Abs(((p.Angle - peak.Angle) % 360 + 540) % 360 - 180) > 2 * AngleStep)) places.Add(peak);
                 if (places.Count == NumberOfOccurrences + 5) break;
             }
             return places.Select(p => Refine(target, p)).Where(p => p.Score >= Acceptance).OrderByDescending(p => p.Score).Take(NumberOfOccurrences).ToList();
