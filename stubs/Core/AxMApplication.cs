@@ -22,9 +22,9 @@ namespace AxMatrox.ActiveMIL
     {
         /// <summary>
         /// Makes New MApplication create an application control behind the COM wrapper (and an
-        /// MGraphicContext a graphic context control). The runtime keeps the factories of COM classes in ExtensibleClassFactory, filled from the static
-        /// constructor of a class derived from them; MApplicationClass is the COM class itself, so its
-        /// factory goes in directly.
+        /// MGraphicContext a graphic context control). The runtime keeps the factories of COM classes
+        /// in ExtensibleClassFactory, filled from the static constructor of a class derived from them;
+        /// MApplicationClass is the COM class itself, so its factory goes in directly.
         /// </summary>
         static AxMApplication()
         {
