@@ -45,6 +45,9 @@ namespace CSharpTests
         form = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.IsHandleCreated && f.Visible);
       }
       Assert.NotNull(form);
+      // Mono shows the form before its Load handler has run; it is ready once Shown has been raised.
+      var shown = typeof(Form).GetField("shown_raised", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance);
+      for (int i = 0; i < 600 && shown != null && !(bool)shown.GetValue(form); i++) Thread.Sleep(20);
 
       // Step 2 shows each frame as it is processed; the last one stays.
       Next();

@@ -40,6 +40,23 @@ Public Class MDisplayWindowTests
         Assert.Equal(0, Picture.GetPixel(20, 20 + Offset).R)
 
         Box.Invoke(New MethodInvoker(AddressOf Box.Close))
+
+        ' With the camera, live video runs until the second message box is closed; then the program ends.
+        Dim Live As Form = Nothing
+        Deadline = DateTime.Now.AddSeconds(20)
+        Do While Live Is Nothing AndAlso DateTime.Now < Deadline
+            Threading.Thread.Sleep(50)
+            Live = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(F) F IsNot Window AndAlso F IsNot Box AndAlso F.Visible)
+        Loop
+        Assert.NotNull(Live)
+        Live.Invoke(New MethodInvoker(AddressOf Live.Close))
+        For Wait As Integer = 1 To 200
+            If Not Application.OpenForms.Cast(Of Form)().Contains(Live) Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Driver.Idle()
+        Window.Invoke(New MethodInvoker(AddressOf Window.Close))
+        Assert.True(Driver.Ended())
     End Sub
 
 End Class
