@@ -62,6 +62,18 @@ Public Class FormDriver
         Return ReadMim(Run(Function() CType(Form.Controls("Application"), AxMatrox.ActiveMIL.AxMApplication).ActiveMILImagesPath) & Name)
     End Function
 
+    ''' <summary>The texts of a list view's cells, row by row.</summary>
+    Public Function Rows(ByVal Name As String) As String()()
+        Return Run(Function() CType(Form.Controls(Name), ListView).Items.Cast(Of ListViewItem)() _
+            .Select(Function(Row) Row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(Cell) Cell.Text).ToArray()).ToArray())
+    End Function
+
+    ''' <summary>The numbers in a cell of a list, in the order they are written.</summary>
+    Public Shared Function Numbers(ByVal Text As String) As Double()
+        Return Text.Replace("(", " ").Replace(")", " ").Split({" "c}, StringSplitOptions.RemoveEmptyEntries) _
+            .Select(Function(Word) Word.TrimEnd(","c)).Where(Function(Word) Double.TryParse(Word, 0.0)).Select(Function(Word) Double.Parse(Word)).ToArray()
+    End Function
+
     ''' <summary>Clicks a button as the user does.</summary>
     Public Sub Click(ByVal Name As String)
         Run(Function()

@@ -14,18 +14,13 @@ Public Class MBlobAnalysisTests
         Return 0
     End Function
 
-    Private Shared Function Rows(ByVal Driver As FormDriver, ByVal Name As String) As String()()
-        Return Driver.Run(Function() CType(Driver.Form.Controls(Name), ListView).Items.Cast(Of ListViewItem)() _
-            .Select(Function(Row) Row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(Cell) Cell.Text).ToArray()).ToArray())
-    End Function
-
     <Fact>
     Public Sub ListsAndMarksEachObjectAndCountsBoltsNutsAndWashers()
         Dim Driver As New FormDriver(AddressOf MBlobAnalysis.frmExample.Main)
         Dim Image As Bitmap = Driver.Snapshot("Display")
         Driver.Click("cmdNext")
         Dim Marked As Bitmap = Driver.Snapshot("Display")
-        Dim Objects As String()() = Rows(Driver, "ResultListView")
+        Dim Objects As String()() = Driver.Rows("ResultListView")
 
         ' bolts.mim holds ten objects. Each listed centre lies on a bolt (no hole) or in the middle
         ' of a hole: a round one in a nut, a toothed one in a washer. A mark is drawn there.
@@ -48,7 +43,7 @@ Public Class MBlobAnalysisTests
         Next
         Assert.Equal({3, 4, 3}, {Bolts, Nuts, Washers})
 
-        Dim Counts As String()() = Rows(Driver, "BlobListView")
+        Dim Counts As String()() = Driver.Rows("BlobListView")
         Assert.Equal({"Bolts", Bolts.ToString()}, Counts(0))
         Assert.Equal({"Nuts", Nuts.ToString()}, Counts(1))
         Assert.Equal({"Washers", Washers.ToString()}, Counts(2))

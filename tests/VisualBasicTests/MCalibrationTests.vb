@@ -2,17 +2,6 @@ Imports System.Drawing
 
 Public Class MCalibrationTests
 
-    Private Shared Function Rows(ByVal Driver As FormDriver) As String()()
-        Return Driver.Run(Function() CType(Driver.Form.Controls("listResults"), ListView).Items.Cast(Of ListViewItem)() _
-            .Select(Function(Row) Row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(Cell) Cell.Text).ToArray()).ToArray())
-    End Function
-
-    ''' <summary>The numbers in a cell of the list, in the order they are written.</summary>
-    Private Shared Function Numbers(ByVal Text As String) As Double()
-        Return Text.Replace("(", " ").Replace(")", " ").Split({" "c}, StringSplitOptions.RemoveEmptyEntries) _
-            .Select(Function(Word) Word.TrimEnd(","c)).Where(Function(Word) Double.TryParse(Word, 0.0)).Select(Function(Word) Double.Parse(Word)).ToArray()
-    End Function
-
     Private Shared Sub AssertNear(ByVal Expected As Double(), ByVal Actual As Double(), ByVal Tolerance As Double)
         Assert.Equal(Expected.Length, Actual.Length)
         For K As Integer = 0 To Expected.Length - 1
@@ -36,9 +25,9 @@ Public Class MCalibrationTests
 
         ' CalBoard.mim: a board 8 cm wide and 6.5 cm high, through the same lens.
         Driver.Click("cmdNext")
-        Dim Board As String()() = Rows(Driver)
+        Dim Board As String()() = Driver.Rows("listResults")
         Assert.Equal({"Calibrated unit :", "Uncalibrated unit :"}, Board.Select(Function(Row) Row(0)).ToArray())
-        AssertNear({8.0, 6.5}, {Numbers(Board(0)(1))(0), Numbers(Board(0)(2))(0)}, 0.05)
+        AssertNear({8.0, 6.5}, {FormDriver.Numbers(Board(0)(1))(0), FormDriver.Numbers(Board(0)(2))(0)}, 0.05)
         Assert.EndsWith(" pixels", Board(1)(1))
 
         ' CalGridOriginal.mim: dots 1 cm apart seen by a camera at (0.34, -15.66, -55.09) cm; CalObjOriginal.mim:
@@ -46,16 +35,16 @@ Public Class MCalibrationTests
         Driver.Click("cmdNext")
         Driver.Click("cmdNext")
         Driver.Click("cmdNext")
-        AssertNear({0.34, -15.66, -55.09}, Numbers(Rows(Driver)(0)(1)), 0.3)
+        AssertNear({0.34, -15.66, -55.09}, FormDriver.Numbers(Driver.Rows("listResults")(0)(1)), 0.3)
         Driver.Click("cmdNext")
-        AssertNear({1.75, 2.0}, Rows(Driver).Select(Function(Row) Double.Parse(Row(2))).ToArray(), 0.01)
+        AssertNear({1.75, 2.0}, Driver.Rows("listResults").Select(Function(Row) Double.Parse(Row(2))).ToArray(), 0.01)
 
         ' The camera moved by 1 and 0.3 cm along its axes and turned 12 degrees about its own axis; CalObjMoved.mim
         ' shows the circles it then sees.
         Driver.Click("cmdNext")
-        AssertNear({1.3, -15.32, -55.34}, Numbers(Rows(Driver)(0)(1)), 0.3)
+        AssertNear({1.3, -15.32, -55.34}, FormDriver.Numbers(Driver.Rows("listResults")(0)(1)), 0.3)
         Driver.Click("cmdNext")
-        AssertNear({1.75, 2.0}, Rows(Driver).Select(Function(Row) Double.Parse(Row(2))).ToArray(), 0.01)
+        AssertNear({1.75, 2.0}, Driver.Rows("listResults").Select(Function(Row) Double.Parse(Row(2))).ToArray(), 0.01)
 
         Driver.Click("cmdNext")
         Assert.True(Driver.Ended())

@@ -2,14 +2,9 @@ Imports System.Drawing
 
 Public Class MMetrologyTests
 
-    Private Shared Function Rows(ByVal Driver As FormDriver) As String()()
-        Return Driver.Run(Function() CType(Driver.Form.Controls("listResults"), ListView).Items.Cast(Of ListViewItem)() _
-            .Select(Function(Row) Row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(Cell) Cell.Text).ToArray()).ToArray())
-    End Function
-
     ''' <summary>The value column: each number rounded to 2 places as the list shows it.</summary>
     Private Shared Function Values(ByVal Driver As FormDriver) As Double()
-        Return Rows(Driver).SelectMany(Function(Row) Row(2).Split(","c)).Select(Function(Word) Double.Parse(Word)).ToArray()
+        Return Driver.Rows("listResults").SelectMany(Function(Row) Row(2).Split(","c)).Select(Function(Word) Double.Parse(Word)).ToArray()
     End Function
 
     Private Shared Sub AssertNear(ByVal Expected As Double(), ByVal Actual As Double(), ByVal Tolerance As Double)
@@ -33,14 +28,14 @@ Public Class MMetrologyTests
         Driver.Click("cmdNext")
         Assert.True(Drawn(Driver.Snapshot("Display"), Color.Blue, 278, 282, 144))
         Driver.Click("cmdNext")
-        Assert.Equal({"First Measured Circle:", "Second Measured Circle:", "Measured Segment:", "Constructed Segment:"}, Rows(Driver).Select(Function(Row) Row(0)).ToArray())
+        Assert.Equal({"First Measured Circle:", "Second Measured Circle:", "Measured Segment:", "Constructed Segment:"}, Driver.Rows("listResults").Select(Function(Row) Row(0)).ToArray())
         AssertNear({10, 22, 47, 221}, Values(Driver), 0.5)
         Dim Picture As Bitmap = Driver.Snapshot("Display")
         Assert.True(Drawn(Picture, Color.Magenta, 299, 305, 180))
         Assert.False(Drawn(Picture, Color.Blue, 278, 282, 144))
         Driver.Click("cmdNext")
-        Assert.Equal({"Status", "Passed"}, Rows(Driver)(0).Skip(1).ToArray())
-        AssertNear({5.3}, {Double.Parse(Rows(Driver)(1)(2))}, 0.3)
+        Assert.Equal({"Status", "Passed"}, Driver.Rows("listResults")(0).Skip(1).ToArray())
+        AssertNear({5.3}, {Double.Parse(Driver.Rows("listResults")(1)(2))}, 0.3)
         Assert.True(Drawn(Driver.Snapshot("Display"), Color.Lime, 168, 172, 190))
 
         ' Hook.tif, a quarter of a millimetre a pixel: the hook turned 8 degrees counter-clockwise about (165, 125),
@@ -51,7 +46,7 @@ Public Class MMetrologyTests
         Driver.Click("cmdNext")
         AssertNear({4.5, 6.25}, Values(Driver).Take(2).ToArray(), 0.03)
         Driver.Click("cmdNext")
-        Dim Tolerances As String()() = Rows(Driver)
+        Dim Tolerances As String()() = Driver.Rows("listResults")
         Assert.Equal({"Distance Tolerance:", "Distance Tolerance:", "Parallelism Tolerance:", "Parallelism Tolerance:",
                       "Distance Tolerance:", "Distance Tolerance:", "Radius Tolerance:", "Radius Tolerance:"}, Tolerances.Select(Function(Row) Row(0)).ToArray())
         Assert.Equal("Failed", Tolerances(4)(2))
@@ -64,12 +59,12 @@ Public Class MMetrologyTests
         Driver.Click("cmdNext")
         AssertNear({4.5, 6.25, 31.75, 31.75}, Values(Driver).Take(4).ToArray(), 0.15)
         Driver.Click("cmdNext")
-        Tolerances = Rows(Driver)
+        Tolerances = Driver.Rows("listResults")
         Assert.All(Enumerable.Range(0, 4).Select(Function(K) Tolerances(2 * K)(2)), Sub(Status) Assert.Equal("Passed", Status))
         AssertNear({21.25, 0, 6, 6.25}, Enumerable.Range(0, 4).Select(Function(K) Double.Parse(Tolerances(2 * K + 1)(2))).ToArray(), 0.03)
 
         Driver.Click("cmdNext")
-        Assert.Empty(Rows(Driver))
+        Assert.Empty(Driver.Rows("listResults"))
         Driver.Click("cmdNext")
         Assert.True(Driver.Ended())
     End Sub
