@@ -20,9 +20,13 @@ public class MDigHookTests
     public void RecordsNumberedFramesInOrderAndPlaysThemBack()
     {
         var masks = Enumerable.Range(0, 19).ToDictionary(n => n, n => Mask(n));
-        using (var xserver = Start("Xvfb", "-displayfd 1 -noreset -screen 0 800x600x24", null))
+        // A display number of its own, given outright: a server left to pick one (-displayfd) takes
+        // over the sockets of servers already running, the test host's among them.
+        int number = Enumerable.Range(200, 100).First(n => !File.Exists("/tmp/.X" + n + "-lock"));
+        string display = ":" + number;
+        using (var xserver = Start("Xvfb", display + " -noreset -nolisten tcp -screen 0 800x600x24", null))
         {
-            string display = ":" + xserver.StandardOutput.ReadLine();
+            Assert.True(SpinWait.SpinUntil(() => File.Exists("/tmp/.X11-unix/X" + number), 30000));
             var program = Start("script", "-qfec \"mono MDigHook.exe\" /dev/null", display);
             var output = new StringBuilder();
             new Thread(() => { int c; while ((c = program.StandardOutput.Read()) >= 0) lock (output) output.Append((char)c); }) { IsBackground = true }.Start();
