@@ -42,9 +42,11 @@ namespace AxMatrox.ActiveMIL
             return best;
         }
 
+        /// <summary>Raises MoveLens, then lets the form paint what the move changed, so each move shows while the search runs.</summary>
         private void Move(int eventType, int position)
         {
             MoveLens?.Invoke(this, new IDigitizerEvents_MoveLensEvent(eventType, position));
+            System.Windows.Forms.Application.DoEvents();
         }
 
         /// <summary>Moves the lens to the position and scores Image: the mean square difference between neighbouring pixels.</summary>

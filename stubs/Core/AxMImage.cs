@@ -176,10 +176,11 @@ namespace AxMatrox.ActiveMIL
 
 namespace Matrox.ActiveMIL
 {
-    /// <summary>The image buffer that programs create by name.</summary>
+    /// <summary>The image buffer that programs create by name: it starts at the camera's frame size, one band of 8 bits.</summary>
     [System.Runtime.InteropServices.ProgId("MIL.Image")]
     public class MImage : AxMatrox.ActiveMIL.AxMImage
     {
+        public MImage() { SizeX = 640; SizeY = 480; }
     }
 
     /// <summary>The region of its parent that a child image shows.</summary>

@@ -22,7 +22,12 @@ Public Class MDigAutoFocusTests
         Assert.Equal(10, CType(Driver.Control("trbFocusPosition"), TrackBar).Value)
         Assert.True(Differing(Driver.Snapshot("Display"), Source) > Source.Length \ 2)
 
+        ' Each lens move shows while the search runs: the display repaints at each position the slider shows.
+        Dim Shown As New List(Of Integer)
+        Dim Slider As TrackBar = CType(Driver.Control("trbFocusPosition"), TrackBar)
+        AddHandler Driver.Control("Display").Paint, Sub() If Driver.Form.Controls("lblComment").Text = "Autofocusing..." Then Shown.Add(Slider.Value)
         Driver.Click("cmdNext")
+        Assert.True(Shown.Distinct().Count() > 5, String.Join(",", Shown))
         Dim Report As Match = Regex.Match(Driver.Text("lblComment"), "^The best focus position is (\d+)\r\nThe best focus position found in (\d+) iterations\.")
         Assert.True(Report.Success, Driver.Text("lblComment"))
         Assert.Equal("50", Report.Groups(1).Value)
