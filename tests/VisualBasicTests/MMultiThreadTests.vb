@@ -38,6 +38,8 @@ Public Class MMultiThreadTests
         Dim Before As Bitmap = Run(Driver, During, Counts)
         For Quadrant As Integer = 0 To 3
             Assert.True(Changed(Before, During, Quadrant) > 5000, "quadrant " & Quadrant)
+            ' Its counter shows white digits on black at its top left.
+            Assert.Contains(Color.FromArgb(255, 255, 255).ToArgb(), Enumerable.Range(0, 20 * 12).Select(Function(I) During.GetPixel(256 * (Quadrant Mod 2) + I Mod 20, 192 * (Quadrant \ 2) + I \ 20).ToArgb()))
         Next
         ' Top left, bottom left, top right, bottom right: each thread runs once for each run of its partner.
         Assert.True(Counts(0) > 10 AndAlso Counts(2) > 10, String.Join(",", Counts))
