@@ -173,7 +173,8 @@ Public Class MMultipleDocument
         RemoveHandler Application.Idle, AddressOf OnIdle
     End Sub
 
-    ' MMultipleDocument_MdiChildActivate is called when a child window is activated.
+    ' MMultipleDocument_MdiChildActivate is called when a child window is activated. On Mono a click
+    ' that brings a child to the front raises only the child's Activated, which is handled here too.
     Private Sub MMultipleDocument_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles MyBase.MdiChildActivate
         If IsActiveFormAnImage() Then
@@ -255,6 +256,7 @@ Public Class MMultipleDocument
                 m_frmImage = New frmImage
                 m_frmImage.OwnerSystem = ActiveMILSystem
                 m_frmImage.MdiParent = Me
+                AddHandler m_frmImage.Activated, AddressOf MMultipleDocument_MdiChildActivate
                 m_frmImage.Show()
 
                 m_frmImage.NewImageWithFileName(FileName)
@@ -846,6 +848,7 @@ Handles menuViewViewModeBitShift8.Click
         m_frmImage = New frmImage
         m_frmImage.OwnerSystem = ActiveMILSystem
         m_frmImage.MdiParent = Me
+        AddHandler m_frmImage.Activated, AddressOf MMultipleDocument_MdiChildActivate
         m_frmImage.Show()
 
         ' The current number is passed in, then advanced. The first image gets 1 and the next 2,

@@ -35,12 +35,12 @@ namespace MILPerfViewer
         public CounterItem this[int Index] { get { return m_Items[Index]; } }
 
         /// <summary>
-        /// Appends the counter, with a colour of its own and a first sample at the current index.
+        /// Appends the counter, with a colour of its own. Its first sample is taken at the panel's
+        /// next tick: one read right after the caller's own would span almost no time.
         /// </summary>
         public void InsertCounter(PerformanceCounter PC, PerfListItem Item)
         {
             CounterItem Counter = new CounterItem(PC, Item, m_Panel.NbOfPoint, ColorManager.getNextColor());
-            Counter.Sample(m_Panel.CurrentDrawIndex);
             m_Items.Add(Counter);
             m_Panel.Invalidate();
         }

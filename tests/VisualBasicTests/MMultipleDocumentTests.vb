@@ -127,8 +127,8 @@ Public Class MMultipleDocumentTests
                    End Function)
     End Sub
 
-    <Fact>
-    Public Sub EveryMenuWorksOnTheActiveImage()
+    ''' <summary>Starts the program and waits for its first image.</summary>
+    Private Sub Start()
         ' The first child shows before its parent, so the driver may hold either.
         Driver = New FormDriver(AddressOf MMultipleDocument.MMultipleDocument.Main)
         Main = Driver.Run(Function() If(Driver.Form.MdiParent, Driver.Form))
@@ -136,6 +136,24 @@ Public Class MMultipleDocumentTests
         Do Until Run(Function() Child() IsNot Nothing AndAlso Child().Text <> "Image") OrElse DateTime.Now > Started.AddSeconds(20)
             Threading.Thread.Sleep(50)
         Loop
+    End Sub
+
+    ''' <summary>File Exit closes every window, asking about each changed image; the test answers No.</summary>
+    Private Sub Quit()
+        Open("File", "Exit")
+        Do Until Driver.Ended(1)
+            Dim Asking As Form = Nothing
+            Try
+                Asking = Dialog(Function(F) Controls(F).Any(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = "No"), 2)
+            Catch Timeout As TimeoutException
+            End Try
+            If Asking IsNot Nothing Then Asking.Invoke(New MethodInvoker(Sub() CType(Controls(Asking).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = "No"), Button).PerformClick()))
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub EveryMenuWorksOnTheActiveImage()
+        Start()
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "MMultipleDocument" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Folder)
         Assert.Equal("[Untitled#1]", Child().Text)
@@ -257,17 +275,30 @@ Public Class MMultipleDocumentTests
         Open("Help", "About")
         Answer("OK")
 
-        ' Exit closes every window, asking about each changed image.
-        Open("File", "Exit")
-        Do Until Driver.Ended(1)
-            Dim Asking As Form = Nothing
-            Try
-                Asking = Dialog(Function(F) Controls(F).Any(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = "No"), 2)
-            Catch Timeout As TimeoutException
-            End Try
-            If Asking IsNot Nothing Then Asking.Invoke(New MethodInvoker(Sub() CType(Controls(Asking).First(Function(C) TypeOf C Is Button AndAlso C.Text.Replace("&", "") = "No"), Button).PerformClick()))
-        Loop
+        Quit()
         Directory.Delete(Folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub CommandsActOnTheImageClickedToTheFront()
+        Start()
+        Dim Board As String = New AxMatrox.ActiveMIL.AxMApplication().ActiveMILImagesPath & "Board.mim"
+        Open("File", "Open...")
+        FileDialog("Open", Board)
+        Titled(Board)
+
+        ' A click in the first image's window brings it to the front: the window hears of the button going down.
+        Run(Function()
+                       Dim First As Form = Main.MdiChildren.First(Function(F) F.Text = "[Untitled#1]")
+                       GetType(Form).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(First, {Message.Create(First.Handle, &H210, New IntPtr(&H201), IntPtr.Zero)})
+                       Return True
+                   End Function)
+        Titled("[Untitled#1]")
+
+        ' Grab fills the image in front, black until then.
+        Choose("Digitizer", "Grab")
+        Assert.True(Eventually(Function() Shown(64, 64).Cast(Of Integer)().Max() > 0))
+        Quit()
     End Sub
 
 End Class
