@@ -60,7 +60,9 @@ public class MDigHookTests
             finally
             {
                 if (!program.HasExited) program.Kill();
-                xserver.Kill();
+                // Ended as a user ends it, so that it takes its lock file and socket with it.
+                Process.Start("kill", xserver.Id.ToString()).WaitForExit();
+                xserver.WaitForExit(10000);
             }
         }
     }

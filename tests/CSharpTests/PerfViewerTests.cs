@@ -119,7 +119,8 @@ namespace CSharpTests
       for (int row = 1; row < lines.Length; row++)
       {
         Assert.Equal(row.ToString(), lines[row][0]);
-        Assert.All(lines[row].Skip(1), value => Assert.InRange(double.Parse(value), 0, 100));
+        // Percentages, read over the counter's own clock ticks: a fully loaded processor may read just over 100.
+        Assert.All(lines[row].Skip(1), value => Assert.InRange(double.Parse(value), 0, 101));
         Assert.Equal(instances.Length + 1, lines[row].Length);
       }
     }

@@ -56,11 +56,12 @@ Public Class MDisplayWindowTests
                 Loop
                 Assert.NotNull(Live)
                 Live.Invoke(New MethodInvoker(AddressOf Live.Close))
-                Box = Live
             End If
-            ' The program goes on once the last message box has gone.
+            ' Start ends, its last message box gone, by freeing the image; only then is the window closed
+            ' (on Mono, a window closed while a message box's loop still runs leaves the program running).
+            Dim Image As Matrox.ActiveMIL.MImage = CType(GetType(MDisplayWindow.MDisplayWindow).GetField("ActiveMILImage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window), Matrox.ActiveMIL.MImage)
             For Wait As Integer = 1 To 200
-                If Not Application.OpenForms.Cast(Of Form)().Contains(Box) Then Exit For
+                If Not Image.IsAllocated Then Exit For
                 Threading.Thread.Sleep(50)
             Next
             Driver.Idle()
