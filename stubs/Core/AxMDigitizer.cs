@@ -28,8 +28,11 @@ namespace AxMatrox.ActiveMIL
         private Thread clock;
         private object image;
 
-        public int SizeX { get; } = 640;
-        public int SizeY { get; } = 480;
+        /// <summary>The camera's frame size, which an image made by name also starts at.</summary>
+        internal const int FrameSizeX = 640, FrameSizeY = 480;
+
+        public int SizeX { get; } = FrameSizeX;
+        public int SizeY { get; } = FrameSizeY;
         public int NumberOfBands { get; } = 1;
         public double ScaleX { get; set; } = 1;
         public double ScaleY { get; set; } = 1;

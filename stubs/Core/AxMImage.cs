@@ -180,7 +180,7 @@ namespace Matrox.ActiveMIL
     [System.Runtime.InteropServices.ProgId("MIL.Image")]
     public class MImage : AxMatrox.ActiveMIL.AxMImage
     {
-        public MImage() { SizeX = 640; SizeY = 480; }
+        public MImage() { SizeX = AxMatrox.ActiveMIL.AxMDigitizer.FrameSizeX; SizeY = AxMatrox.ActiveMIL.AxMDigitizer.FrameSizeY; }
     }
 
     /// <summary>The region of its parent that a child image shows.</summary>

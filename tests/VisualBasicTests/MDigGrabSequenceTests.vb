@@ -14,9 +14,9 @@ Public Class MDigGrabSequenceTests
 
     <Fact>
     Public Sub RecordsTheSequenceToTheFileAndReplaysItAtItsRate()
-        Dim Driver As New FormDriver(AddressOf MDigGrabSequence.frmExample.Main)
         ' A file left by an earlier run: the recording replaces it.
-        File.Copy(Driver.Run(Function() CType(Driver.Form.Controls("Application"), AxMatrox.ActiveMIL.AxMApplication).ActiveMILImagesPath) & "HandWithLaser.avi", Path.GetTempPath() & "ActiveMILSequence.avi", True)
+        File.Copy(New AxMatrox.ActiveMIL.AxMApplication().ActiveMILImagesPath & "HandWithLaser.avi", Path.GetTempPath() & "ActiveMILSequence.avi", True)
+        Dim Driver As New FormDriver(AddressOf MDigGrabSequence.frmExample.Main)
         ' No compression is licensed: only uncompressed images can be chosen.
         Assert.False(Driver.Run(Function() Driver.Form.Controls.Find("rbLossyJPEG", True)(0).Enabled))
         Assert.False(Driver.Run(Function() Driver.Form.Controls.Find("rbLossyJPEG2000", True)(0).Enabled))
