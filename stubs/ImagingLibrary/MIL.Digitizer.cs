@@ -1,5 +1,5 @@
 // Stand-in for the imaging library's digitizer functions, on the core stand-in's camera: grabs
-// into image buffers, queued behind the grab in progress, and hook functions called with their
+// into image buffers, synchronous or queued behind the grab in progress, and hook functions called with their
 // user data on the camera's grab start and grab end.
 using System;
 using System.Collections.Generic;
@@ -25,7 +25,7 @@ namespace Matrox.MatroxImagingLibrary
             Get<AxMDigitizer>(DigitizerId).Halt();
         }
 
-        /// <summary>Queues a grab of the next frame into the image and returns at once.</summary>
+        /// <summary>Grabs the next frame into the image; in queued mode, queues the grab and returns at once.</summary>
         public static void MdigGrab(MIL_ID DigitizerId, MIL_ID DestImageId)
         {
             var digitizer = Get<AxMDigitizer>(DigitizerId);
@@ -42,11 +42,12 @@ namespace Matrox.MatroxImagingLibrary
             Get<AxMDigitizer>(DigitizerId).GrabWait(DigGrabWaitConstants.M_GRAB_END);
         }
 
-        /// <summary>M_GRAB_SCALE: the scale of the grabbed frames, in both directions.</summary>
+        /// <summary>M_GRAB_SCALE: the scale of the grabbed frames, in both directions; M_GRAB_MODE: synchronous (the default) or M_ASYNCHRONOUS_QUEUED.</summary>
         public static void MdigControl(MIL_ID DigitizerId, long ControlType, double ControlValue)
         {
             var digitizer = Get<AxMDigitizer>(DigitizerId);
             if (ControlType == M_GRAB_SCALE) digitizer.ScaleX = digitizer.ScaleY = ControlValue;
+            else if (ControlType == M_GRAB_MODE) digitizer.GrabMode = (DigGrabModeConstants)ControlValue;
         }
 
         /// <summary>Hooks the function to the grab start or grab end; with M_UNHOOK added, removes that hook.</summary>

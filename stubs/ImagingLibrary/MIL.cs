@@ -33,6 +33,9 @@ namespace Matrox.MatroxImagingLibrary
         /// <summary>Added to a hook type, removes the hook.</summary>
         public const long M_UNHOOK = 0x1000;
         public const long M_GRAB_SCALE = 1;
+        public const long M_GRAB_MODE = 2;
+        /// <summary>Grab mode: a grab returns at once, queued behind the grab in progress.</summary>
+        public const long M_ASYNCHRONOUS_QUEUED = 3;
         /// <summary>Timer operations in the low three bits; the higher bits (M_SYNCHRONOUS, 8) choose a timer resolution, all alike here.</summary>
         public const long M_TIMER_READ = 1;
         public const long M_TIMER_RESET = 2;
@@ -74,8 +77,7 @@ namespace Matrox.MatroxImagingLibrary
             ApplicationId = Add(new AxMApplication());
             var system = new AxMSystem();
             SystemId = Add(system);
-            // Grabs are queued: a grab returns at once, so hooks can queue the next grab.
-            var digitizer = new AxMDigitizer { GrabMode = (DigGrabModeConstants)3 };
+            var digitizer = new AxMDigitizer();
             if (system.NumberOfDigitizers > 0) { digitizer.Allocate(); DigitizerId = Add(digitizer); }
             else Error("the system has no digitizer.");
             var image = new AxMImage { SizeX = digitizer.SizeX, SizeY = digitizer.SizeY };

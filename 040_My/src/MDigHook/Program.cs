@@ -131,7 +131,8 @@ namespace MDigHook
 
             // The grab scale is set after the continuous grab has been halted and before the
             // sequence starts.
-            MIL.MdigControl(MilDigitizer, MIL.M_GRAB_SCALE, 2.0);
+            MIL.MdigControl(MilDigitizer, MIL.M_GRAB_SCALE, 1.0);
+            MIL.MdigControl(MilDigitizer, MIL.M_GRAB_MODE, MIL.M_ASYNCHRONOUS_QUEUED);
 
             // Grab the first frame now.
             MIL.MdigGrab(MilDigitizer, MilImage[0]);
