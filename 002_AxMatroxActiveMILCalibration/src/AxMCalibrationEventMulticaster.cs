@@ -14,9 +14,9 @@ namespace AxMatrox.ActiveMIL.Calibration {
             this.parent = parent;
         }
         public virtual void ResultsModified() {
-            EventArgs b = new EventArgs();
+            EventArgs e = new EventArgs();
             // Handlers receive the control as sender, not this sink.
-            parent.RaiseOnResultsModified(parent, b);
+            parent.RaiseOnResultsModified(parent, e);
         }
     }
 }
