@@ -419,8 +419,8 @@ namespace AxMatrox.ActiveMIL.Calibration {
       // They follow the order of the four-argument overload below: pages, caption, hWndParent and
       // reserved. If that signature changes, this array must change with it, or InvokeMember fails
       // at run time rather than at compile time.
-      object[] _1 = new object[] {((Matrox.ActiveMIL.Calibration.CalPropertyPagesConstants)16777215), "", 0, true};
-      typeof(Matrox.ActiveMIL.Calibration.ICalibrationControl).InvokeMember("ShowPropertyPages", System.Reflection.BindingFlags.InvokeMethod, null, ocx, _1);
+      object[] args = new object[] {((Matrox.ActiveMIL.Calibration.CalPropertyPagesConstants)16777215), "", 0, true};
+      typeof(Matrox.ActiveMIL.Calibration.ICalibrationControl).InvokeMember("ShowPropertyPages", System.Reflection.BindingFlags.InvokeMethod, null, ocx, args);
     }
 
     /// <summary>
@@ -596,8 +596,8 @@ namespace AxMatrox.ActiveMIL.Calibration {
       if (ocx == null) throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Load", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
       // The single empty-string argument is handed to the control through late binding. What the
       // control does with it is decided by the control, not by this wrapper.
-      object[] _1 = new object[] {""};
-      typeof(Matrox.ActiveMIL.Calibration.ICalibrationControl).InvokeMember("Load", System.Reflection.BindingFlags.InvokeMethod, null, ocx, _1);
+      object[] args = new object[] {""};
+      typeof(Matrox.ActiveMIL.Calibration.ICalibrationControl).InvokeMember("Load", System.Reflection.BindingFlags.InvokeMethod, null, ocx, args);
     }
 
     /// <summary>
@@ -612,8 +612,8 @@ namespace AxMatrox.ActiveMIL.Calibration {
       if (ocx == null) throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Save", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
       // Same pattern as Load(): one empty-string argument passed through InvokeMember. Adding or
       // removing elements changes which overload the control resolves to.
-      object[] _1 = new object[] {""};
-      typeof(Matrox.ActiveMIL.Calibration.ICalibrationControl).InvokeMember("Save", System.Reflection.BindingFlags.InvokeMethod, null, ocx, _1);
+      object[] args = new object[] {""};
+      typeof(Matrox.ActiveMIL.Calibration.ICalibrationControl).InvokeMember("Save", System.Reflection.BindingFlags.InvokeMethod, null, ocx, args);
     }
 
     public virtual void Save(string fileName) {
