@@ -1312,7 +1312,6 @@ namespace AxMatrox.ActiveMIL.CharacterRecognition
             // A parent handle of 0 gives the property pages no owning window.
             objArgs[2] = 0;
             objArgs[3] = true;
-            object[] objs = objArgs;
 
             Type t;
             System.Reflection.MethodInfo mi;
@@ -1323,7 +1322,7 @@ namespace AxMatrox.ActiveMIL.CharacterRecognition
 			// The call goes through reflection on the interface type rather than directly on ocx.
 			// Reflection wraps any exception thrown by the control in a TargetInvocationException,
 			// so callers of this overload see that wrapper, not the control's own exception.
-			mi.Invoke((object)ocx,objs);
+			mi.Invoke(ocx,objArgs);
 		}
 
 
