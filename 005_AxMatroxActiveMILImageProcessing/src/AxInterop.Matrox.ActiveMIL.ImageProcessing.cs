@@ -619,7 +619,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
             // method through reflection rather than directly. The array order must match the
             // parameters of the overload below: pages, caption, parent window handle, reserved
             // flag.
-            object[] temp0 = { Matrox.ActiveMIL.ImageProcessing.ImpPropertyPagesConstants.MIL_ImpPropertyPages_All, "", 0, true };
+            object[] args = { Matrox.ActiveMIL.ImageProcessing.ImpPropertyPagesConstants.MIL_ImpPropertyPages_All, "", 0, true };
             Type type = typeof(Matrox.ActiveMIL.ImageProcessing.IImageProcessingControl);
             // The GetMethod lookup by name alone assumes the interface has exactly one
             // ShowPropertyPages method. If the interface had several overloads, the lookup would
@@ -629,7 +629,7 @@ namespace AxMatrox.ActiveMIL.ImageProcessing {
             // TargetInvocationException. Callers of this overload therefore see a different
             // exception type than callers of the four-argument overload, which calls the interface
             // directly.
-            info.Invoke(ocx, temp0);
+            info.Invoke(ocx, args);
         }
 
         /// <include file='docs\AxMImageProcessing.xml' path='docs/doc[@for="AxMImageProcessing.ShowPropertyPages__2"]/*' />
