@@ -444,13 +444,12 @@ namespace AxMatrox.ActiveMIL.PatternMatching
             // the optional index, which a direct typed call cannot express.
             object[] args = new object[1];
             args[0] = Type.Missing;
-            object[] cachedArgs = args;
             System.Type t = typeof(Matrox.ActiveMIL.PatternMatching.IPatternMatchingControl);
             System.Reflection.MethodInfo m = t.GetMethod("FindModel");
             // Invoke wraps any exception the control throws in a TargetInvocationException, so
             // callers of this overload see a different exception type than callers of
             // FindModel(index).
-            m.Invoke(ocx, cachedArgs);
+            m.Invoke(ocx, args);
         }
         
         public virtual void FindModel(object index)
@@ -498,12 +497,11 @@ namespace AxMatrox.ActiveMIL.PatternMatching
             // A zero parent handle is passed here, so the pages open with no owner window.
             args[2] = 0;
             args[3] = true;
-            object[] cachedArgs = args;
             System.Type t = typeof(Matrox.ActiveMIL.PatternMatching.IPatternMatchingControl);
             System.Reflection.MethodInfo m = t.GetMethod("ShowPropertyPages");
             // As with FindModel(), failures raised by the control arrive wrapped in a
             // TargetInvocationException.
-            m.Invoke(ocx, cachedArgs);
+            m.Invoke(ocx, args);
         }
         
         public virtual void ShowPropertyPages(Matrox.ActiveMIL.PatternMatching.PatPropertyPagesConstants pages, string caption, int hWndParent, bool reserved)
