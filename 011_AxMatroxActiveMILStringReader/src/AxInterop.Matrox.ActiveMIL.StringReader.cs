@@ -1000,7 +1000,7 @@ namespace AxMatrox.ActiveMIL.StringReader
 				throw new InvalidActiveXStateException("ShowPropertyPages", ActiveXInvokeKind.MethodInvoke);
 			}
 			object[] _parameters;
-			Type _paramsType;
+			Type interfaceType;
 			System.Reflection.MethodInfo methodInfo;
 			
 			// Passes every page flag in the low 24 bits (0x00FFFFFF), an empty caption, a parent
@@ -1010,8 +1010,8 @@ namespace AxMatrox.ActiveMIL.StringReader
 			// of ShowPropertyPages on IStringReaderControl shows up only at run time: GetMethod
 			// returns null, or Invoke throws.
 			_parameters = new object[]{(Matrox.ActiveMIL.StringReader.StrPropertyPagesConstants)0x00FFFFFF,"",0,true};
-			_paramsType = typeof(Matrox.ActiveMIL.StringReader.IStringReaderControl);
-			methodInfo = _paramsType.GetMethod("ShowPropertyPages");
+			interfaceType = typeof(Matrox.ActiveMIL.StringReader.IStringReaderControl);
+			methodInfo = interfaceType.GetMethod("ShowPropertyPages");
 			methodInfo.Invoke(ocx, _parameters);
 		}
 
