@@ -97,7 +97,7 @@ Partial Public Class frmExample
                 cmdNext.Enabled = False
 
                 ' Convert the image to a color space with a luminance band.
-                ImageProcessing.Convert(CType(10485761, ImpConversionConstants))
+                ImageProcessing.Convert(ImpConversionConstants.impRGBToHLS)
                 ImageProcessing.Source1 = LumSubImage
                 ImageProcessing.Destination1 = LumSubImage
 
@@ -110,7 +110,7 @@ Partial Public Class frmExample
                 ' Convert the image back to RGB.
                 ImageProcessing.Source1 = RightSubImage
                 ImageProcessing.Destination1 = RightSubImage
-                ImageProcessing.Convert(CType(10485763, ImpConversionConstants))
+                ImageProcessing.Convert(ImpConversionConstants.impHLSToRGB)
 
                 lblComment.Text = "Its luminance was increased using color image processing.  " & CrLf & _
                                   "Click <Next> or press <Enter> to end."
