@@ -68,7 +68,7 @@ Public Class frmExample
 
             'Add the event using a fully synchronized state since we
             'use the event object to time the acquisition time.
-            GrabEndEvent = ActiveMILThreading.Events.Add(CType(32, ThrStateConstants), True)
+            GrabEndEvent = ActiveMILThreading.Events.Add(ThrStateConstants.M_NOT_SIGNALED, True)
 
             'Grab continuously on the ImageBuffer.
             Digitizer.GrabContinuous()
@@ -251,7 +251,7 @@ Public Class frmExample
         ' reads the updated value.
         GrabEndCount = GrabEndCount + 1
         'Set the state to end grab.
-        CType(ActiveMILThreading.Events.Item(GrabEndEvent), IThreadingEvent).SetState(CType(16, ThrStateConstants))
+        CType(ActiveMILThreading.Events.Item(GrabEndEvent), IThreadingEvent).SetState(ThrStateConstants.M_SIGNALED)
     End Sub
 
 
@@ -262,7 +262,7 @@ Public Class frmExample
         While (GrabEndCount <= MaxFrameCount)
 
             'Wait for the next grab end state.
-            ActiveMILThreading.Wait(CType(536870912, ThrWaitOptionConstants), GrabEndEvent, 268435456)
+            ActiveMILThreading.Wait(ThrWaitOptionConstants.M_EVENT_WAIT, GrabEndEvent, 268435456)
 
             'Do that as long as we receive grab end events.
             Dim FrameNumber As Integer = GrabEndCount - 2
@@ -271,7 +271,7 @@ Public Class frmExample
             If (FrameNumber >= 0) Then
                 GraphicContext.Image = SequenceImages(FrameNumber)
                 GraphicContext.Text(FrameNumber.ToString())
-                ImageBuffer.Copy(SequenceImages(FrameNumber), CType(-1, ImBandConstants))
+                ImageBuffer.Copy(SequenceImages(FrameNumber), ImBandConstants.M_ALL_BANDS)
             End If
         End While
 
@@ -291,7 +291,7 @@ Public Class frmExample
             Application.Timer.Reset()
 
             'Show the SequenceImage on ImageBuffer
-            ImageBuffer.Copy(SequenceImages(FrameNumber), CType(-1, ImBandConstants))
+            ImageBuffer.Copy(SequenceImages(FrameNumber), ImBandConstants.M_ALL_BANDS)
 
             PlaybackTime = Application.Timer.Read()
 
