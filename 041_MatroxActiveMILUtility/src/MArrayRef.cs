@@ -55,7 +55,7 @@ namespace Matrox.ActiveMIL.Utility
       Marshal.StructureToPtr((ushort)(DOT_NET_MArrayRef + vartype), (IntPtr)((long)m_DescriptorPtr + 2), false);
       // The element size at offset 4 must match the managed element type, or index arithmetic
       // walks off the data.
-      Marshal.StructureToPtr((uint)(cbElements), (IntPtr)((long)m_DescriptorPtr + 4), false);
+      Marshal.StructureToPtr(cbElements, (IntPtr)((long)m_DescriptorPtr + 4), false);
       // The data pointer follows cbElements and the four-byte cLocks field, at offset 12 on 32-bit
       // and 16 on 64-bit. It points at the pinned managed storage, so the component reads and
       // writes the caller's array with no copy.
