@@ -111,7 +111,7 @@ Public Class frmExample
             tbrVertical.Enabled = False
 
             'Calculate step values
-            XStep = CDbl(ImageBuffer.SizeX) / CDbl(ImageMax)
+            XStep = ImageBuffer.SizeX / ImageMax
             ' Output axis scale: DisplayMax is drawn a quarter of the image width tall. With SizeX
             ' 640 and DisplayMax 255, YStep is about 0.63 px per level, so the curve is 160 px
             ' high.
