@@ -57,18 +57,16 @@ namespace MDigHook
             // Error printing is off meanwhile, so a failed allocation stops the loop quietly.
             while (NB_GRAB_MAX > NbFrames)
             {
-                MIL_ID MilLocalSystem = MilSystem;
-                MIL_ID MilLocalDigitizer = MilDigitizer;
                 MIL_INT Width;
                 MIL_INT Height;
                 MIL_ID SizeXResult = MIL.M_NULL;
                 MIL_ID SizeYResult = MIL.M_NULL;
 
-                Width = MIL.MdigInquire(MilLocalDigitizer, MIL.M_SIZE_X, ref SizeXResult);
-                Height = MIL.MdigInquire(MilLocalDigitizer, MIL.M_SIZE_Y, ref SizeYResult);
+                Width = MIL.MdigInquire(MilDigitizer, MIL.M_SIZE_X, ref SizeXResult);
+                Height = MIL.MdigInquire(MilDigitizer, MIL.M_SIZE_Y, ref SizeYResult);
 
 
-                MIL.MbufAlloc2d(MilLocalSystem,
+                MIL.MbufAlloc2d(MilSystem,
                                 Width,
                                 Height,
                                 MIL.M_UNSIGNED + 8,
