@@ -1484,7 +1484,7 @@ namespace MILPerfViewer
 
                  // If selected index in the list view is equal to the current counter.
                  if(m_lCounterList.SelectedItems.Count>0)
-                 if(((object)m_lCounterList.SelectedItems[0]).Equals(TmpLItem))
+                 if(m_lCounterList.SelectedItems[0].Equals(TmpLItem))
                  {
                      m_tCounter.Text = TmpCI.CounterName;
                      // Values is read as a ring of NbOfPoint entries. When the current index is 0,
@@ -1664,7 +1664,7 @@ namespace MILPerfViewer
                 if(index!=0)
                     index--;
                 if(m_lCounterList.Items.Count>0)
-                    ((PerfListItem)m_lCounterList.Items[index]).Selected=true;
+                    m_lCounterList.Items[index].Selected=true;
                 this.Invalidate();
             }
         }
