@@ -348,7 +348,7 @@ Public Class frmExample
             ImageProcessing.Source1 = ImageChild
             ImageProcessing.Warp(INTERPOLATION, ImpOverscanModeConstants.ImpOverscanModeColor)
 
-            OffsetX += 2
+            OffsetX += ROTATION_STEP
             ' The wrap keeps the child's region inside the double-width source.
             If OffsetX > ImageWidth - 1 Then
                 OffsetX = 0
