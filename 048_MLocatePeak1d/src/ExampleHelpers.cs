@@ -80,8 +80,8 @@ namespace MLocatePeak1d
 		public static void AdjustFormFromHistogram(frmExample Example, System.Windows.Forms.ListBox lstHistogram, AxMatrox.ActiveMIL.AxMImage ImageBuffer, string filename)
 		{
 			// Adjust Display size before displaying
-			Example.Display.Width = ImageBuffer.FileInquire(filename, (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_SIZE_X);
-			Example.Display.Height = ImageBuffer.FileInquire(filename, (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_SIZE_Y);
+			Example.Display.Width = ImageBuffer.FileInquire(filename, Matrox.ActiveMIL.ImParameterConstants.M_SIZE_X);
+			Example.Display.Height = ImageBuffer.FileInquire(filename, Matrox.ActiveMIL.ImParameterConstants.M_SIZE_Y);
 			// The form must fit the display plus the histogram with equal margins, and also the
 			// step label to Next button row. The wider of the two wins.
 			int Size1 = Example.Display.Width + lstHistogram.Width + 2 * lstHistogram.Left;
@@ -114,8 +114,8 @@ namespace MLocatePeak1d
 			// An empty FileName means the buffer's own allocated size is used. frmExample always
 			// passes "".
 			if (FileName != "") {
-				Example.Display.Width = ImageBuffer.FileInquire(FileName, (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_SIZE_X);
-				Example.Display.Height = ImageBuffer.FileInquire(FileName, (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_SIZE_Y);
+				Example.Display.Width = ImageBuffer.FileInquire(FileName, Matrox.ActiveMIL.ImParameterConstants.M_SIZE_X);
+				Example.Display.Height = ImageBuffer.FileInquire(FileName, Matrox.ActiveMIL.ImParameterConstants.M_SIZE_Y);
 			}
 			else {
 				Example.Display.Width = ImageBuffer.SizeX;

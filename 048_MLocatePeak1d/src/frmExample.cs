@@ -276,14 +276,14 @@ namespace MLocatePeak1d {
 				// Open AVI import stream (after initializing global variables)
 				AVIHandler = new Matrox.ActiveMIL.MAVIFileHandlerClass();
 				// FrameRate is later the divisor of the per-frame time budget in step 2.
-				NbFramesTotal = ImageSource.FileInquire((FileLocation + SEQUENCE_FILE), (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_NUMBER_OF_IMAGE);
-				FrameRate = ImageSource.FileInquire((FileLocation + SEQUENCE_FILE), (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_FRAME_RATE);
+				NbFramesTotal = ImageSource.FileInquire((FileLocation + SEQUENCE_FILE), Matrox.ActiveMIL.ImParameterConstants.M_NUMBER_OF_IMAGE);
+				FrameRate = ImageSource.FileInquire((FileLocation + SEQUENCE_FILE), Matrox.ActiveMIL.ImParameterConstants.M_FRAME_RATE);
 				// Free, set sizes, then Allocate. This order is used for every buffer resized
 				// here.
 				ImageSource.Free();
 				// Restore original image, using desired size
-				ImageSource.SizeX = ImageSource.FileInquire((FileLocation + IMAGE_FILE), (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_SIZE_X);
-				ImageSource.SizeY = ImageSource.FileInquire((FileLocation + IMAGE_FILE), (Matrox.ActiveMIL.ImParameterConstants)Matrox.ActiveMIL.ImParameterConstants.M_SIZE_Y);
+				ImageSource.SizeX = ImageSource.FileInquire((FileLocation + IMAGE_FILE), Matrox.ActiveMIL.ImParameterConstants.M_SIZE_X);
+				ImageSource.SizeY = ImageSource.FileInquire((FileLocation + IMAGE_FILE), Matrox.ActiveMIL.ImParameterConstants.M_SIZE_Y);
 				ImageSource.Allocate();
 				// Allocate buffers for laser peak positions and intensities along lines
 				ImagePositions.Free();
@@ -332,7 +332,7 @@ namespace MLocatePeak1d {
 					lblComment.Text = "Processing the sequence...";
 					lblComment.Update();
 					// Open AVI import stream
-					AVIHandler.Open((FileLocation + SEQUENCE_FILE), (Matrox.ActiveMIL.AVIFileFormatConstants)Matrox.ActiveMIL.AVIFileFormatConstants.M_AVI_FILE, (Matrox.ActiveMIL.AVIOpenOperationConstants)Matrox.ActiveMIL.AVIOpenOperationConstants.M_READ);
+					AVIHandler.Open((FileLocation + SEQUENCE_FILE), Matrox.ActiveMIL.AVIFileFormatConstants.M_AVI_FILE, Matrox.ActiveMIL.AVIOpenOperationConstants.M_READ);
 
 					// Calibrate path detection
 					ImageProcessing1.LocatePeak1d(true, 0, MAX_LINE_WIDTH, MIN_INTENSITY, 16420);
@@ -340,11 +340,11 @@ namespace MLocatePeak1d {
 					// Read sequence
 					DispSynchronizationMode = Display.UpdateSynchronizationMode;
 					// The previous update mode is saved above and restored after the loop.
-					Display.UpdateSynchronizationMode = (Matrox.ActiveMIL.DispSynchronizationModeConstants)Matrox.ActiveMIL.DispSynchronizationModeConstants.M_REALTIME;
+					Display.UpdateSynchronizationMode = Matrox.ActiveMIL.DispSynchronizationModeConstants.M_REALTIME;
 					for (i = 0; i < NbFramesTotal; i++) {
 						AVIHandler.Read("ImageSource", i, 1);
 						// Process
-						Timer.SynchronizationMode = (Matrox.ActiveMIL.AppTimerSynchronizationModeConstants)Matrox.ActiveMIL.AppTimerSynchronizationModeConstants.M_NONE;
+						Timer.SynchronizationMode = Matrox.ActiveMIL.AppTimerSynchronizationModeConstants.M_NONE;
 						// The reset comes after the AVI read, so EndTime measures only
 						// LocatePeak1d.
 						Timer.Reset();
@@ -358,7 +358,7 @@ namespace MLocatePeak1d {
 						TimeWait = (1.0 / FrameRate) - TimeWait;
 						// Synchronization is off only while measuring. It is set back to default
 						// for the wait.
-						Timer.SynchronizationMode = (Matrox.ActiveMIL.AppTimerSynchronizationModeConstants)Matrox.ActiveMIL.AppTimerSynchronizationModeConstants.M_DEFAULT;
+						Timer.SynchronizationMode = Matrox.ActiveMIL.AppTimerSynchronizationModeConstants.M_DEFAULT;
 						Timer.Wait(TimeWait);
 					}
 					AVIHandler.Close();
@@ -379,12 +379,12 @@ namespace MLocatePeak1d {
 						Display.Image = ImageDestination;
 						// Display computed paths
 						DispSynchronizationMode = Display.UpdateSynchronizationMode;
-						Display.UpdateSynchronizationMode = (Matrox.ActiveMIL.DispSynchronizationModeConstants)Matrox.ActiveMIL.DispSynchronizationModeConstants.M_REALTIME;
+						Display.UpdateSynchronizationMode = Matrox.ActiveMIL.DispSynchronizationModeConstants.M_REALTIME;
 						for (n = 0; n < NbFramesTotal; n++) {
 							// Clearing before each Draw leaves only frame n's points in the copy,
 							// so the display shows one detected line at a time.
 							ImageSource.Clear();
-							ImageProcessing1.Draw(ImageSource, (Matrox.ActiveMIL.ImageProcessing.ImpDrawOperationConstants)(Matrox.ActiveMIL.ImageProcessing.ImpDrawOperationConstants.M_COLOR_SET | Matrox.ActiveMIL.ImageProcessing.ImpDrawOperationConstants.M_POINT), n, 1.0, NB_FIXED_POINT);
+							ImageProcessing1.Draw(ImageSource, Matrox.ActiveMIL.ImageProcessing.ImpDrawOperationConstants.M_COLOR_SET | Matrox.ActiveMIL.ImageProcessing.ImpDrawOperationConstants.M_POINT, n, 1.0, NB_FIXED_POINT);
 							ImageDestination.Copy(ImageSource);
 						}
 						Display.UpdateSynchronizationMode = DispSynchronizationMode;
@@ -416,8 +416,8 @@ namespace MLocatePeak1d {
 						lblComment.Text = "Displaying the height buffer.\n";
 						lblComment.Update();
 						// Calculate useful maxima
-						ImageProcessing2.CalculateStats((Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants)(Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants.M_POS_MIN_POINT|
-							Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants.M_POS_MAX_POINT), Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impLessThan, 65535.0, 0.0);
+						ImageProcessing2.CalculateStats(Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants.M_POS_MIN_POINT|
+							Matrox.ActiveMIL.ImageProcessing.ImpStatTypeConstants.M_POS_MAX_POINT, Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impLessThan, 65535.0, 0.0);
 						ImageExtremeMinimum = Convert.ToInt32(ImageProcessing2.Results.Stats.Minimum);
 						ImageExtremeMaximum = Convert.ToInt32(ImageProcessing2.Results.Stats.Maximum);
 
@@ -446,7 +446,7 @@ namespace MLocatePeak1d {
 						// Resize
 						ImageProcessing2.Source1 = ImagePositions;
 						ImageProcessing2.Destination1 = ImageDestination;
-						ImageProcessing2.Resize(-1.0, -1.0, (Matrox.ActiveMIL.ImageProcessing.ImpInterpolationModeConstants)Matrox.ActiveMIL.ImageProcessing.ImpInterpolationModeConstants.M_BILINEAR, (Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants)(Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants.M_SRC_X_PRECISION | Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants.M_SRC_Y_PRECISION));
+						ImageProcessing2.Resize(-1.0, -1.0, Matrox.ActiveMIL.ImageProcessing.ImpInterpolationModeConstants.M_BILINEAR, Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants.M_SRC_X_PRECISION | Matrox.ActiveMIL.ImageProcessing.ImpOverscanModeConstants.M_SRC_Y_PRECISION);
 						// Display
 						Display.Image = ImageDestination;
 						Display.Update();
