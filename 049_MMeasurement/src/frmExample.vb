@@ -63,11 +63,11 @@ Public Class frmExample
                 Dim Width As Double
                 Dim Angle As Double
                 With Measurement1.Results.Item(1)
-                    .Draw(GraphicContext1, CType(32, MeasDrawOperationConstants))
+                    .Draw(GraphicContext1, MeasDrawOperationConstants.measDrawRegion)
                     ' The first Draw uses the color already set; only the Draw calls after this
                     ' line use yellow.
                     GraphicContext1.ForegroundColor = System.Drawing.Color.Yellow
-                    .Draw(GraphicContext1, CType(64, MeasDrawOperationConstants))
+                    .Draw(GraphicContext1, MeasDrawOperationConstants.measDrawPosition)
                     .Draw(GraphicContext1, CType(1610612800, MeasDrawOperationConstants))
                     '------------------- Calculate position -------------------
                     Xpos = .PositionX
@@ -113,7 +113,7 @@ Public Class frmExample
                 ImageBuffer.Load(ImageFile2, True)
 
                 Measurement2.FindMarker(1)
-                Measurement2.Results.Item(1).Draw(GraphicContext2, CType(32, MeasDrawOperationConstants))
+                Measurement2.Results.Item(1).Draw(GraphicContext2, MeasDrawOperationConstants.measDrawRegion)
 
                 lblComment.Text = "The position of a row of pins of a chip will be calculated." & vbCrLf & _
                                   "Click <Next> or press <Enter> to continue."
@@ -129,13 +129,13 @@ Public Class frmExample
                 With Measurement2.Results
                     ' Results are indexed from 1; with no results, nothing is drawn.
                     For k = 1 To .Count
-                        .Item(k).Draw(GraphicContext2, CType(64, MeasDrawOperationConstants))
+                        .Item(k).Draw(GraphicContext2, MeasDrawOperationConstants.measDrawPosition)
                     Next
 
                     'Calculate mean angle, width and spacing of the marker objects.
-                    Dim AngleMean As Double = .CalculateMean(CType(2048, MeasResultTypeConstants))
-                    Dim WidthMean As Double = .CalculateMean(CType(65536, MeasResultTypeConstants))
-                    Dim SpacingMean As Double = .CalculateMean(CType(512, MeasResultTypeConstants))
+                    Dim AngleMean As Double = .CalculateMean(MeasResultTypeConstants.measAngles)
+                    Dim WidthMean As Double = .CalculateMean(MeasResultTypeConstants.measWidths)
+                    Dim SpacingMean As Double = .CalculateMean(MeasResultTypeConstants.measSpacings)
 
                     'Display mean angle, width and spacing of the marker objects.
                     listResults.Items.Add("Average angle")
