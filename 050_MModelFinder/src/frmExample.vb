@@ -47,7 +47,7 @@ Public Class frmExample
 
       Me.SetDesktopLocation(0, 0)
 
-      ModelFinderSingle.Models(1).Draw(GraphicContext, CType(&H100000, ModDrawOperationConstants) Or _
+      ModelFinderSingle.Models(1).Draw(GraphicContext, ModDrawOperationConstants.modOriginalPosition Or _
         ModDrawOperationConstants.modDrawPosition Or ModDrawOperationConstants.modDrawBox)
 
       lblComment.Text = _
@@ -160,7 +160,7 @@ Public Class frmExample
 
           End If
 
-          ModelIndex.Draw(GraphicContext, CType(&H100000, ModDrawOperationConstants) Or _
+          ModelIndex.Draw(GraphicContext, ModDrawOperationConstants.modOriginalPosition Or _
           ModDrawOperationConstants.modDrawPosition Or ModDrawOperationConstants.modDrawBox)
           ModelIndex = Nothing
         Next i
