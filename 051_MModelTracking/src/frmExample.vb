@@ -259,7 +259,7 @@ Partial Public Class frmExample
                     .Item(ModModelIndex).Draw(GraphicContext, CType(1048608, Matrox.ActiveMIL.ModelFinder.ModDrawOperationConstants))
 
                     'Set the Search Speed Mode to very high
-                    .Speed = CType(4, Matrox.ActiveMIL.ModelFinder.ModMediumHighConstants)
+                    .Speed = Matrox.ActiveMIL.ModelFinder.ModMediumHighConstants.modVeryHigh
 
                     'Change the acceptance threshold
                     .Item(ModModelIndex).Acceptance = MODEL_MIN_MATCH_SCORE
@@ -564,7 +564,7 @@ Partial Public Class frmExample
         End While
 
         'Wait for grab to finilise
-        Digitizer.GrabWait(CType(3, DigGrabWaitConstants))
+        Digitizer.GrabWait(DigGrabWaitConstants.M_GRAB_END)
 
 
         ' The buffers are freed only after the grab wait above, so no pending grab still writes
@@ -712,7 +712,7 @@ Partial Public Class frmExample
         End While
 
         'Wait for grab to finilise
-        Digitizer.GrabWait(CType(3, DigGrabWaitConstants))
+        Digitizer.GrabWait(DigGrabWaitConstants.M_GRAB_END)
 
 
         ' The buffers are freed only after the grab wait above, so no pending grab still writes
