@@ -94,21 +94,21 @@ Public Class frmExample
     ' Form load event: perform the specific part of the initialization
     Private Sub frmExample_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim Message As String
+        Dim ImageFileName As String
         Dim InstructionsString As String
 
         ' Executed in a Try-Catch block to trap and display runtime errors
         Try
 
             ' Restoring the MIL image.
-            Message = Application.ActiveMILImagesPath + EXAMPLE_IMAGE
+            ImageFileName = Application.ActiveMILImagesPath + EXAMPLE_IMAGE
             ' All three buffers are loaded from the same file. ImageSource is only ever read
             ' afterwards, so later steps can use it to restore the others.
-            ImageBuffer.Load(Message, True)
+            ImageBuffer.Load(ImageFileName, True)
 
             ' Allocating the source and target image.
-            ImageSource.Load(Message, True)
-            ImageTarget.Load(Message, True)
+            ImageSource.Load(ImageFileName, True)
+            ImageTarget.Load(ImageFileName, True)
 
             ' The dimensions used for the display are 2 times the buffer sizes when
             ' the control is used in a form.  We must adjust a few things.
