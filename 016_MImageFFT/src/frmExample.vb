@@ -93,8 +93,8 @@ Partial Public Class frmExample
 
                 ' Both child buffers get the same real part: ChildImage10 keeps it unchanged,
                 ' while ChildImage11 is the copy whose two marked components are zeroed below.
-                ChildImage10.Copy(ImageReal, CType(-1, ImBandConstants))
-                ChildImage11.Copy(ImageReal, CType(-1, ImBandConstants))
+                ChildImage10.Copy(ImageReal, ImBandConstants.M_ALL_BANDS)
+                ChildImage11.Copy(ImageReal, ImBandConstants.M_ALL_BANDS)
 
                 ' Draw a small circle at the negative frequency of the FFT image's center.
                 GraphicContext1.Arc(0, 360, False)
@@ -118,12 +118,12 @@ Partial Public Class frmExample
                 ' 64, both on row 127.
                 ChildImage11.Put(value, _
                             CType(262144, ImFormatConstants), _
-                            CType(-1, ImBandConstants), _
+                            ImBandConstants.M_ALL_BANDS, _
                             X_NEGATIVE_FREQUENCY_POSITION, Y_FREQUENCY_POSITION, 1, 1)
 
                 ChildImage11.Put(value, _
                             CType(262144, ImFormatConstants), _
-                            CType(-1, ImBandConstants), _
+                            ImBandConstants.M_ALL_BANDS, _
                             X_POSITIVE_FREQUENCY_POSITION, Y_FREQUENCY_POSITION, 1, 1)
 
                 ' This call still uses the sources and destinations set before this step; the
@@ -134,24 +134,24 @@ Partial Public Class frmExample
                 ' Remove the noise to obtain a new real and imaginary buffers.
                 ImageReal.Put(value, _
                             CType(262144, ImFormatConstants), _
-                            CType(-1, ImBandConstants), _
+                            ImBandConstants.M_ALL_BANDS, _
                             X_NEGATIVE_FREQUENCY_POSITION, Y_FREQUENCY_POSITION, 1, 1)
 
                 ' Each position must be zeroed in both the real and the imaginary buffer; zeroing
                 ' only one part would leave that frequency in the inverse result.
                 ImageImaginary.Put(value, _
                             CType(262144, ImFormatConstants), _
-                            CType(-1, ImBandConstants), _
+                            ImBandConstants.M_ALL_BANDS, _
                             X_NEGATIVE_FREQUENCY_POSITION, Y_FREQUENCY_POSITION, 1, 1)
 
                 ImageReal.Put(value, _
                             CType(262144, ImFormatConstants), _
-                            CType(-1, ImBandConstants), _
+                            ImBandConstants.M_ALL_BANDS, _
                             X_POSITIVE_FREQUENCY_POSITION, Y_FREQUENCY_POSITION, 1, 1)
 
                 ImageImaginary.Put(value, _
                             CType(262144, ImFormatConstants), _
-                            CType(-1, ImBandConstants), _
+                            ImBandConstants.M_ALL_BANDS, _
                             X_POSITIVE_FREQUENCY_POSITION, Y_FREQUENCY_POSITION, 1, 1)
 
                 ' Using new real and imaginary buffers, compute the inverse FFT in the
