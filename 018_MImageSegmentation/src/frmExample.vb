@@ -83,15 +83,15 @@ Public Class frmExample
                 ImageWatershedValue = ImageWatershedPixelValue
                 ' The one-pixel value at (2,2) of ImageWatershed goes through an Object so the
                 ' control can fill it. It is then cast back to an Integer array.
-                ImageWatershed.Get(ImageWatershedValue, CType(262144, Matrox.ActiveMIL.ImFormatConstants), CType(-1, Matrox.ActiveMIL.ImBandConstants), 2, 2, 1, 1)
+                ImageWatershed.Get(ImageWatershedValue, CType(262144, Matrox.ActiveMIL.ImFormatConstants), Matrox.ActiveMIL.ImBandConstants.M_ALL_BANDS, M_PIXEL_FETCH_POSITION_X, M_PIXEL_FETCH_POSITION_Y, 1, 1)
                 ImageWatershedPixelValue = CType(ImageWatershedValue, Integer())
                 ' The value read at (2,2) becomes the clip threshold, so the region covering that
                 ' pixel decides which pixels become 0.
-                ImageProcessing.Clip(CType(3, Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants), ImageWatershedPixelValue(0), 0, 0, 0)
+                ImageProcessing.Clip(Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impEqualTo, ImageWatershedPixelValue(0), 0, 0, 0)
                 ' The first clip keeps the destination it already had. Only the second clip writes
                 ' into ImageBuffer, which step 3 reads as its source.
                 ImageProcessing.Destination1 = ImageBuffer
-                ImageProcessing.Clip(CType(4, Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants), 0, 0, 255, 0)
+                ImageProcessing.Clip(Matrox.ActiveMIL.ImageProcessing.ImpConditionConstants.impNotEqualTo, 0, 0, 255, 0)
 
                 ' Indicate the next step's comments to display.
                 lblComment.Text = "A distance transformation followed by a watershed will be used" & vbNewLine & "to separate the touching pills." & vbNewLine & "Click <Next> or press <Enter> to continue."
@@ -109,11 +109,11 @@ Public Class frmExample
                 ' Perform a distance transformation.
                 ImageProcessing.Source1 = ImageBuffer
                 ImageProcessing.Destination1 = ImageWatershed
-                ImageProcessing.Distance(CType(1, Matrox.ActiveMIL.ImageProcessing.ImpDistanceTransformConstants))
+                ImageProcessing.Distance(Matrox.ActiveMIL.ImageProcessing.ImpDistanceTransformConstants.impChamfer34)
 
                 ' Segment using a watershed transformation.
                 ImageProcessing.Source1 = ImageWatershed
-                ImageProcessing.Watershed(WATERSHED_MINIMAL_DISTANCE_VARIATION, CType(1, Matrox.ActiveMIL.ImageProcessing.ImpWatershedComputationModeConstants), True, True, True)
+                ImageProcessing.Watershed(WATERSHED_MINIMAL_DISTANCE_VARIATION, Matrox.ActiveMIL.ImageProcessing.ImpWatershedComputationModeConstants.impWatershed, True, True, True)
 
                 ' Remove background.
                 ImageProcessing.Destination1 = ImageBuffer
