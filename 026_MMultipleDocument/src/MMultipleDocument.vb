@@ -1425,15 +1425,15 @@ Handles menuViewViewModeBitShift8.Click
                         Case "Not"
                             .Not()
                         Case "Sharpen"
-                            .Sharpen1(CType(32768, ImpOverscanModeConstants))
+                            .Sharpen1(ImpOverscanModeConstants.impOverscanEnable)
                         Case "Smooth"
-                            .Smooth(CType(32768, ImpOverscanModeConstants))
+                            .Smooth(ImpOverscanModeConstants.impOverscanEnable)
                         Case "HorizontalEdge"
-                            .HorizontalEdge(CType(32768, ImpOverscanModeConstants))
+                            .HorizontalEdge(ImpOverscanModeConstants.impOverscanEnable)
                         Case "VerticalEdge"
-                            .VerticalEdge(CType(32768, ImpOverscanModeConstants))
+                            .VerticalEdge(ImpOverscanModeConstants.impOverscanEnable)
                         Case "Laplacian"
-                            .LaplacianEdge2(CType(32768, ImpOverscanModeConstants))
+                            .LaplacianEdge2(ImpOverscanModeConstants.impOverscanEnable)
                         Case "Equalize"
                             .HistogramEqualize(CType(1, ImpEqualizationMethodConstants), 0, 255, 0, 0)
                     End Select
