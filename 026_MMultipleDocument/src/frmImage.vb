@@ -552,7 +552,7 @@ Public Class frmImage
         End If
 
         ' Erase the display overlay.
-        Display.ClearOverlay(CType(268435456, Matrox.ActiveMIL.DispClearOverlayConstants))
+        Display.ClearOverlay(Matrox.ActiveMIL.DispClearOverlayConstants.M_DEFAULT)
 
         ' Finally, show the overlay.
         Display.OverlayVisible = True
@@ -593,7 +593,7 @@ Public Class frmImage
                 ' initialized.
                 Try
                     .Control(CType(9000, Matrox.ActiveMIL.ImInquireAndControlConstants), _
-                            CType(268435456, Matrox.ActiveMIL.ActiveMILDefaultConstants))
+                            Matrox.ActiveMIL.ActiveMILDefaultConstants.M_DEFAULT)
 
                 Catch e As Exception
                     ' Goto failing condition.
@@ -632,7 +632,7 @@ Public Class frmImage
                     GdiGraph.Dispose()
 
                     ' Unlock the image.
-                    .Control(CType(9001, Matrox.ActiveMIL.ImInquireAndControlConstants), CType(268435456, Matrox.ActiveMIL.ActiveMILDefaultConstants))
+                    .Control(CType(9001, Matrox.ActiveMIL.ImInquireAndControlConstants), Matrox.ActiveMIL.ActiveMILDefaultConstants.M_DEFAULT)
 
                     'Update modification (for DIB uses)
                     .Modified(1, -1, -1, -1, -1)
