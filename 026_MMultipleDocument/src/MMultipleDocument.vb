@@ -7,8 +7,7 @@ Public Class MMultipleDocument
 #Region "MData"
     ''' <summary>
     ''' These indexes must match the panel order in the designer: panel 0 holds the "Ready" text and
-    ''' panel 1 the system name. Load and ApplyProcessing also use the literals 1 and 0 for the same
-    ''' panels.
+    ''' panel 1 the system name.
     ''' </summary>
     Private Const STATUS_PANE As Integer = 0
     Private Const CURRENT_SYSTEM_PANE As Integer = 1
@@ -122,7 +121,7 @@ Public Class MMultipleDocument
         End If
 
         ' Show status of current system.
-        MainStatusBar.Panels(1).Text = GetCurrentSystem()
+        MainStatusBar.Panels(CURRENT_SYSTEM_PANE).Text = GetCurrentSystem()
 
         ' Set tool bar tags.
         FileNew.Tag = menuFileNew
@@ -1405,7 +1404,7 @@ Handles menuViewViewModeBitShift8.Click
                 ' the buffer while it is processed in place.
                 HaltDigitizer()
                 Me.Cursor = Cursors.WaitCursor
-                Me.MainStatusBar.Panels(0).Text = "Please wait, " & strFunction & " in progress..."
+                Me.MainStatusBar.Panels(STATUS_PANE).Text = "Please wait, " & strFunction & " in progress..."
                 ' The wait cursor and status text are set just before this call so they are
                 ' painted before the blocking operation. Pending messages, including user input,
                 ' are handled here too.
