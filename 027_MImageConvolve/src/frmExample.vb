@@ -85,7 +85,7 @@ Partial Public Class frmExample
                 ' time.
                 ImageProcessing.Convolve(1)
 
-                Application.Timer.SynchronizationMode = CType(1, AppTimerSynchronizationModeConstants)
+                Application.Timer.SynchronizationMode = AppTimerSynchronizationModeConstants.M_SYNCHRONOUS
                 Application.Timer.Reset()
 
                 ' Only these NB_LOOP passes fall between Reset and Read.
@@ -97,7 +97,7 @@ Partial Public Class frmExample
 
                 ' The total is scaled by 1000 and divided over the passes; for example, a
                 ' reading of 0.05 gives 5 ms.
-                lblComment.Text = "Convolve time: " & Math.Round((TimeCount * 1000) / 10, 3).ToString() & _
+                lblComment.Text = "Convolve time: " & Math.Round((TimeCount * 1000) / NB_LOOP, 3).ToString() & _
                                     " ms." & Chr(13) & Chr(10) & _
                                     "Click <Next> or press <Enter> to end."
                 cmdNext.Enabled = True
