@@ -67,8 +67,16 @@ Public Class MMultipleDocumentTests
                                            Dim Boxes As ComboBox() = Controls(Shown).Where(Function(C) C.GetType() Is GetType(ComboBox)).Cast(Of ComboBox)().ToArray()
                                            If Boxes(0).Items.Count > Type Then Boxes(0).SelectedIndex = Type
                                            Boxes(1).Text = FileName
-                                           CType(Controls(Shown).First(Function(C) TypeOf C Is Button AndAlso C.Text = If(Title = "Open", "Open", "Save")), Button).PerformClick()
                                        End Sub))
+        ' Mono's dialog makes thumbnails of the folder's images on a thread that holds a lock while it waits for
+        ' the window, and the button takes that lock to stop it: stopped from here first, the click cannot hang.
+        Dim View As Control = Controls(Shown).FirstOrDefault(Function(C) C.GetType().Name = "MWFFileView")
+        Dim Thumbnails As Object = View?.GetType().GetField("thumbCreator", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(View)
+        If Thumbnails IsNot Nothing Then
+            Thumbnails.GetType().GetMethod("Stop").Invoke(Thumbnails, Nothing)
+            Threading.Thread.Sleep(300)
+        End If
+        Shown.Invoke(New MethodInvoker(Sub() CType(Controls(Shown).First(Function(C) TypeOf C Is Button AndAlso C.Text = If(Title = "Open", "Open", "Save")), Button).PerformClick()))
     End Sub
 
     ''' <summary>Whether the condition holds within a few seconds: dialogs and idle updates come in their own time.</summary>
