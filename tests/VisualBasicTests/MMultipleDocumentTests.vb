@@ -76,7 +76,7 @@ Public Class MMultipleDocumentTests
             Thumbnails.GetType().GetMethod("Stop").Invoke(Thumbnails, Nothing)
             Threading.Thread.Sleep(300)
         End If
-        Shown.Invoke(New MethodInvoker(Sub() CType(Controls(Shown).First(Function(C) TypeOf C Is Button AndAlso C.Text = If(Title = "Open", "Open", "Save")), Button).PerformClick()))
+        Answer(If(Title = "Open", "Open", "Save"))
     End Sub
 
     ''' <summary>Whether the condition holds within a few seconds: dialogs and idle updates come in their own time.</summary>
