@@ -28,7 +28,7 @@ Partial Public Class frmExample
     End Sub
 
     ''' <summary>
-    ''' If any step throws, the Idle handler is never attached, so only the message box is shown.
+    ''' If any step throws, the message box is shown and the Idle handler is still attached.
     ''' </summary>
     Private Sub frmExample_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -76,10 +76,11 @@ Partial Public Class frmExample
 
             lblComment.Text = "Welcome to ActiveMIL was printed.  " & vbCrLf & "Click <Next> or press <Enter> to end.  "
 
-            ' Attached last, and removed in Dispose.
-            AddHandler System.Windows.Forms.Application.Idle, AddressOf Application_Idle
         Catch exp As Exception
             System.Windows.Forms.MessageBox.Show(exp.Message & vbCrLf & vbCrLf & "Click <Next> or press <Enter> to end. ", exp.Source)
+        Finally
+            ' Attached last, and removed in Dispose.
+            AddHandler System.Windows.Forms.Application.Idle, AddressOf Application_Idle
         End Try
 
     End Sub
