@@ -193,6 +193,7 @@ Public Class frmExample
             ' Release GDI Graphics object
             BrushRight.Dispose()
             BrushLeft.Dispose()
+            font.Dispose()
             pen.Dispose()
             ' The Graphics object wraps the overlay's device context, so it is disposed before the
             ' surface is handed back with the next call.
