@@ -66,6 +66,8 @@ Public Class frmImage
         If Not (QuerySaveImage()) Then
             ' The form stays open when the user cancels the save prompt.
             e.Cancel = True
+            Display.ROIChangeEvent = True
+            Display.ROIChangeEndEvent = True
         Else
             ' Stop image processing.
             If Display.IsAllocated = True Then
@@ -403,7 +405,7 @@ Public Class frmImage
             End If
 
             ' Change the file name.
-            ChangeFileName(ParentForm.MainSaveFileDialog.FileName)
+            If Not UseROIImage Then ChangeFileName(ParentForm.MainSaveFileDialog.FileName)
 
             ' Select the file format.
             Select Case ParentForm.MainSaveFileDialog.FilterIndex
@@ -427,14 +429,14 @@ Public Class frmImage
             ' The child image covers just the ROI rectangle: offset and size taken from the
             ' display.
             ROIImage = ImageBuffer.CreateChildImage(Matrox.ActiveMIL.ImBandConstants.M_ALL_BANDS, Display.RegionOfInterest.ImageOffsetX, Display.RegionOfInterest.ImageOffsetY, Display.RegionOfInterest.ImageSizeX, Display.RegionOfInterest.ImageSizeY)
-            CType(ROIImage, Matrox.ActiveMIL.IImage).Save(m_FileName)
+            CType(ROIImage, Matrox.ActiveMIL.IImage).Save(ParentForm.MainSaveFileDialog.FileName)
         Else
             ImageBuffer.Save(m_FileName)
         End If
 
 
         ' State that no change was done to the image.
-        ImageModified(False)
+        If Not UseROIImage Then ImageModified(False)
 
         Return Saved_Return
 
@@ -627,6 +629,7 @@ Public Class frmImage
                     'Free all resources for drawing
                     GdiBrushLP.Dispose()
                     GdiBrush.Dispose()
+                    GdiFont.Dispose()
                     GdiPen.Dispose()
                     ' The Graphics object is released before the unlock call.
                     GdiGraph.Dispose()

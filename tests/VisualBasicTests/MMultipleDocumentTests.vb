@@ -260,7 +260,9 @@ Public Class MMultipleDocumentTests
         Assert.True(Eventually(Function() Item("File", "Save ROI As...").Enabled))
         Open("File", "Save ROI As...")
         FileDialog("Save As", Path.Combine(Folder, "Region.mim"))
-        Titled(Path.Combine(Folder, "Region.mim"))
+        ' The image keeps its own name: Save writes it there, not over the region's file.
+        Choose("File", "Save")
+        Titled(Path.Combine(Folder, "Saved.tif"))
         Dim Region As Integer(,) = ReadMim(Path.Combine(Folder, "Region.mim"))
         Assert.Equal({30, 50}, {Region.GetLength(0), Region.GetLength(1)})
         Assert.Equal(Equalized(20 + 29, 10 + 49), Region(29, 49))
