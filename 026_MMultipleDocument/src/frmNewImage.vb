@@ -94,6 +94,7 @@ Public Class frmNewImage
     Private Sub radioCustom_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles radioCustom.Click
         ' This handles Click, not CheckedChanged, so it runs on every click, even when Custom is
         ' already checked.
+        If m_CustomSize Then Exit Sub
         UpdateImageSizeEditBoxes()
         m_CustomSize = True
         m_SizeX = m_CustomSizeX
@@ -142,8 +143,10 @@ Public Class frmNewImage
         If (m_CustomSize) Then
             ' These must be read before the boxes are overwritten below; choosing Custom again
             ' restores them.
-            m_CustomSizeX = Convert.ToInt32(editImageWidth.Text)
-            m_CustomSizeY = Convert.ToInt32(editImageHeight.Text)
+            Dim typedX As Integer
+            Dim typedY As Integer
+            If Integer.TryParse(editImageWidth.Text, typedX) Then m_CustomSizeX = typedX
+            If Integer.TryParse(editImageHeight.Text, typedY) Then m_CustomSizeY = typedY
             m_CustomSize = False
         End If
         m_SizeX = SizeX

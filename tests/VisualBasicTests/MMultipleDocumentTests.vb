@@ -178,6 +178,18 @@ Public Class MMultipleDocumentTests
         ' File New: a 512 x 512 colour image, black.
         Open("File", "New")
         Dim NewImage As Form = Dialog(Function(F) F.Text = "New Image")
+        ' Custom keeps the size typed, also when clicked again; a box left empty does not stop a preset size.
+        Dim Custom As RadioButton = CType(NewImage.Controls.Find("radioCustom", True)(0), RadioButton)
+        Dim Width As Control = NewImage.Controls.Find("editImageWidth", True)(0)
+        NewImage.Invoke(New MethodInvoker(Sub()
+                                              Custom.PerformClick()
+                                              Width.Text = "300"
+                                              NewImage.Controls.Find("editImageHeight", True)(0).Text = ""
+                                              Custom.PerformClick()
+                                              CType(NewImage.Controls.Find("radio640x480", True)(0), RadioButton).PerformClick()
+                                              Custom.PerformClick()
+                                          End Sub))
+        Assert.Equal("300", Run(Function() Width.Text))
         NewImage.Invoke(New MethodInvoker(Sub()
                                               CType(NewImage.Controls.Find("radio512x512", True)(0), RadioButton).PerformClick()
                                               CType(NewImage.Controls("cbNumberOfBands"), ComboBox).SelectedIndex = 1
