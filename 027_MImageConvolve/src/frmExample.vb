@@ -46,7 +46,7 @@ Partial Public Class frmExample
             ' of 256.
             HScrollBar.Maximum = Convert.ToInt32(ImageBuffer.SizeX / Display.ZoomX)
             VScrollBar.Minimum = 0
-            VScrollBar.Maximum = Convert.ToInt32(ImageBuffer.SizeY / Display.ZoomX)
+            VScrollBar.Maximum = Convert.ToInt32(ImageBuffer.SizeY / Display.ZoomY)
 
             ExampleHelpers.AdjustFormFromImage(Me, ImageBuffer, "", 1, 1)
             SetDesktopLocation(0, 0)
