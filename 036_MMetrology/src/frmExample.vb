@@ -307,14 +307,15 @@ Public Class frmExample
                     ' Set up string which will specify tolerance status
                     Dim strTolerance As String
                     If ToleranceStatus = MetToleranceStatusConstants.metToleranceStatusInTolerance Then
-                        ' The color is set for each tolerance, but all tolerances are drawn once
-                        ' after the loop. They all take the color left by the last tolerance.
+                        ' The color is set for each tolerance, and each tolerance is drawn in
+                        ' that color right after it is chosen.
                         Me.GraphicContext.ForegroundColor = Drawing.Color.Lime
                         strTolerance = "Passed"
                     Else
                         Me.GraphicContext.ForegroundColor = Drawing.Color.Red
                         strTolerance = "Failed"
                     End If
+                    Me.MetrologyComplete.Results.Tolerances.Item(i).Draw(Me.GraphicContext, MetToleranceDrawingOperationConstants.metDrawAll)
 
 
                     ' Display the calculated tolerance value and status in the list
@@ -333,10 +334,6 @@ Public Class frmExample
 
                 lblComment.Text = "The tolerances have been drawn on the overlay." & vbNewLine & _
                     "Click <Next> or press <Enter> to continue."
-
-                ' Draws every tolerance result in a single call, using the current foreground
-                ' color.
-                Me.MetrologyComplete.Results.Tolerances.Draw(Me.GraphicContext, MetToleranceDrawingOperationConstants.metDrawAll)
 
                 cmdNext.Enabled = True
                 cmdNext.Focus()
@@ -456,7 +453,7 @@ Public Class frmExample
                 '' ---> Get tolerance status and value
                 Dim i As Integer
                 ' Same loop as step 8: index i must match in both Results.Tolerances and
-                ' Tolerances, and all tolerances are drawn in the last color set.
+                ' Tolerances, and each tolerance is drawn in its own status color.
                 For i = 1 To Me.MetrologyComplete.Results.Tolerances.Count
 
                     Dim Temp As String = Me.MetrologyComplete.Tolerances.Item(i).ToleranceType.ToString
@@ -478,6 +475,7 @@ Public Class frmExample
                         Me.GraphicContext.ForegroundColor = Drawing.Color.Red
                         strTolerance = "Failed"
                     End If
+                    Me.MetrologyComplete.Results.Tolerances.Item(i).Draw(Me.GraphicContext, MetToleranceDrawingOperationConstants.metDrawAll)
 
 
                     ' Display the calculated tolerance value and status in the list
@@ -494,8 +492,6 @@ Public Class frmExample
 
                 lblComment.Text = "The tolerances have been drawn on the overlay." & vbNewLine & _
                     "Click <Next> or press <Enter> to Continue."
-
-                Me.MetrologyComplete.Results.Tolerances.Draw(Me.GraphicContext, MetToleranceDrawingOperationConstants.metDrawAll)
 
                 cmdNext.Enabled = True
                 cmdNext.Focus()

@@ -469,11 +469,6 @@ namespace Tools
         public int Count { get { return items.Count; } }
 
         public ResultTolerance Item(int Index) { return items[Index - 1]; }
-
-        public void Draw(object ImageOrGraphicContext, MetToleranceDrawingOperationConstants Operation)
-        {
-            foreach (var tolerance in items) tolerance.Draw(ImageOrGraphicContext, Operation);
-        }
     }
 
     public class ResultTolerance

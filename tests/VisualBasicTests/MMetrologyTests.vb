@@ -50,6 +50,11 @@ Public Class MMetrologyTests
         Assert.Equal({"Distance Tolerance:", "Distance Tolerance:", "Parallelism Tolerance:", "Parallelism Tolerance:",
                       "Distance Tolerance:", "Distance Tolerance:", "Radius Tolerance:", "Radius Tolerance:"}, Tolerances.Select(Function(Row) Row(0)).ToArray())
         Assert.Equal("Failed", Tolerances(4)(2))
+        ' Each tolerance is drawn in its status's colour: the distance between the circles passes, the failed
+        ' one's edges are red.
+        Picture = Driver.Snapshot("Display")
+        Assert.True(Drawn(Picture, Color.Lime, 138, 142, 128))
+        Assert.True(Drawn(Picture, Color.Red, 120, 124, 178))
         AssertNear({6.06}, {Double.Parse(Tolerances(5)(2))}, 0.02)
 
         ' The hook found, the regions follow it: the bar is now measured square across.
