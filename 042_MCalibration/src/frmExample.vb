@@ -100,8 +100,8 @@ Public Class frmExample
     '
     '*******************************************************************************
     Private Sub cmdNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNext.Click
-        ' Any exception in a step shows its message here and leaves StepNumber as the helper set
-        ' it.
+        ' Any exception in a step shows its message here, enables the button again and sets
+        ' StepNumber to 0 so the next click ends the example.
         Try
             'Move to the next step and run it.
             ExampleHelpers.AdjustStepNumber(Me)
@@ -546,6 +546,8 @@ Public Class frmExample
             'Exit if error.
             MessageBox.Show(ex.Message & System.Environment.NewLine & System.Environment.NewLine & _
                             "Click <Next> or press <Enter> to end. ", ex.Source)
+            StepNumber = 0
+            cmdNext.Enabled = True
         End Try
 
     End Sub
