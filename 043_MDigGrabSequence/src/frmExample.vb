@@ -229,6 +229,7 @@ Public Class frmExample
                 MultipleBufferingInProgress = True
                 If checkSaveToDisk.Checked Then
                     AVIHandler = CreateObject("MIL.AVIFIleHandler")
+                    File.Delete(AVIFilePath)
                     ' The file is opened before Process because the event handler writes to it
                     ' from the first grabbed frame onward.
                     AVIHandler.Open(AVIFilePath, AVIFileFormatConstants.M_AVI_UNCOMPRESSED, AVIOpenOperationConstants.M_APPEND)
@@ -527,9 +528,8 @@ Public Class frmExample
     ''' </summary>
     Private Sub OnPlaybackThreadSubEnd()
         If Not StopPlayback Then
-            ' Statistics are shown only when frames were written to the file; otherwise
-            ' StopPlayback stays False after the thread ends.
-            If NbArchivedFrames > 0 Then
+            ' Statistics are shown only when at least one frame was replayed.
+            If TotalFramesReplayed > 0 Then
                 StopPlayback = True
                 ' AverageFramePlaybackTime is in seconds per frame, so 0.04 s is shown as 25
                 ' frames/sec and 40 ms/frame.

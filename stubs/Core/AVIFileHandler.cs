@@ -38,11 +38,11 @@ namespace Matrox.ActiveMIL
         private string fileName;
         private AviFile file;
 
-        /// <summary>Opens the file for reading, or for writing: the file written holds this recording only.</summary>
+        /// <summary>Opens the file for reading, or for writing frames after those it already holds.</summary>
         public void Open(string FileName, AVIFileFormatConstants FileFormat, AVIOpenOperationConstants Operation)
         {
             fileName = FileName;
-            file = Operation == AVIOpenOperationConstants.M_READ ? AviFile.Read(FileName) : new AviFile();
+            file = Operation == AVIOpenOperationConstants.M_READ || File.Exists(FileName) ? AviFile.Read(FileName) : new AviFile();
             file.ReadOnly = Operation == AVIOpenOperationConstants.M_READ;
         }
 

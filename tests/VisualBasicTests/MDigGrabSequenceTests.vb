@@ -47,4 +47,24 @@ Public Class MDigGrabSequenceTests
         Assert.True(Driver.Ended())
     End Sub
 
+    <Fact>
+    Public Sub WithoutTheFileReplaysTheSequenceFromMemory()
+        Dim Driver As New FormDriver(AddressOf MDigGrabSequence.frmExample.Main)
+        Driver.Run(Function()
+                       CType(Driver.Form.Controls.Find("checkSaveToDisk", True)(0), CheckBox).Checked = False
+                       Return True
+                   End Function)
+        Driver.Click("cmdNext")
+        Assert.StartsWith("Sequence recorded.", Driver.Text("lblComment"))
+        Driver.Click("cmdNext")
+        Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
+        Do While Not Driver.Text("lblComment").Contains("replayed") AndAlso DateTime.Now < Deadline
+            Thread.Sleep(100)
+        Loop
+        Assert.Matches("^\d+ frames replayed at a frame rate of [\d.]+ frames/sec", Driver.Text("lblComment"))
+
+        Driver.Click("cmdNext")
+        Assert.True(Driver.Ended())
+    End Sub
+
 End Class
