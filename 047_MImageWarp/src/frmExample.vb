@@ -155,7 +155,7 @@ Public Class frmExample
                 'Therefore, to keep the same LUT for the remaining of the example, set the numberoffractionalbits
                 'in the warp lut object to 5.
                 For TheCol = 0 To ImageHeight - 1
-                    For TheRow = 0 To ImageHeight - 1
+                    For TheRow = 0 To ImageWidth - 1
                         'Specify in the x and y LUT the location of the pixel on the destination image
                         LutY(TheRow, TheCol) = Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (TheCol + 20 * System.Math.Sin(0.03 * TheRow)))
                         LutX(TheRow, TheCol) = Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (TheRow + 20 * System.Math.Sin(0.03 * TheCol)))
@@ -198,8 +198,8 @@ Public Class frmExample
                 ImageSource.Load(FullFileName, False)
 
                 'Generate the Lut to warp the image
-                Dim LutX As Short(,) = New Short(ImageHeight - 1, ImageHeight - 1) {}
-                Dim LutY As Short(,) = New Short(ImageHeight - 1, ImageHeight - 1) {}
+                Dim LutX As Short(,) = New Short(ImageWidth - 1, ImageHeight - 1) {}
+                Dim LutY As Short(,) = New Short(ImageWidth - 1, ImageHeight - 1) {}
                 GenerateSphericLut(LutX, LutY)
                 'Rassign the lut to warp the image
                 With ImageProcessing.WarpParameters.WarpLUT
