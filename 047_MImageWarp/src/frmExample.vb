@@ -154,11 +154,11 @@ Public Class frmExample
                 'By enabling the fractional data, make the lut smoother (by adding fractions of pixels)
                 'Therefore, to keep the same LUT for the remaining of the example, set the numberoffractionalbits
                 'in the warp lut object to 5.
-                For TheCol = 0 To ImageHeight - 1
-                    For TheRow = 0 To ImageWidth - 1
+                For TheRow = 0 To ImageHeight - 1
+                    For TheCol = 0 To ImageWidth - 1
                         'Specify in the x and y LUT the location of the pixel on the destination image
-                        LutY(TheRow, TheCol) = Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (TheCol + 20 * System.Math.Sin(0.03 * TheRow)))
-                        LutX(TheRow, TheCol) = Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (TheRow + 20 * System.Math.Sin(0.03 * TheCol)))
+                        LutY(TheCol, TheRow) = Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (TheRow + 20 * System.Math.Sin(0.03 * TheCol)))
+                        LutX(TheCol, TheRow) = Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (TheCol + 20 * System.Math.Sin(0.03 * TheRow)))
                     Next
                 Next
 
@@ -289,10 +289,10 @@ Public Class frmExample
         Dim RowScale As Short
         Dim ScaledColIndex As Double
 
-        For TheCol = 0 To ImageHeight - 1
+        For TheRow = 0 To ImageHeight - 1
             ' Only destination rows within RopePeriod (200) of the vertical centre fall on the
             ' sphere. The others get the out-of-range fill below.
-            ScaleFactor = (TheCol - ImageHeight / 2) / RopePeriod
+            ScaleFactor = (TheRow - ImageHeight / 2) / RopePeriod
             If Math.Abs(ScaleFactor) < 1 Then
                 ScaleFactor = System.Math.Acos(-ScaleFactor)
                 ' A zero angle would make MiddleAngle zero, and the division below uses it.
@@ -306,26 +306,26 @@ Public Class frmExample
                 ' Radius of the sphere's slice at this row. Rows near the poles have short slices,
                 ' so fewer columns map inside.
                 MiddleAngle = RopePeriod * System.Math.Sin(ScaleFactor)
-                For TheRow = 0 To ImageWidth - 1
-                    ScaledColIndex = (TheRow - ImageWidth / 2) / MiddleAngle
+                For TheCol = 0 To ImageWidth - 1
+                    ScaledColIndex = (TheCol - ImageWidth / 2) / MiddleAngle
                     If Math.Abs(ScaledColIndex) < 1 Then
                         ScaledColIndex = System.Math.Acos(-ScaledColIndex)
                         ' Column as longitude, spanning source columns 0 to ImageWidth/2-1. With a
                         ' width of 512 at the centre column: 0.5 * 255 + 0.5 = 128, times 32 =
                         ' 4096.
-                        LutX.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (ScaledColIndex / 3.1415926 * (ImageWidth / 2 - 1) + 0.5)), TheRow, TheCol)
-                        LutY.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * RowScale), TheRow, TheCol)
+                        LutX.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * (ScaledColIndex / 3.1415926 * (ImageWidth / 2 - 1) + 0.5)), TheCol, TheRow)
+                        LutY.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * RowScale), TheCol, TheRow)
                     Else
                         ' (ImageWidth, ImageHeight) lies past the source edge, so these pixels
                         ' take the overscan colour.
-                        LutX.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageWidth), TheRow, TheCol)
-                        LutY.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageHeight), TheRow, TheCol)
+                        LutX.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageWidth), TheCol, TheRow)
+                        LutY.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageHeight), TheCol, TheRow)
                     End If
                 Next
             Else
-                For TheRow = 0 To ImageWidth - 1
-                    LutX.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageWidth), TheRow, TheCol)
-                    LutY.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageHeight), TheRow, TheCol)
+                For TheCol = 0 To ImageWidth - 1
+                    LutX.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageWidth), TheCol, TheRow)
+                    LutY.SetValue(Convert.ToInt16(FIXED_POINT_PRECISION_BITS * ImageHeight), TheCol, TheRow)
                 Next
             End If
         Next
