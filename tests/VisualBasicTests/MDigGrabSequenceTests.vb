@@ -12,6 +12,15 @@ Public Class MDigGrabSequenceTests
         Return Double.Parse(Found.Groups(Group).Value, CultureInfo.InvariantCulture)
     End Function
 
+    ''' <summary>The comment once the replay has ended and reports its frames, waiting up to 30 s.</summary>
+    Private Shared Function ReplayEnded(ByVal Driver As FormDriver) As String
+        Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
+        Do While Not Driver.Text("lblComment").Contains("replayed") AndAlso DateTime.Now < Deadline
+            Thread.Sleep(100)
+        Loop
+        Return Driver.Text("lblComment")
+    End Function
+
     <Fact>
     Public Sub RecordsTheSequenceToTheFileAndReplaysItAtItsRate()
         ' A file left by an earlier run: the recording replaces it.
@@ -32,11 +41,7 @@ Public Class MDigGrabSequenceTests
         Assert.InRange(Rate, 15, 31)
 
         ' The file read back holds every frame recorded; the replay, at the recorded rate, shows their numbers.
-        Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
-        Do While Not Driver.Text("lblComment").Contains("replayed") AndAlso DateTime.Now < Deadline
-            Thread.Sleep(100)
-        Loop
-        Dim Replayed As String = Driver.Text("lblComment")
+        Dim Replayed As String = ReplayEnded(Driver)
         Assert.Equal(Frames, Number(Replayed, "^(\d+) frames replayed at a frame rate of ([\d.]+) frames/sec", 1))
         Assert.InRange(Number(Replayed, "frame rate of ([\d.]+) frames/sec", 1), Rate * 0.7, Rate * 1.1)
         Dim Picture As Bitmap = Driver.Snapshot("Display")
@@ -57,11 +62,7 @@ Public Class MDigGrabSequenceTests
         Driver.Click("cmdNext")
         Assert.StartsWith("Sequence recorded.", Driver.Text("lblComment"))
         Driver.Click("cmdNext")
-        Dim Deadline As DateTime = DateTime.Now.AddSeconds(30)
-        Do While Not Driver.Text("lblComment").Contains("replayed") AndAlso DateTime.Now < Deadline
-            Thread.Sleep(100)
-        Loop
-        Assert.Matches("^\d+ frames replayed at a frame rate of [\d.]+ frames/sec", Driver.Text("lblComment"))
+        Assert.Matches("^\d+ frames replayed at a frame rate of [\d.]+ frames/sec", ReplayEnded(Driver))
 
         Driver.Click("cmdNext")
         Assert.True(Driver.Ended())
