@@ -101,6 +101,46 @@ namespace Matrox.ActiveMIL.EdgeFinder
         [MethodImpl(MethodImplOptions.InternalCall), DispId(-552)]
         public extern virtual void AboutBox();
         /// <summary>
+        /// The properties that IEdgeFinderControl repeats from IEdgeFinder.
+        /// </summary>
+        public extern virtual int MilID { [MethodImpl(MethodImplOptions.InternalCall), DispId(1), TypeLibFunc((short) 4)] get; }
+        public extern virtual bool AutomaticAllocation { [MethodImpl(MethodImplOptions.InternalCall), DispId(3), TypeLibFunc((short) 4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(3), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual bool PropertyValidation { [MethodImpl(MethodImplOptions.InternalCall), DispId(4), TypeLibFunc((short) 4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(4), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual bool IsAllocated { [DispId(5), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] get; }
+        public extern virtual object OwnerSystem { [TypeLibFunc((short) 0x400), DispId(6), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.IDispatch)] get; [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(6)] [param: In, MarshalAs(UnmanagedType.IDispatch)] set; }
+        public extern virtual string OwnerSystemName { [MethodImpl(MethodImplOptions.InternalCall), DispId(7), TypeLibFunc((short) 4)] [return: MarshalAs(UnmanagedType.BStr)] get; [DispId(7), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        public extern virtual object Image { [DispId(8), TypeLibFunc((short) 0x400), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.IDispatch)] get; [DispId(8), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400)] [param: In, MarshalAs(UnmanagedType.IDispatch)] set; }
+        public extern virtual string ImageName { [DispId(9), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(9), TypeLibFunc((short) 4)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        public extern virtual EdgeResults Results { [MethodImpl(MethodImplOptions.InternalCall), DispId(10), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual string ScriptText { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10), TypeLibFunc((short) 0x440)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10), TypeLibFunc((short) 0x440)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        public extern virtual object Script { [DispId(0x11), TypeLibFunc((short) 0x440), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.IDispatch)] get; }
+        public extern virtual EdgeTypeConstants EdgeType { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4), DispId(20)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(20), TypeLibFunc((short) 4)] [param: In, Optional] set; }
+        public extern virtual EdgeMagnitudeTypeConstants MagnitudeType { [TypeLibFunc((short) 4), DispId(0x15), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(0x15), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual bool ChainAllNeighbors { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x16), TypeLibFunc((short) 4)] get; [DispId(0x16), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual EdgeAccuracyConstants Accuracy { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4), DispId(0x17)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x17), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual EdgeForegroundValueConstants ForegroundValue { [DispId(0x18), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] get; [DispId(0x18), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
+        public extern virtual bool FloatMode { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x19), TypeLibFunc((short) 4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x19), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual EdgeThreshold Threshold { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(0x1a)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeExtractionFilter ExtractionFilter { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(0x1b)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeFeatureList FeatureList { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1c), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeDerivativeImage SourceDerivativeImages { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1d), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeFillGapParameters FillGapParameters { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(0x1f)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeDrawingParameters DrawingParameters { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x20), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeFilters Filters { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x22), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeChainApproximationConstants ChainApproximation { [DispId(0x23), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] get; [DispId(0x23), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
+        public extern virtual EdgeImageFeature ImageFeature { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x24), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual EdgeSortingKeys SortingKeys { [TypeLibFunc((short) 0x400), DispId(0x25), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual int MaskSizeX { [TypeLibFunc((short) 4), DispId(0x27), MethodImpl(MethodImplOptions.InternalCall)] get; }
+        public extern virtual int MaskSizeY { [DispId(0x28), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] get; }
+        public extern virtual int NumberOfFeretAngles { [TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall), DispId(0x29)] get; [DispId(0x29), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual double ApproximationTolerance { [DispId(0x2d), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(0x2d), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual bool ModelFinderCompatible { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x2f), TypeLibFunc((short) 4)] get; [DispId(0x2f), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual EdgeDetailLevelConstants DetailLevel { [TypeLibFunc((short) 4), DispId(0x30), MethodImpl(MethodImplOptions.InternalCall)] get; [TypeLibFunc((short) 4), DispId(0x30), MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
+        public extern virtual double TimeOut { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x31), TypeLibFunc((short) 4)] get; [DispId(0x31), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+        public extern virtual EdgeNearestNeighbors NearestNeighbors { [TypeLibFunc((short) 0x400), DispId(50), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public extern virtual int ModificationCount { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x36), TypeLibFunc((short) 4)] get; }
+        public extern virtual double ExtractionScale { [DispId(0x37), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] get; [TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall), DispId(0x37)] [param: In] set; }
+        /// <summary>
         /// The explicit IEdgeFinder members below mirror the interface one for one. Calls made
         /// through an IEdgeFinder reference land here, and the public members above are reached by
         /// the class's own methods.

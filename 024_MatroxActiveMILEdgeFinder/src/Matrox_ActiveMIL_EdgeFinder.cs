@@ -389,14 +389,18 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 
 	/// <summary>
 	/// TypeLibType 4176 is dual, dispatchable and nonextensible. This control interface derives
-	/// from IEdgeFinder, so its own vtable slots come after all of IEdgeFinder's; changing the base
-	/// interface moves every slot below.
+	/// from IEdgeFinder, but the runtime lays none of IEdgeFinder's slots into its table, so it
+	/// repeats every IEdgeFinder member, the properties too, in IEdgeFinder's order; adding,
+	/// dropping or moving one moves every slot below.
 	/// </summary>
 	[ComImport()]
 	[System.Runtime.InteropServices.TypeLibTypeAttribute((short)4176)]	/* TLBTYPE_DUAL */
 	[System.Runtime.InteropServices.GuidAttribute("94EDE021-3A7B-4CBE-A8E2-8288A4302FDC")]
 	public interface IEdgeFinderControl : IEdgeFinder
 	{
+		[DispId(1)]
+		new int MilID { [MethodImpl(MethodImplOptions.InternalCall), DispId(1), TypeLibFunc((short) 4)] get; }
+
 		/// <summary>
 		/// This setter and the getter below share DispId 2 and form the put/get pair of one hidden,
 		/// nonbrowsable property (TypeLibFunc 1088). They keep separate vtable slots, so their
@@ -415,6 +419,23 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 		[System.Runtime.CompilerServices.MethodImplAttribute(MethodImplOptions.InternalCall)]
 		[return:MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
 		string  Name_Deprecated();
+
+		[DispId(3)]
+		new bool AutomaticAllocation { [MethodImpl(MethodImplOptions.InternalCall), DispId(3), TypeLibFunc((short) 4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(3), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(4)]
+		new bool PropertyValidation { [MethodImpl(MethodImplOptions.InternalCall), DispId(4), TypeLibFunc((short) 4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(4), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(5)]
+		new bool IsAllocated { [DispId(5), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] get; }
+		[DispId(6)]
+		new object OwnerSystem { [TypeLibFunc((short) 0x400), DispId(6), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.IDispatch)] get; [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(6)] [param: In, MarshalAs(UnmanagedType.IDispatch)] set; }
+		[DispId(7)]
+		new string OwnerSystemName { [MethodImpl(MethodImplOptions.InternalCall), DispId(7), TypeLibFunc((short) 4)] [return: MarshalAs(UnmanagedType.BStr)] get; [DispId(7), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+		[DispId(8)]
+		new object Image { [DispId(8), TypeLibFunc((short) 0x400), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.IDispatch)] get; [DispId(8), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400)] [param: In, MarshalAs(UnmanagedType.IDispatch)] set; }
+		[DispId(9)]
+		new string ImageName { [DispId(9), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(9), TypeLibFunc((short) 4)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+		[DispId(10)]
+		new EdgeResults Results { [MethodImpl(MethodImplOptions.InternalCall), DispId(10), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 
 		
 		[System.Runtime.InteropServices.DispIdAttribute(11)]
@@ -456,6 +477,11 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 		void  
 			Modified([In] int ModificationType = 0x10000000);
 
+		[DispId(0x10)]
+		new string ScriptText { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10), TypeLibFunc((short) 0x440)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10), TypeLibFunc((short) 0x440)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+		[DispId(0x11)]
+		new object Script { [DispId(0x11), TypeLibFunc((short) 0x440), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.IDispatch)] get; }
+
 		/// <summary>
 		/// Every argument is optional. The caption defaults to an empty string, the parent window
 		/// to 0 and Reserved to true.
@@ -478,9 +504,35 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 				[In, MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
 				string PropertyName);
 
+		[DispId(20)]
+		new EdgeTypeConstants EdgeType { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4), DispId(20)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(20), TypeLibFunc((short) 4)] [param: In, Optional] set; }
+		[DispId(0x15)]
+		new EdgeMagnitudeTypeConstants MagnitudeType { [TypeLibFunc((short) 4), DispId(0x15), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(0x15), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(0x16)]
+		new bool ChainAllNeighbors { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x16), TypeLibFunc((short) 4)] get; [DispId(0x16), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(0x17)]
+		new EdgeAccuracyConstants Accuracy { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4), DispId(0x17)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x17), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(0x18)]
+		new EdgeForegroundValueConstants ForegroundValue { [DispId(0x18), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] get; [DispId(0x18), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
+		[DispId(0x19)]
+		new bool FloatMode { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x19), TypeLibFunc((short) 4)] get; [MethodImpl(MethodImplOptions.InternalCall), DispId(0x19), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(0x1a)]
+		new EdgeThreshold Threshold { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(0x1a)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+		[DispId(0x1b)]
+		new EdgeExtractionFilter ExtractionFilter { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(0x1b)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+		[DispId(0x1c)]
+		new EdgeFeatureList FeatureList { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1c), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+		[DispId(0x1d)]
+		new EdgeDerivativeImage SourceDerivativeImages { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1d), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
 		[System.Runtime.InteropServices.DispIdAttribute(30)]
 		[System.Runtime.CompilerServices.MethodImplAttribute(MethodImplOptions.InternalCall)]
 		void  Calculate();
+
+		[DispId(0x1f)]
+		new EdgeFillGapParameters FillGapParameters { [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 0x400), DispId(0x1f)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+		[DispId(0x20)]
+		new EdgeDrawingParameters DrawingParameters { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x20), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 
 		/// <summary>
 		/// By default this applies the filter at Index 1, cumulatively.
@@ -491,11 +543,27 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 			ApplyFilter([In] int Index= 1, 
 						[In] bool Cumulative = true);
 
+		[DispId(0x22)]
+		new EdgeFilters Filters { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x22), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+		[DispId(0x23)]
+		new EdgeChainApproximationConstants ChainApproximation { [DispId(0x23), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] get; [DispId(0x23), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
+		[DispId(0x24)]
+		new EdgeImageFeature ImageFeature { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x24), TypeLibFunc((short) 0x400)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+		[DispId(0x25)]
+		new EdgeSortingKeys SortingKeys { [TypeLibFunc((short) 0x400), DispId(0x25), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
 		[System.Runtime.InteropServices.DispIdAttribute(38)]
 		[System.Runtime.CompilerServices.MethodImplAttribute(MethodImplOptions.InternalCall)]
 		void  
 			Mask(	[In][MarshalAs(System.Runtime.InteropServices.UnmanagedType.IDispatch)]
 				 object MaskImage);
+
+		[DispId(0x27)]
+		new int MaskSizeX { [TypeLibFunc((short) 4), DispId(0x27), MethodImpl(MethodImplOptions.InternalCall)] get; }
+		[DispId(0x28)]
+		new int MaskSizeY { [DispId(0x28), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] get; }
+		[DispId(0x29)]
+		new int NumberOfFeretAngles { [TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall), DispId(0x29)] get; [DispId(0x29), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
 
 		[System.Runtime.InteropServices.DispIdAttribute(42)]
 		[System.Runtime.CompilerServices.MethodImplAttribute(MethodImplOptions.InternalCall)]
@@ -511,6 +579,9 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 		void  Save([In, MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
 				   string FileName);
 
+		[DispId(0x2d)]
+		new double ApproximationTolerance { [DispId(0x2d), TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall)] get; [DispId(0x2d), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+
 
 
 		[System.Runtime.InteropServices.DispIdAttribute(46)]
@@ -519,6 +590,15 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 			[In, MarshalAs(System.Runtime.InteropServices.UnmanagedType.IDispatch)]
 			object ImageOrGraphicContext, 
 			[In]   EdgeGeneralDrawOperationConstants Operation);
+
+		[DispId(0x2f)]
+		new bool ModelFinderCompatible { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x2f), TypeLibFunc((short) 4)] get; [DispId(0x2f), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(0x30)]
+		new EdgeDetailLevelConstants DetailLevel { [TypeLibFunc((short) 4), DispId(0x30), MethodImpl(MethodImplOptions.InternalCall)] get; [TypeLibFunc((short) 4), DispId(0x30), MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
+		[DispId(0x31)]
+		new double TimeOut { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x31), TypeLibFunc((short) 4)] get; [DispId(0x31), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] [param: In] set; }
+		[DispId(50)]
+		new EdgeNearestNeighbors NearestNeighbors { [TypeLibFunc((short) 0x400), DispId(50), MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 			
 		
 
@@ -552,6 +632,11 @@ namespace Matrox.ActiveMIL.EdgeFinder{
 				ref object ArrayOfBytesOrFileName, 
 				[In] EdgeStreamTypeConstants StreamType, 
 				[In] double Version = 268435456);
+
+		[DispId(0x36)]
+		new int ModificationCount { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x36), TypeLibFunc((short) 4)] get; }
+		[DispId(0x37)]
+		new double ExtractionScale { [DispId(0x37), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short) 4)] get; [TypeLibFunc((short) 4), MethodImpl(MethodImplOptions.InternalCall), DispId(0x37)] [param: In] set; }
 		
 		/// <summary>
 		/// The five VARIANT arrays are parallel arrays: chain index, X, Y, angle and magnitude for
